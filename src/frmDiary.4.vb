@@ -1,0 +1,4 @@
+Partial Public Class frmDiary
+    Inherits System.Windows.Forms.Form
+
+End Class

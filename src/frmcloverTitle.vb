@@ -1,0 +1,17 @@
+Public Class frmcloverTitle
+
+    Private Sub frmcloverTitle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' Working folder, which may differ from the program's folder.
+        Dim str As String = My.Computer.FileSystem.CurrentDirectory
+
+        If My.Computer.FileSystem.FileExists(str & "\cloverTitle.jpg") Then
+            Me.BackgroundImage = Image.FromFile(str & "\cloverTitle.jpg")
+        Else
+            ' picTitle stays hidden; it only holds the built-in fallback picture.
+            Me.BackgroundImage = picTitle.Image
+        End If
+
+    End Sub
+
+End Class
