@@ -5,29 +5,6 @@ Imports System.Text
 
 Module cloverModule
 
-    'WritePrivateProfileString関数の宣言
-    Declare Function WritePrivateProfileString Lib "KERNEL32.DLL" ( _
-        ByVal lpAppName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpString As String, _
-        ByVal lpFileName As String) As Integer
-
-    'GetPrivateProfileString関数の宣言
-    Declare Auto Function GetPrivateProfileString Lib "KERNEL32.DLL" ( _
-        ByVal lpAppName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpDefault As String, _
-        ByVal lpReturnedString As System.Text.StringBuilder, _
-        ByVal nSize As Integer, _
-        ByVal lpFileName As String) As Integer
-
-    'GetPrivateProfileInt関数の宣言
-    Declare Auto Function GetPrivateProfileInt Lib "KERNEL32.DLL" ( _
-        ByVal lpAppName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpDefault As String, _
-        ByVal lpFileName As String) As Integer
-
     ''' <summary>
     ''' ファイルを暗号化する（テキスト用）
     ''' </summary>

@@ -414,7 +414,7 @@ Partial Public Class frmDiary
 
                 'データ中に照合データが見つかったとき
                 If sCNYearMonth = sSeekdate Then
-                    iDay = Day(CDate(Mid(txtDayColorData.Lines(iCount), 1, 10)))
+                    iDay = Microsoft.VisualBasic.DateAndTime.Day(CDate(Mid(txtDayColorData.Lines(iCount), 1, 10)))
 
                     sCNDateData = Mid(txtDayColorData.Lines(iCount), 12, Len(txtDayColorData.Lines(iCount)) - 11)
 
@@ -510,7 +510,7 @@ Partial Public Class frmDiary
                 ' Cell n is the starting Sunday plus n days. The 42 cells cover six full weeks,
                 ' which is enough for any month; the leading and trailing cells fall in the
                 ' neighbouring months.
-                iDay = Day(Date.FromOADate(MakeToDaySerial() + iCount))
+                iDay = Microsoft.VisualBasic.DateAndTime.Day(Date.FromOADate(MakeToDaySerial() + iCount))
                 .Text = iDay.ToString
 
                 'カレンダーに後或いは先月の空白をセットする
@@ -700,7 +700,7 @@ Partial Public Class frmDiary
                         sConData = Strings.Left(txtHoliday.Lines(i), InStr(txtHoliday.Lines(i), " "))
                         dtHolidate = DateValue(sConData)
                         If Month(dtHolidate) = clsDayDate.calenderMonth Then
-                            iDay = CInt(Day(dtHolidate))
+                            iDay = CInt(Microsoft.VisualBasic.DateAndTime.Day(dtHolidate))
                             For c = 0 To 41
                                 'カレンダーの日の色を変える
                                 If lblBoxs(c).ForeColor <> Color.LightGray Then

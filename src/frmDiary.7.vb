@@ -93,13 +93,13 @@ Partial Public Class frmDiary
 
         For iRow = 0 To dgvObject.RowCount - 2
 
-            iDay = Day(CDate(dgvObject.Item(1, iRow).Value))
+            iDay = Microsoft.VisualBasic.DateAndTime.Day(CDate(dgvObject.Item(1, iRow).Value))
             iYear = Year(CDate(dgvObject.Item(1, iRow).Value))
             iMonth = Month(CDate(dgvObject.Item(1, iRow).Value))
 
             dgvObject.Item(0, iRow).Value = (iYear * iYearDataCNumber) + (iMonth * iMonthDataCNumber) + (iDay * iDayDataCNumber) + iCntID
 
-            iBeforeDay = Day(CDate(dgvObject.Item(1, iRow + 1).Value))
+            iBeforeDay = Microsoft.VisualBasic.DateAndTime.Day(CDate(dgvObject.Item(1, iRow + 1).Value))
             If dgvObject.Item(1, iRow + 1).Value = Nothing Then
                 iBeforeDay = 0
             End If

@@ -52,7 +52,7 @@ Partial Public Class frmDiary
 
                 ' File name is the year followed by a two-digit month, so month 3 becomes
                 ' "...03.txt".
-                sSaveFileName = sDistination & "\" & clsDayDate.cloverYear.ToString & Right("00" & clsDayDate.cloverMonth.ToString, 2) & ".txt"
+                sSaveFileName = sDistination & "\" & clsDayDate.cloverYear.ToString & Microsoft.VisualBasic.Right("00" & clsDayDate.cloverMonth.ToString, 2) & ".txt"
 
                 Try
                     ' A month with no entries left has its file deleted instead of written as
@@ -130,10 +130,10 @@ Partial Public Class frmDiary
         ' compares.
         clsDayDate.calenderYear = Year(dYMD)
         clsDayDate.calenderMonth = Month(dYMD)
-        clsDayDate.calenderDay = Day(dYMD)
+        clsDayDate.calenderDay = Microsoft.VisualBasic.DateAndTime.Day(dYMD)
         clsDayDate.cloverYear = Year(dYMD)
         clsDayDate.cloverMonth = Month(dYMD)
-        clsDayDate.cloverDay = Day(dYMD)
+        clsDayDate.cloverDay = Microsoft.VisualBasic.DateAndTime.Day(dYMD)
     End Sub
 
     Private Function DisplaySYM() As String
@@ -142,7 +142,7 @@ Partial Public Class frmDiary
         sData = clsDayDate.calenderYear.ToString
         sData &= "/"
         ' Two-digit month, so month 7 gives "/07".
-        sData = sData & Right("00" & clsDayDate.calenderMonth.ToString, 2)
+        sData = sData & Microsoft.VisualBasic.Right("00" & clsDayDate.calenderMonth.ToString, 2)
         Return sData
     End Function
 

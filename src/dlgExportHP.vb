@@ -1,0 +1,3 @@
+Public Class dlgExportHP
+
+End Class

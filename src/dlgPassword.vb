@@ -1,0 +1,3 @@
+Public Class dlgPassword
+
+End Class

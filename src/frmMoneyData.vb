@@ -1,0 +1,3 @@
+Public Class frmMoneyData
+
+End Class
