@@ -159,11 +159,11 @@ Partial Public Class frmDiary
                 '10/2
                 My.Computer.FileSystem.CopyFile(sDiaryDataFolderName & "\clover_diary.hid", sBackupFolderName & "\clover_diary.hid", True)
 
-                ' diary_Money is optional. diary_text, diary_img and clover_diary.hid are always
+                ' diary_money is optional. diary_text, diary_img and clover_diary.hid are always
                 ' copied, and a missing one ends in the error message.
-                bMoney = My.Computer.FileSystem.DirectoryExists(sDiaryDataFolderName & "\diary_Money")
+                bMoney = My.Computer.FileSystem.DirectoryExists(sDiaryDataFolderName & "\diary_money")
                 If bMoney = True Then
-                    My.Computer.FileSystem.CopyDirectory(sDiaryDataFolderName & "\diary_Money", sBackupFolderName & "\diary_Money", True)
+                    My.Computer.FileSystem.CopyDirectory(sDiaryDataFolderName & "\diary_money", sBackupFolderName & "\diary_money", True)
                 End If
 
             Catch ex As Exception

@@ -11,9 +11,9 @@ Partial Public Class frmDiary
     Private Sub sethelp()
         Dim bFileCheck As Boolean = False
 
-        ' The help dialog opens only if help.html is in the program folder; otherwise the menu
+        ' The help dialog opens only if Help.html is in the program folder; otherwise the menu
         ' does nothing.
-        bFileCheck = My.Computer.FileSystem.FileExists(scloverExeFolderName & "\help.html")
+        bFileCheck = My.Computer.FileSystem.FileExists(scloverExeFolderName & "\Help.html")
         If bFileCheck = True Then
             'helpファイルを表示する
             dlgHelp.ShowDialog()

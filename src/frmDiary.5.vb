@@ -701,7 +701,7 @@ Partial Public Class frmDiary
         tsmiUnicode.Enabled = False
 
         ' Default style folder until a diary sets its own.
-        clsDiaryData.StyleFolder = "sample_style"
+        clsDiaryData.StyleFolder = "Sample_Style"
         tsmiFontReset.Visible = False
         tsmiSetFont.Visible = False
         ToolStripMenuItem12.Visible = False
