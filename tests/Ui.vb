@@ -12,7 +12,9 @@ Friend Module Ui
     ''' <summary>Captions of modal forms that came without a queued answer; they were closed.</summary>
     Friend ReadOnly Unexpected As New List(Of String)
 
-    Sub New()
+    ' Started on first use, not in a type initializer: the UI thread uses this module's members.
+    Private Sub start()
+        If host IsNot Nothing Then Exit Sub
         Dim t As New Thread(
             Sub()
                 host = New Control()
@@ -31,6 +33,7 @@ Friend Module Ui
 
     ''' <summary>Runs the action on the UI thread; fails after two minutes.</summary>
     Sub Run(action As Action)
+        start()
         Dim err As Exception = Nothing
         Dim done As New ManualResetEvent(False)
         host.BeginInvoke(New MethodInvoker(
