@@ -433,7 +433,7 @@ Partial Public Class frmDiary
             dir = New DirectoryInfo(clsDiaryData.TXTFolder)
             txtDataFileName.Clear()
             For Each txtFiles In dir.GetFiles("*.txt")
-                txtDataFileName.Text = txtDataFileName.Text & txtFiles.ToString & vbCrLf
+                txtDataFileName.Text = txtDataFileName.Text & txtFiles.Name & vbCrLf
             Next
             If txtDataFileName.Text <> "" Then
                 ' Each file name was added with a trailing vbCrLf, so the last line is empty; the

@@ -131,7 +131,7 @@ Partial Public Class frmDiary
                         folder1 = New DirectoryInfo(sBackupFolderName & "\diary_img")
                         txtIMGFileName.Clear()
                         For Each foundFilee In folder1.GetFiles("*.*")
-                            txtIMGFileName.Text = txtIMGFileName.Text & foundFilee.ToString & vbCrLf
+                            txtIMGFileName.Text = txtIMGFileName.Text & foundFilee.Name & vbCrLf
                         Next
 
                         ' The text ends with vbCrLf, so its last line is empty. GetUpperBound - 1
@@ -563,7 +563,7 @@ Partial Public Class frmDiary
             folder = New DirectoryInfo(sFolderName)
             txtObject.Clear()
             For Each foundFile In folder.GetFiles(sSearchWord)
-                txtObject.Text = txtObject.Text & foundFile.ToString & vbCrLf
+                txtObject.Text = txtObject.Text & foundFile.Name & vbCrLf
             Next
         Catch ex As Exception
         End Try
@@ -598,7 +598,7 @@ Partial Public Class frmDiary
             folder = New DirectoryInfo(clsDiaryData.IMGFolder)
             txtDataFileName.Clear()
             For Each foundFile In folder.GetFiles("*.*")
-                txtDataFileName.Text = txtDataFileName.Text & foundFile.ToString & vbCrLf
+                txtDataFileName.Text = txtDataFileName.Text & foundFile.Name & vbCrLf
             Next
 
             lstGetPicData.Items.Clear()
