@@ -8,7 +8,7 @@ Friend Module Ui
     Private ReadOnly ready As New ManualResetEvent(False)
     Private host As Control
     Private ReadOnly steps As New Queue(Of Action(Of Form))
-    Private answering As Form
+    Private ReadOnly answered As New HashSet(Of Form)
     ''' <summary>Captions of modal forms that came without a queued answer; they were closed.</summary>
     Friend ReadOnly Unexpected As New List(Of String)
 
@@ -63,10 +63,9 @@ Friend Module Ui
     End Function
 
     Private Sub answer(sender As Object, e As EventArgs)
-        If answering IsNot Nothing AndAlso answering.Visible Then Exit Sub
-        answering = Nothing
+        ' the newest modal form, unless it is being answered; a form is answered again only after it was hidden
         Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal)
-        If f Is Nothing Then Exit Sub
+        If f Is Nothing OrElse answered.Contains(f) Then Exit Sub
         Dim a As Action(Of Form) = Nothing
         SyncLock steps
             If steps.Count > 0 Then a = steps.Dequeue()
@@ -75,8 +74,16 @@ Friend Module Ui
             Unexpected.Add(f.Text)
             a = Reply(DialogResult.Cancel)
         End If
-        answering = f
+        answered.Add(f)
+        AddHandler f.VisibleChanged, AddressOf forget
         f.BeginInvoke(New MethodInvoker(Sub() a(f)))
+    End Sub
+
+    Private Sub forget(sender As Object, e As EventArgs)
+        Dim f As Form = DirectCast(sender, Form)
+        If f.Visible Then Exit Sub
+        answered.Remove(f)
+        RemoveHandler f.VisibleChanged, AddressOf forget
     End Sub
 
     ''' <summary>Closes a message box (or any modal form) with the given result.</summary>
