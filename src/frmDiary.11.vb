@@ -306,9 +306,8 @@ Partial Public Class frmDiary
             Dim sDate As String = Mid(clsDayDate.cloverDate.ToString, 1, 10)
             iLineCount = txtDayColorData.Lines.GetUpperBound(0)
             bFind = False
-            ' Drops the last 16 characters of the data folder path. The folder name must be at
-            ' least 16 characters long, or Mid throws.
-            sFolderName = Mid(sDiaryDataFolderName, 1, Len(sDiaryDataFolderName) - 16)
+            ' Drops the 16 characters of "clover_diary.hid", keeping the data folder and its "\".
+            sFolderName = Mid(sDiaryDataHIDFileName, 1, Len(sDiaryDataHIDFileName) - 16)
 
             ' Looks for the first stored line whose first 10 characters equal the day. The same
             ' colour already stored means nothing to do. Otherwise i becomes the index of the list
@@ -388,7 +387,7 @@ Partial Public Class frmDiary
 
     Private Sub tsmAllClearDayColor_Click(sender As Object, e As EventArgs) Handles tsmAllClearDayColor.Click
         Dim bFile As Boolean
-        Dim sFolderName As String = sDiaryDataFolderName
+        Dim sFolderName As String = sDiaryDataHIDFileName
         tsslblOperation.Text = "日付の印を消去します"
         Me.Cursor = Cursors.WaitCursor
         Dim sColorFolderName As String
@@ -436,8 +435,8 @@ Partial Public Class frmDiary
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
 
-        ' Runs only with at least three grid rows. With fewer, no image is ever deleted.
-        If dgvDisplayDataAll.RowCount - 2 > 0 Then
+        ' Runs only when the grid holds at least one entry.
+        If dgvDisplayDataAll.RowCount - 2 >= 0 Then
             lstPicData.Items.Clear()
             txtNonPicFileName.Clear()
             getPicDataList()

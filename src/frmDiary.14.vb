@@ -642,6 +642,7 @@ Partial Public Class frmDiary
                     ' was, with no message.
                     txtDayColorData.Text = My.Computer.FileSystem.ReadAllText(sDiaryDataFolderName & "\DayBackColor.txt", System.Text.Encoding.Default)
                     ' The last element of Lines is skipped here too, matching setDayBackColor.
+                    lstDayColorData.Items.Clear()
                     For iDay = 0 To txtDayColorData.Lines.GetUpperBound(0) - 1
                         lstDayColorData.Items.Add(txtDayColorData.Lines(iDay))
                     Next
