@@ -629,7 +629,7 @@ Partial Public Class frmDiary
             ' The setting is rewritten only when at least one entry from the other notebook is
             ' missing here.
             If iDCPos > 0 Then
-                iMCPos = WritePrivateProfileString("MoneyData", DataName, txtMoneyItem.Text, sDiaryDataFolderName & "\diary_money\MoneySetData.txt")
+                iMCPos = WritePrivateProfileString("MoneyData", DataName, txtMoneyItem.Text & sJoinItemData, sDiaryDataFolderName & "\diary_money\MoneySetData.txt")
             End If
 
         Else

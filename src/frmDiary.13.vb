@@ -46,7 +46,7 @@ Partial Public Class frmDiary
             If bCheckFlag = False Then
 
                 '画像ファイル名を調べ、同じ名前があったらファイル名を変更、同じものがなければイメージフォルダへコピーする
-                JoinPicProcess(sJoinFolderName)
+                JoinPicProcess(sJoinFolderName, iRow)
 
                 DataLoaddgv(iRow, dgvJoinOneMothData, dgvOneMonthData)
 
@@ -122,7 +122,7 @@ Partial Public Class frmDiary
     ''' ③ 同じ名前の画像ファイルが存在している場合、[1][2][3]とか追記してファイル名を変更し日データのファイル名も更新
     '''          同じ名前の画像がない場合はコピーする
     ''' </summary>
-    Private Sub JoinPicProcess(ByVal sJoinFolderName As String)
+    Private Sub JoinPicProcess(ByVal sJoinFolderName As String, ByVal iJoinRow As Integer)
 
         Dim picFileName As String
         Dim iRow As Integer
@@ -143,7 +143,7 @@ Partial Public Class frmDiary
 
         lstPicData.Items.Clear()
 
-        For iRow = 0 To dgvJoinOneMothData.RowCount - 2
+        For iRow = iJoinRow To iJoinRow
 
             '//////// 読み込んだDiaryData.txtからのデータを取得
             sMakeDataText = dgvJoinOneMothData.Item(5, iRow).Value.ToString
