@@ -1,0 +1,275 @@
+Imports System.Drawing
+
+''' <summary>The notebook tools: pocket-money book, day colours, unused pictures, backup, character code, merge.</summary>
+Public Class ToolTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(AddressOf Program.Close)
+    End Sub
+
+    Private Shared Function DayLabel(day As Integer) As Label
+        Return Find(Of Label)(Forms.frmDiary, Function(l) l.Name.StartsWith("lblBox") AndAlso l.Text = day.ToString AndAlso l.ForeColor <> Color.LightGray)
+    End Function
+
+    ' a left click on a day of the calendar (its handler takes the mouse button)
+    Private Shared Sub ClickDay(day As Integer)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(DayLabel(day), {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+    End Sub
+
+    ' 新しい記事を書く for the selected day
+    Private Shared Sub Write(title As String, body As String)
+        Ui.Answer(Use(Of frmNote)(Sub(n)
+                                      n.txtTitle.Text = title : n.txtComment.Text = body : n.btnOK.PerformClick()
+                                  End Sub))
+        Forms.frmDiary.tsbNewWrite.PerformClick()
+    End Sub
+
+    ' おこづかい帳: one record, then the form is closed (it saves on closing)
+    Private Shared Sub Money(item As String, shop As String, amount As String, Optional income As Boolean = False)
+        Ui.Answer(Use(Of frmMoneyData)(Sub(m)
+                                           m.cobMoneyItem.Text = item : m.cobShopName.Text = shop : m.txtAmount.Text = amount
+                                           m.rbIncome.Checked = income : m.rbExpense.Checked = Not income
+                                           m.btnAdd.PerformClick() : m.btnClose.PerformClick()
+                                       End Sub))
+        Forms.frmDiary.tsbMoney.PerformClick()
+    End Sub
+
+    ' opens the pocket-money book and hands back what it shows: rows, balance, items, shops
+    Private Shared Function MoneyShown() As String
+        Dim shown As String = ""
+        Ui.Answer(Use(Of frmMoneyData)(Sub(m)
+                                           shown = m.dgvMoneyData.RowCount & " " & m.lblBalance.Text & " " & String.Join(",", m.cobMoneyItem.Items.Cast(Of String)) & " " & String.Join(",", m.cobShopName.Items.Cast(Of String))
+                                           m.btnClose.PerformClick()
+                                       End Sub))
+        Forms.frmDiary.tsbMoney.PerformClick()
+        Return shown
+    End Function
+
+    ' a folder browser answered with the given folder
+    Private Shared Function Folder(dir As String) As Action(Of Form)
+        Return Sub(f)
+                   Forms.frmDiary.fbdclover.SelectedPath = dir
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    ' the colour dialog answered with the given colour
+    Private Shared Sub PickColour(c As Color)
+        Ui.Answer(Sub(f)
+                      Forms.frmDiary.cdDayColor.Color = c
+                      f.DialogResult = DialogResult.OK
+                  End Sub)
+        Forms.frmDiary.tsmChangeDayColor.PerformClick()
+    End Sub
+
+    Private Shared Function Bodies() As String
+        Dim g As DataGridView = Forms.frmDiary.dgvDisplayDataAll
+        Return String.Join("|", Enumerable.Range(0, g.RowCount - 1).Select(Function(r) CStr(g(3, r).Value) & ":" & CStr(g(5, r).Value).TrimEnd()).OrderBy(Function(s) s))
+    End Function
+
+    Private Shared Sub Done()
+        Assert.Equal(0, Ui.Pending())
+        Assert.Empty(Ui.Unexpected)
+    End Sub
+
+    <Fact>
+    Public Sub PocketMoneyBookKeepsItsRecords()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_money")
+                Money("食費", "八百屋", "500")
+                Money("給料", "", "3000", True)
+                Assert.Equal(2, File.ReadAllLines(Path.Combine(data, "diary_money", "clover_Money.txt")).Length)
+                Restart()
+                Assert.Equal("2 残高：2,500 円 食費,給料 八百屋", MoneyShown())
+                Done()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DayColoursArePaintedErasedAndCleared()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_colour")
+                Dim d As frmDiary = Forms.frmDiary, file1 As String = Path.Combine(data, "DayBackColor.txt")
+                Dim ym As String = Format(Today, "yyyy/MM/")
+                PickColour(Color.Orange)
+                For Each day In {10, 12, 14}
+                    ClickDay(day) : d.tsbColorDay.PerformClick()
+                Next
+                PickColour(Color.White)
+                ClickDay(12) : d.tsbColorDay.PerformClick()
+                Dim orange As String = " " & Color.Orange.ToArgb
+                Assert.Equal({ym & "10" & orange, ym & "14" & orange}, File.ReadAllLines(file1))
+                ' 日付の背景色を消去: the ticked day is cleared, the unticked one stays
+                Ui.Answer(Use(Of dlgCheckListBox)(Sub(c)
+                                                      Assert.Equal({ym & "10 ", ym & "14 "}, c.clbSelectData.Items.Cast(Of String))
+                                                      c.clbSelectData.SetItemChecked(0, False) : c.btnOK.PerformClick()
+                                                  End Sub))
+                d.tsmAllClearDayColor.PerformClick()
+                Assert.Equal({ym & "10" & orange}, File.ReadAllLines(file1))
+                ' a later paint keeps the cleared day cleared
+                PickColour(Color.Pink)
+                ClickDay(16) : d.tsbColorDay.PerformClick()
+                Assert.Equal({ym & "10" & orange, ym & "16 " & Color.Pink.ToArgb}, File.ReadAllLines(file1))
+                Restart()
+                Assert.Equal(Color.Orange.ToArgb, DayLabel(10).BackColor.ToArgb)
+                Assert.Equal(Color.Pink.ToArgb, DayLabel(16).BackColor.ToArgb)
+                Done()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PicturesNoEntryUsesAreDeleted()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_pics")
+                Dim img As String = Path.Combine(data, "diary_img")
+                File.WriteAllText(Path.Combine(img, "a.jpg"), "a")
+                File.WriteAllText(Path.Combine(img, "b.jpg"), "b")
+                ' a notebook with a single entry
+                Write("写真", "今日の写真 [[img:a.jpg]]")
+                Ui.Answer(Use(Of dlgCheckListBox)(Sub(c)
+                                                      Assert.Equal({"b.jpg"}, c.clbSelectData.Items.Cast(Of String))
+                                                      c.btnOK.PerformClick()
+                                                  End Sub))
+                Forms.frmDiary.tsmNotDiaryPic.PerformClick()
+                Assert.Equal({"a.jpg"}, Directory.GetFiles(img).Select(AddressOf Path.GetFileName))
+                Done()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BackupGoesWhereAskedThenWhereChanged()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_backup")
+                Dim d As frmDiary = Forms.frmDiary
+                Dim b1 As String = Path.Combine(Home, "backup1"), b2 As String = Path.Combine(Home, "backup2")
+                Directory.CreateDirectory(b1) : Directory.CreateDirectory(b2)
+                Write("記事", "バックアップする記事")
+                Dim month As String = Path.Combine("diary_text", Format(Today, "yyyyMM") & ".txt")
+                ' first backup: not in the data folder but in a chosen one, remembered in the HID
+                Ui.Answer(Reply(DialogResult.OK), Reply(DialogResult.No), Folder(b1))
+                d.tsmBackup.PerformClick()
+                Dim k1 As String = Path.Combine(b1, "clover_data_backup_backup")
+                Assert.Equal(File.ReadAllText(Path.Combine(data, month)), File.ReadAllText(Path.Combine(k1, month)))
+                Assert.True(File.Exists(Path.Combine(k1, "clover_diary.hid")))
+                Assert.Contains("Backup=" & k1, File.ReadAllText(Path.Combine(data, "clover_diary.hid")).Replace("\", "/"))
+                ' バックアップ場所変更, then the backup asks only to go ahead
+                Ui.Answer(Folder(b2), Reply(DialogResult.OK))
+                d.tsmChangeBackup.PerformClick()
+                Ui.Answer(Reply(DialogResult.OK))
+                d.tsmBackup.PerformClick()
+                Assert.True(File.Exists(Path.Combine(b2, "clover_data_backup_backup", month)))
+                Done()
+            End Sub)
+    End Sub
+
+    ' 文字コード変更 → the menu of codes is enabled
+    Private Shared Sub EnableCodes()
+        Ui.Answer(Reply(DialogResult.Yes), Reply(DialogResult.OK))
+        Forms.frmDiary.tsmiCCharCode.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub CharacterCodeChangesToUtf8()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_utf8")
+                Dim d As frmDiary = Forms.frmDiary, bk As String = Path.Combine(Home, "utf8_backup")
+                Write("前", "文字コードを変える前")
+                EnableCodes()
+                Ui.Answer(Reply(DialogResult.OK), Folder(bk), Reply(DialogResult.Yes))
+                d.tsmiUTF8.PerformClick()
+                Assert.Equal("UTF-8", d.tsslblCharCode.Text)
+                Assert.True(File.Exists(Path.Combine(bk, "diary_text", Format(Today, "yyyyMM") & ".txt")))
+                Write("後", "変えた後")
+                Restart()
+                Assert.Equal("UTF-8", Forms.frmDiary.tsslblCharCode.Text)
+                Assert.Equal("後:変えた後|前:文字コードを変える前", Bodies())
+                Done()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CharacterCodeRewriteKeepsEveryFileReadable()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_unicode")
+                Forms.frmDiary.btnBackMonth.PerformClick() : ClickDay(5)
+                Write("先月", "先月の記事")
+                Restart()
+                Dim d As frmDiary = Forms.frmDiary, bk As String = Path.Combine(Home, "unicode_backup")
+                Money("食費", "八百屋", "500")
+                EnableCodes()
+                Ui.Answer(Reply(DialogResult.OK), Folder(bk), Reply(DialogResult.Yes))
+                d.tsmiUnicode.PerformClick()
+                Assert.Contains("CharacterCode=Unicode", File.ReadAllText(Path.Combine(data, "clover_diary.hid")))
+                ' the title is rewritten, not added to
+                Assert.Equal(d.sDiaryTitle, File.ReadAllText(Path.Combine(data, "cloverTitle.txt")))
+                ' files saved from now on are Unicode; those not saved since still read right
+                Write("今月", "今月の記事")
+                Money("本", "書店", "800")
+                Assert.Equal({&HFF, &HFE}, File.ReadAllBytes(Path.Combine(data, "diary_text", Format(Today, "yyyyMM") & ".txt")).Take(2).Select(Function(x) CInt(x)))
+                Restart()
+                Assert.Equal("Unicode", Forms.frmDiary.tsslblCharCode.Text)
+                Assert.Equal("今月:今月の記事|先月:先月の記事", Bodies())
+                Assert.Equal("2 残高：-1,300 円 食費,本 八百屋,書店", MoneyShown())
+                Done()
+            End Sub)
+    End Sub
+
+    ' notebook B (day 10: entry with p.jpg, day 20: entry; two money records), then notebook A (day 12; one of those records)
+    Private Shared Sub TwoNotebooks(name As String, ByRef a As String, ByRef b As String)
+        b = StartNew("clover_data_" & name & "_b")
+        File.WriteAllText(Path.Combine(b, "diary_img", "p.jpg"), "b")
+        ClickDay(10) : Write("B", "Bの記事 [[img:p.jpg]]")
+        ClickDay(20) : Write("Q", "Bの後の記事")
+        Money("本", "書店", "800")
+        Money("食費", "八百屋", "500")
+        Program.Close()
+        a = StartNew("clover_data_" & name & "_a")
+        ClickDay(12) : Write("A", "Aの記事")
+        Money("食費", "八百屋", "500")
+    End Sub
+
+    Private Shared Sub Merge(b As String)
+        Ui.Answer(Folder(b), Reply(DialogResult.Yes))
+        Forms.frmDiary.tsmJoinNote.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub MergeBringsEntriesPicturesAndMoney()
+        Ui.Run(
+            Sub()
+                Dim a As String = "", b As String = ""
+                TwoNotebooks("merge", a, b)
+                ' a picture of the same name here: the incoming one is renamed, and its entry with it
+                File.WriteAllText(Path.Combine(a, "diary_img", "p.jpg"), "a")
+                Merge(b)
+                Assert.Equal("A:Aの記事|B:Bの記事 [[img:p(0).jpg]]|Q:Bの後の記事", Bodies())
+                Assert.Equal("a", File.ReadAllText(Path.Combine(a, "diary_img", "p.jpg")))
+                Assert.Equal("b", File.ReadAllText(Path.Combine(a, "diary_img", "p(0).jpg")))
+                Assert.Contains("書店", MoneyShown())
+                Done()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MergeDoublesNothing()
+        Ui.Run(
+            Sub()
+                Dim a As String = "", b As String = ""
+                TwoNotebooks("nodouble", a, b)
+                Merge(b)
+                Assert.Equal("A:Aの記事|B:Bの記事 [[img:p.jpg]]|Q:Bの後の記事", Bodies())
+                ' each picture copied once
+                Assert.Equal({"p.jpg"}, Directory.GetFiles(Path.Combine(a, "diary_img")).Select(AddressOf Path.GetFileName))
+                ' the record both books hold (lines as frmMoneyData wrote them) is kept once, each name once
+                Assert.Equal("2 残高：-1,300 円 食費,本 八百屋,書店", MoneyShown())
+                Done()
+            End Sub)
+    End Sub
+End Class
