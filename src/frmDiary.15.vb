@@ -129,17 +129,16 @@ Partial Public Class frmDiary
 
     Private Sub setCharCode(ByVal orgCharCode As String, ByVal CharCode As String)
         Try
-            ' Nothing is written unless the title file already exists. The True argument appends
-            ' the title rather than replacing the file.
+            ' Nothing is written unless the title file already exists; the title replaces it.
             If (My.Computer.FileSystem.FileExists(sDiaryDataFolderName & "\cloverTitle.txt") = True) Then
                 ' An encoding name other than these three writes nothing.
                 Select Case orgCharCode
                     Case "Default"
-                        My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.Default)
+                        My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Default)
                     Case "UTF-8"
-                        My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.UTF8)
+                        My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.UTF8)
                     Case "Unicode"
-                        My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.Unicode)
+                        My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Unicode)
                 End Select
             End If
 
