@@ -1,3 +1,6 @@
+' The tests share one UI thread and the current directory: they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The program as a user has it: its own folder made current, the files that ship beside
 ''' clover.exe in it, and the main form started, used and closed through its own handlers.
