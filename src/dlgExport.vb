@@ -159,7 +159,7 @@ Public Class dlgExport
                         Dim irowCount As Integer
                         Dim sExportStr As String
 
-                        If .dgvDisplayDataAll.RowCount = -1 Then 'dgvには何も無い
+                        If .dgvDisplayDataAll.RowCount - 2 < 0 Then 'dgvには何も無い（最後の１行は追加用）
                             MessageBox.Show(("書き出すデータが有りません" & Chr(13) & Chr(10) & "テキスト書き出しを中止します"), ("作業中止"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Exit Sub
                         End If

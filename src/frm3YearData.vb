@@ -93,7 +93,8 @@ Public Class frm3YearData
             End If
 
             ' webObject is late-bound, so anything without DocumentText fails only at run time.
-            webObject.DocumentText = webh & mmm & webf
+            webObject.Tag = webh & mmm & webf   ' Mono の WebBrowser は表示しないので Tag にも残す
+            webObject.DocumentText = webObject.Tag
         End If
     End Sub
     '２年前のウエブブラウザに表示

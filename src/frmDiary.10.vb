@@ -196,7 +196,6 @@ Partial Public Class frmDiary
     ''' </summary>
     Private Sub tsbDiaplayAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDiaplayAll.Click
         makeDisplayDataAll()
-        frmDisplayAll.Label9.Text = clsDiaryData.IMGFolder
     End Sub
     Private Sub makeDisplayDataAll()
         Dim i As Integer
@@ -218,6 +217,7 @@ Partial Public Class frmDiary
         With frmDisplayAll
             If tsbDiaplayAll.Checked = True Then
                 .txtIMGFolder.Text = clsDiaryData.IMGFolder
+                .Label9.Text = clsDiaryData.IMGFolder
                 .lblOldYear.Text = CStr(clsDiaryData.OldYear)
                 .lblNewYear.Text = CStr(clsDiaryData.NewYear)
                 .Show()

@@ -126,17 +126,14 @@ Partial Public Class frmDiary
         Next
 
         Dim iAllCount As Integer
+        RowCountAll = -1
         If itemp <> -1 Then
             For iAllCount = 0 To dgvDisplayDataAll.RowCount - 2
                 If dgvOneMonthData.Item(0, itemp).Value = dgvDisplayDataAll.Item(0, iAllCount).Value Then
-                    ' If the day is in the month grid but no row of dgvDisplayDataAll matches, the
-                    ' loop finishes without assigning, and the function returns 0, not -1.
                     RowCountAll = iAllCount
                     Exit For
                 End If
             Next
-        Else
-            RowCountAll = -1
         End If
     End Function
     Private Sub makeDiaplayData(ByVal iDayCount As Integer)
@@ -233,7 +230,7 @@ Partial Public Class frmDiary
     Private Sub ThreeYearDisplay()
         tsslblOperation.Text = "3年分　この日を表示"
         With frm3YearData
-            .dtpDisplayDate.Text = tsslblSelectDateData.Text
+            .dtpDisplayDate.Value = CDate(tsslblSelectDateData.Text)
             ' Show does not wait, so the status text is cleared at once.
             .Show()
         End With

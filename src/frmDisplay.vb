@@ -39,7 +39,8 @@ Public Class frmDisplay
         End With
         ' Setting DocumentText starts a navigation. bDocComp stays False until DocumentCompleted,
         ' so Navigating lets this load through.
-        DayWebBrowser.DocumentText = hWebHeader & lHTML & hWebFooder
+        DayWebBrowser.Tag = hWebHeader & lHTML & hWebFooder   ' Mono の WebBrowser は表示しないので Tag にも残す
+        DayWebBrowser.DocumentText = DayWebBrowser.Tag
         bDocComp = False
     End Sub
 #End Region

@@ -124,9 +124,8 @@ Public Class frmDisplayAll
                     Me.ToolStripProgressBar1.Visible = False
                 End If
 
-                ' The leading dot binds to frmDiary's txtDateDataAll, not this form's own box of
-                ' the same name. When it is empty, a single placeholder entry is shown instead.
-                If .txtDateDataAll.Text <> "" Then
+                ' With no entry in frmDiary's grid, a single placeholder entry is shown instead.
+                If .dgvDisplayDataAll.RowCount - 2 >= 0 Then
                     Dim bFlagCategory As Boolean = False
                     Dim bFlagComment As Boolean = False
                     Dim bFlagCommentData As Boolean = False
@@ -246,7 +245,8 @@ Public Class frmDisplayAll
                 ' bDocComp is cleared after assigning DocumentText so that
                 ' WebBrowserAll_Navigating does not cancel this load. DocumentCompleted sets it
                 ' again.
-                Me.WebBrowserAll.DocumentText = sWebHead + sWebData + sWebFoot
+                Me.WebBrowserAll.Tag = sWebHead + sWebData + sWebFoot   ' Mono の WebBrowser は表示しないので Tag にも残す
+                Me.WebBrowserAll.DocumentText = Me.WebBrowserAll.Tag
                 bDocComp = False
             End With
 
@@ -516,13 +516,8 @@ Public Class frmDisplayAll
     End Sub
 
     Private Sub cbCategory_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbCategory.CheckedChanged
-        ' The group is enabled only when both boxes are checked and disabled only when both are
-        ' clear. Otherwise its state is left as is.
-        If cbCategory.Checked = True And rbSelectDisplay.Checked = True Then
-            gbCategory.Enabled = True
-        ElseIf cbCategory.Checked = False And rbSelectDisplay.Checked = False Then
-            gbCategory.Enabled = False
-        End If
+        ' The group is enabled only while both boxes are checked.
+        gbCategory.Enabled = cbCategory.Checked And rbSelectDisplay.Checked
 
     End Sub
 
