@@ -103,11 +103,11 @@ Partial Public Class frmDiary
             ' writes nothing.
             Select Case sCharCode
                 Case "Default"
-                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.Default)
+                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Default)
                 Case Is = "UTF-8"
-                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.UTF8)
+                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.UTF8)
                 Case Is = "Unicode"
-                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.Unicode)
+                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Unicode)
             End Select
 
             ''ヘッダーの書き込み

@@ -109,7 +109,7 @@ Partial Public Class frmDiary
                 Else
                     lstHIDFileName.Items.Insert(0, sDiaryDataHIDFileName)
                     setlstFileName()
-                    setHistoryList(scloverExeFolderName)
+                    setHistoryList(scloverINIFileName)
                 End If
             End If
             '日記の全てのデータを取得

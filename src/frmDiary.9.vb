@@ -212,9 +212,6 @@ Partial Public Class frmDiary
         NewWriteNote()
     End Sub
     Private Sub frmDiary_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' CloseDiaryData must run before CloseDiaryFile. Both write the FontSize key of the
-        ' FontSize section, and the later write of lblWebFontSize.Text has to win over
-        ' CalenderFont.Size.
         CloseDiaryData()
         CloseDiaryFile()
     End Sub
@@ -338,7 +335,6 @@ Partial Public Class frmDiary
 
         If checkINIFile(scloverINIFileName) = False Then Exit Sub
 
-        iStyleDump = WritePrivateProfileString("FontSize", "FontSize", CalenderFont.Size, scloverINIFileName)
         iStyleDump = WritePrivateProfileString("FontSize", "CalenderFontName", CalenderFont.Name, scloverINIFileName)
         iStyleDump = WritePrivateProfileString("FontSize", "CalenderFontSize", CalenderFont.Size, scloverINIFileName)
 
