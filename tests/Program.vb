@@ -1,3 +1,6 @@
+' All tests share the one UI thread: test classes must not run at the same time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The program as a user has it: its own folder made current, the files that ship beside
 ''' clover.exe in it, and the main form started, used and closed through its own handlers.
