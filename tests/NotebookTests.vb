@@ -20,13 +20,6 @@ Public Class NotebookTests
     End Function
 
     ''' <summary>Mono's open dialog: the file name goes into the empty combo box (the first is the filter).</summary>
-    Private Shared Function OpenHid(file As String) As Action(Of Form)
-        Return Sub(f)
-                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = file
-                   f.AcceptButton.PerformClick()
-               End Sub
-    End Function
-
     Private Shared Function SetPassword(old As String, pw As String) As Action(Of Form)
         Return Use(Of dlgPassword)(Sub(p)
                                        p.txtOldPassword.Text = old
@@ -67,7 +60,7 @@ Public Class NotebookTests
                 Assert.Equal({b, a, "3.", "4.", "5."}, Recent())
 
                 ' 開く: the chosen notebook opens, heads the list and clover.ini at once
-                Ui.Answer(OpenHid(a))
+                Ui.Answer(Type(a))
                 d.tsbOpen.PerformClick()
                 Assert.Equal(Path.GetDirectoryName(a), N(d.sDiaryDataFolderName))
                 Assert.Equal({a, b}, Recent().Take(2))

@@ -104,7 +104,9 @@ Friend Module Ui
     ''' <summary>Types into the first text box (an InputBox, a file dialog's name box) and accepts.</summary>
     Function Type(text As String) As Action(Of Form)
         Return Sub(f)
-                   Find(Of Control)(f, Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = text
+                   ' an InputBox's text box, or a file dialog's name box (its type box is a drop-down list)
+                   Dim box As Control = If(Find(Of TextBox)(f, Function(c) True), Find(Of ComboBox)(f, Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList))
+                   box.Text = text
                    f.AcceptButton.PerformClick()
                End Sub
     End Function
