@@ -52,14 +52,6 @@ Public Class ViewTests
                End Sub
     End Function
 
-    ''' <summary>Types the full path into the name box of Mono's save dialog (not its file-type box) and saves.</summary>
-    Private Shared Function SaveAs(file As String) As Action(Of Form)
-        Return Sub(f)
-                   Find(Of ComboBox)(f, Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                   f.AcceptButton.PerformClick()
-               End Sub
-    End Function
-
     Private Shared Sub Done()
         Assert.Equal(0, Ui.Pending())
         Assert.Empty(Ui.Unexpected)
@@ -244,7 +236,7 @@ Public Class ViewTests
                                                     previews.Add(x.txtPreView.Text)
                                                 Next
                                                 x.btnExport.PerformClick()
-                                            End Sub), SaveAs(out))
+                                            End Sub), Type(out))
                 Forms.frmDiary.tsmTextExport.PerformClick()
                 Assert.StartsWith("t2023 --- 2023/05/10 (水)" & vbCrLf & "b2023" & vbCrLf & "t2024", previews(0))
                 Assert.StartsWith("t2023" & vbCrLf & "2023/05/10 (水)" & vbCrLf & "- - -", previews(1))
@@ -264,7 +256,7 @@ Public Class ViewTests
             Sub()
                 Notebook("clover_data_v19")
                 Dim out As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".html")
-                Ui.Answer(Use(Of dlgExportHP)(Sub(x) x.btnExport.PerformClick()), SaveAs(out))
+                Ui.Answer(Use(Of dlgExportHP)(Sub(x) x.btnExport.PerformClick()), Type(out))
                 Forms.frmDiary.tsmHTMLExport.PerformClick()
                 Dim page As String = File.ReadAllText(out)
                 Assert.Equal({"t2023", "t2024", "t0510", "t0520", "t0603"}, Titles(page))
@@ -285,7 +277,7 @@ Public Class ViewTests
                 Ui.Answer(Use(Of dlgExport)(Sub(x)
                                                 x.btnExport.PerformClick()
                                                 x.Close()
-                                            End Sub), SaveAs(out), Said())
+                                            End Sub), Type(out), Said())
                 Forms.frmDiary.tsmTextExport.PerformClick()
                 Ui.Answer(Use(Of dlgExportHP)(Sub(x)
                                                   x.btnExport.PerformClick()
