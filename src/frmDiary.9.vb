@@ -64,6 +64,7 @@ Partial Public Class frmDiary
         With My.Forms.frmNote
             .Text = "記事を書く --- " & tsslblSelectDateData.Text
             .lblDate.Text = tsslblSelectDateData.Text
+            .lbliGridRow.Text = ""
             .tsslblNowDate.Text = " " & Now()
             .tslblCharCodeName.Text = sCharCode
             .ShowDialog()
