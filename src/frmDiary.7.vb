@@ -37,7 +37,7 @@ Partial Public Class frmDiary
                 iHBDataStartIndex = InStr(sDiaryAllData, ">dat")
                 iHBDataEndIndex = InStr(sDiaryAllData, "<" & vbCrLf & ">dat")
                 If iHBDataEndIndex = 0 Then
-                    iHBDataEndIndex = iLen - 1   '--- 最後のデータ終了位置
+                    iHBDataEndIndex = iLen - 2   '--- 最後のデータ終了位置
                 End If
 
                 sDiaryOneData = Mid$(sDiaryAllData, iHBDataStartIndex, iHBDataEndIndex)  '----- １記事を格納する文字列
