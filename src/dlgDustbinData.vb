@@ -120,6 +120,7 @@ Public Class dlgDustbinData
 
         '呼び出し元に保存
         Call savetoMonthDataFile(iGCount)
+        frmDiary.DataLoaddgv(iGCount, dgvDustbinData, frmDiary.dgvMainDustbinData)
 
         ' The month file is written before the row is removed, because savetoMonthDataFile reads
         ' the row at iGCount.
