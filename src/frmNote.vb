@@ -348,7 +348,7 @@ Public Class frmNote
                 sFullFilename = .FileName
 
                 ' Remembers the chosen folder for the next picture.
-                .InitialDirectory = Mid(sFullFilename, 1, InStrRev(sFullFilename, "\"))
+                .InitialDirectory = Mid(sFullFilename, 1, InStrRev(sFullFilename, IO.Path.DirectorySeparatorChar))
             Else
                 sFullFilename = ""
             End If
@@ -364,8 +364,8 @@ Public Class frmNote
         Dim sFileName As String = ""
         Dim sExtension As String = ""
 
-        If InStrRev(PicFileName, "\") > 0 Then
-            sFileName = Microsoft.VisualBasic.Right(PicFileName, Len(PicFileName) - InStrRev(PicFileName, "\"))
+        If InStrRev(PicFileName, IO.Path.DirectorySeparatorChar) > 0 Then
+            sFileName = Microsoft.VisualBasic.Right(PicFileName, Len(PicFileName) - InStrRev(PicFileName, IO.Path.DirectorySeparatorChar))
             ' The extension is the last three characters of the file name, e.g. "x.png" gives
             ' "png".
             sExtension = Microsoft.VisualBasic.Right(sFileName, 3)
