@@ -209,7 +209,7 @@ Public Class frmNote
                         Else
                             ' The stored slot number is 1-based, hence the minus one; clipboard
                             ' images are always saved as JPEG.
-                            picBox(dgvPicData.Item(3, iStartRow).Value - 1).Image.Save(sIMGFolderName & "\" & dgvPicData.Item(2, iStartRow).Value, System.Drawing.Imaging.ImageFormat.Jpeg)
+                            picBox(dgvPicData.Item(3, iStartRow).Value - 1).Image.Save((sIMGFolderName & "\" & dgvPicData.Item(2, iStartRow).Value).Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                         End If
 
                     End If
