@@ -59,14 +59,6 @@ Public Class EntryTests
         End Sub)
     End Function
 
-    ''' <summary>Mono's open dialog: the file name goes into its empty combo box.</summary>
-    Private Shared Function OpenFile(file As String) As Action(Of Form)
-        Return Sub(f)
-            f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = file
-            f.AcceptButton.PerformClick()
-        End Sub
-    End Function
-
     Private Shared Sub Done()
         Assert.Equal(0, Ui.Pending())
         Assert.Empty(Ui.Unexpected)
@@ -211,7 +203,7 @@ Public Class EntryTests
                 n.tsbtnDataLink.PerformClick()
                 n.btnOK.PerformClick()
             End Sub),
-                OpenFile(png), Use(Of dlgDisplayPic)(Sub(p) p.btnOK.PerformClick()),
+                Type(png), Use(Of dlgDisplayPic)(Sub(p) p.btnOK.PerformClick()),
                 Use(Of dlgDisplayPic)(Sub(p)
                 ' Mono's Clipboard.GetImage gives Nothing for an image of the same process
                 If Forms.frmNote.PictureBox1.Image Is Nothing Then Forms.frmNote.PictureBox1.Image = bmp
