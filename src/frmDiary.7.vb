@@ -104,7 +104,7 @@ Partial Public Class frmDiary
                 iBeforeDay = 0
             End If
 
-            If iDay = iBeforeDay Then
+            If iDay = iBeforeDay AndAlso CDate(dgvObject.Item(1, iRow + 1).Value).Date = CDate(dgvObject.Item(1, iRow).Value).Date Then
                 iCntID = iCntID + 1
             Else
                 iCntID = 0

@@ -185,7 +185,13 @@ Public Class ViewTests
                 o.tsbFront.PerformClick()
                 Assert.Equal("t0510", Titles(o.DayWebBrowser.Tag)(0))
                 o.Close()
+                ' 2025/5/10 follows 2024/5/10 in the list: its entry opens
                 Pick(#5/10/2025#)
+                Forms.frmDiary.tsmPrint.PerformClick()
+                Assert.Equal("t0510", Titles(Forms.frmDisplay.DayWebBrowser.Tag)(0))
+                Forms.frmDisplay.Close()
+                ' a day without entry is refused, not shown as the first entry
+                Pick(#5/11/2025#)
                 Ui.Answer(Said())
                 Forms.frmDiary.tsmPrint.PerformClick()
                 Assert.False(Forms.frmDisplay.Visible)
