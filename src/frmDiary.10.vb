@@ -103,11 +103,11 @@ Partial Public Class frmDiary
             ' writes nothing.
             Select Case sCharCode
                 Case "Default"
-                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.Default)
+                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Default)
                 Case Is = "UTF-8"
-                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.UTF8)
+                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.UTF8)
                 Case Is = "Unicode"
-                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, True, Encoding.Unicode)
+                    My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Unicode)
             End Select
 
             ''ヘッダーの書き込み
@@ -196,7 +196,6 @@ Partial Public Class frmDiary
     ''' </summary>
     Private Sub tsbDiaplayAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDiaplayAll.Click
         makeDisplayDataAll()
-        frmDisplayAll.Label9.Text = clsDiaryData.IMGFolder
     End Sub
     Private Sub makeDisplayDataAll()
         Dim i As Integer
@@ -218,6 +217,7 @@ Partial Public Class frmDiary
         With frmDisplayAll
             If tsbDiaplayAll.Checked = True Then
                 .txtIMGFolder.Text = clsDiaryData.IMGFolder
+                .Label9.Text = clsDiaryData.IMGFolder
                 .lblOldYear.Text = CStr(clsDiaryData.OldYear)
                 .lblNewYear.Text = CStr(clsDiaryData.NewYear)
                 .Show()

@@ -1,4 +1,4 @@
-' The tests share one UI thread and the current directory: they run one at a time.
+' All tests share the one UI thread: test classes must not run at the same time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
