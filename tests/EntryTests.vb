@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>Entries (jobs 6 to 14): written, edited, deleted, restored, moved through, on a new notebook.</summary>
 Public Class EntryTests
     Implements IDisposable
@@ -7,16 +5,6 @@ Public Class EntryTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.Run(AddressOf Program.Close)
     End Sub
-
-    ''' <summary>Raises a mouse event (OnClick, OnDoubleClick, OnMouseUp) on this month's label of day d.</summary>
-    Private Shared Sub DayEv(d As Integer, Optional ev As String = "OnClick", Optional b As MouseButtons = MouseButtons.Left)
-        Dim l = DayLabel(d)
-        GetType(Control).GetMethod(ev, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New MouseEventArgs(b, 1, 0, 0, 0)})
-    End Sub
-
-    Private Shared Function DayLabel(d As Integer) As Label
-        Return Find(Of Label)(Forms.frmDiary, Function(l) l.Name.StartsWith("lblBox") AndAlso l.Text = d.ToString AndAlso l.ForeColor <> Drawing.Color.LightGray)
-    End Function
 
     ''' <summary>Fills frmNote and presses OK.</summary>
     Private Shared Function Note(title As String, body As String, Optional ctg As String = "") As Action(Of Form)
@@ -38,9 +26,8 @@ Public Class EntryTests
 
     ''' <summary>Clicks day d (this month) and writes an entry through the toolbar.</summary>
     Private Shared Sub Write(d As Integer, title As String, body As String, Optional ctg As String = "")
-        DayEv(d)
-        Ui.Answer(Note(title, body, ctg))
-        Forms.frmDiary.tsbNewWrite.PerformClick()
+        DayEvent(d)
+        WriteEntry(title, body, ctg)
     End Sub
 
     Private Shared Function Read(f As String) As String
@@ -70,18 +57,18 @@ Public Class EntryTests
             Dim data = StartNew("clover_data_e6")
             Dim d = Forms.frmDiary
             Write(3, "t3", "body3")
-            DayEv(5)
+            DayEvent(5)
             Ui.Answer(Note("t5", "body5"))
             d.tsmDiaryWrite.PerformClick()
             ' double-click on a day without entries; an empty body is refused, the form stays open
-            DayEv(7)
+            DayEvent(7)
             Ui.Answer(Use(Of frmNote)(Sub(n)
                 n.txtComment.Text = "" : n.btnOK.PerformClick()
                 n.btnCancel.PerformClick()
             End Sub), Reply(DialogResult.OK))
-            DayEv(7, "OnDoubleClick")
+            DayEvent(7, "OnDoubleClick")
             Ui.Answer(Note("t7", "body7"))
-            DayEv(7, "OnDoubleClick")
+            DayEvent(7, "OnDoubleClick")
             Dim txt = Read(MonthFile(data))
             Assert.Equal(3, Count(txt, ">dat"))
             Assert.Contains(">tit" & vbCrLf & "t5" & vbCrLf & ">ctg" & vbCrLf & vbCrLf & ">con" & vbCrLf & "body5" & vbCrLf & "<" & vbCrLf, txt)
@@ -89,7 +76,7 @@ Public Class EntryTests
             Assert.False(DayLabel(4).Font.Bold)
             Restart()
             For Each n In {3, 5, 7} : Assert.True(DayLabel(n).Font.Bold, n.ToString) : Next
-            DayEv(5)
+            DayEvent(5)
             Assert.Equal("t5", Titles())
             Assert.Contains("body5", Forms.frmDiary.txtMotoHP.Text)
             Done()
@@ -102,7 +89,7 @@ Public Class EntryTests
             Dim data = StartNew("clover_data_e7")
             Dim d = Forms.frmDiary
             Write(3, "a", "bodya") : Write(3, "b", "bodyb")
-            DayEv(3)
+            DayEvent(3)
             Assert.Equal("a,b", Titles())
             Dim seen = ""
             Ui.Answer(Pick(1), Use(Of frmNote)(Sub(n)
@@ -114,7 +101,7 @@ Public Class EntryTests
             Dim txt = Read(MonthFile(data))
             Assert.Contains("bodyB2", txt) : Assert.Contains("bodya", txt) : Assert.DoesNotContain("bodyb" & vbCrLf, txt)
             ' fault 5: an edit given up, then a new entry: the new one is added, the old one stays
-            DayEv(3)
+            DayEvent(3)
             Ui.Answer(Pick(0),
                 Use(Of frmNote)(Sub(n) n.btnCancel.PerformClick()), Reply(DialogResult.Yes))
             d.tsbWrite.PerformClick()
@@ -132,12 +119,12 @@ Public Class EntryTests
             Dim data = StartNew("clover_data_e8")
             Dim d = Forms.frmDiary
             Write(3, "a", "bodya") : Write(3, "b", "bodyb") : Write(5, "c", "bodyc")
-            DayEv(3)
+            DayEvent(3)
             Ui.Answer(Pick(0), Reply(DialogResult.Yes))
             d.tsbErase.PerformClick()
-            DayEv(5)
+            DayEvent(5)
             Ui.Answer(Reply(DialogResult.Yes))
-            DayEv(5, "OnMouseUp", MouseButtons.Right)
+            DayEvent(5, "OnMouseUp", MouseButtons.Right)
             Dim txt = Read(MonthFile(data))
             Assert.Equal(1, Count(txt, ">dat")) : Assert.Contains("bodyb", txt)
             Dim bin = Read(Path.Combine(data, "Dustbin.txt"))
@@ -155,9 +142,9 @@ Public Class EntryTests
             Dim d = Forms.frmDiary
             For Each n In {3, 5, 7}
                 Write(n, "t" & n, "body" & n)
-                DayEv(n)
+                DayEvent(n)
                 Ui.Answer(Reply(DialogResult.Yes))
-                DayEv(n, "OnMouseUp", MouseButtons.Right)
+                DayEvent(n, "OnMouseUp", MouseButtons.Right)
             Next
             Assert.False(File.Exists(MonthFile(data)))
             ' restore the first, delete the second, close
@@ -169,7 +156,7 @@ Public Class EntryTests
             d.tsbDustbin.PerformClick()
             Assert.Contains("3個", seen)
             Assert.True(DayLabel(3).Font.Bold)
-            DayEv(3)
+            DayEvent(3)
             Assert.Equal("t3", Titles())
             Assert.Equal(1, d.dgvDisplayDataAll.RowCount - 1)
             Dim bin = Read(Path.Combine(data, "Dustbin.txt"))
@@ -194,7 +181,7 @@ Public Class EntryTests
             Dim png = Path.Combine(Path.GetTempPath(), "clover_e10.png")
             Dim bmp As New Drawing.Bitmap(8, 6)
             bmp.Save(png, Drawing.Imaging.ImageFormat.Png)
-            DayEv(3)
+            DayEvent(3)
             Ui.Answer(Use(Of frmNote)(Sub(n)
                 n.txtComment.Text = "pic "
                 n.tsbLoadPic.PerformClick()
@@ -221,7 +208,7 @@ Public Class EntryTests
                 Assert.True(File.Exists(Path.Combine(data, "diary_img", stem & f)), f)
             Next
             Assert.Contains("[[link:http://example.com/|http://example.com/]]", txt)
-            DayEv(3)
+            DayEvent(3)
             Dim html = Forms.frmDiary.txtMotoHP.Text.Replace("\", "/")
             Assert.Contains("<img src=""" & data & "/diary_img/" & stem & "1.jpg""", html)
             Assert.Contains("<a href=""http://example.com/"">", html)
@@ -244,7 +231,7 @@ Public Class EntryTests
             ' a day click shows the day's holiday name
             Dim hol = File.ReadAllLines(Path.Combine("holiday", m0.AddMonths(-1).Year & ".txt")).FirstOrDefault(Function(l) CDate(l.Split(" "c)(0)).Month = m0.AddMonths(-1).Month)
             If hol IsNot Nothing Then
-                DayEv(CDate(hol.Split(" "c)(0)).Day)
+                DayEvent(CDate(hol.Split(" "c)(0)).Day)
                 Assert.Equal(hol.Split(" "c)(1), d.tsslblOperation.Text)
             End If
             d.btnForwardMonth.PerformClick() : d.btnForwardMonth.PerformClick()
@@ -274,7 +261,7 @@ Public Class EntryTests
             d.tsbPageButton.PerformClick()
             Assert.False(d.btn1Next.Visible)
             ' the entries of one day one by one
-            DayEv(3)
+            DayEvent(3)
             Assert.Equal("a,b", Titles())
             Assert.True(d.tsbDisplayFB.Enabled)
             d.tsbDisplayFB.PerformClick()
@@ -337,24 +324,24 @@ Public Class EntryTests
                 p.txtOneLinePlan.Text = text
                 p.OK_Button.PerformClick()
             End Sub)
-            DayEv(3)
+            DayEvent(3)
             Ui.Answer(plan("p1")) : d.tsbPlan.PerformClick() : Assert.Equal("", seen)
             Dim key = Format(New Date(Today.Year, Today.Month, 3), "d") & " "
             Assert.Equal(key & "p1" & vbCrLf, Read(f))
-            DayEv(4) : DayEv(3)
+            DayEvent(4) : DayEvent(3)
             Assert.Contains("p1", d.tsslblOperation.Text)
             Ui.Answer(plan("p2")) : d.tsbPlan.PerformClick() : Assert.Equal("p1", seen)
             Assert.Equal(key & "p2" & vbCrLf, Read(f))
             Ui.Answer(plan("")) : d.tsbPlan.PerformClick() : Assert.Equal("p2", seen)
             Assert.False(File.Exists(f))
             Ui.Answer(plan("p3")) : d.tsbPlan.PerformClick() : Assert.Equal("", seen)
-            DayEv(5)
+            DayEvent(5)
             Ui.Answer(plan("p5")) : d.tsbPlan.PerformClick() : Assert.Equal("", seen)
             Assert.Equal(2, Read(f).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Length)
             Ui.Answer(Reply(DialogResult.Yes))
             d.tsmAllClearOnePlanData.PerformClick()
             Assert.False(File.Exists(f))
-            DayEv(3)
+            DayEvent(3)
             Assert.DoesNotContain("p3", d.tsslblOperation.Text)
             Done()
         End Sub)
@@ -380,7 +367,7 @@ Public Class EntryTests
             Write(3, "a", "a1" & vbCrLf & "a2") : Write(5, "b", "b1" & vbCrLf & "b2")
             Dim before = Read(MonthFile(data))
             Restart()
-            DayEv(5)
+            DayEvent(5)
             Dim seen = ""
             Ui.Answer(Use(Of frmNote)(Sub(n)
                 seen = n.txtComment.Text
@@ -389,7 +376,7 @@ Public Class EntryTests
             Forms.frmDiary.tsbWrite.PerformClick()
             Assert.Equal("b1" & vbCrLf & "b2", seen)
             Restart()
-            DayEv(3)
+            DayEvent(3)
             Ui.Answer(Use(Of frmNote)(Sub(n) n.btnOK.PerformClick()))
             Forms.frmDiary.tsbWrite.PerformClick()
             Dim after = Read(MonthFile(data))

@@ -19,7 +19,6 @@ Public Class NotebookTests
         Return Path.Combine(Home, name, "clover_diary.hid")
     End Function
 
-    ''' <summary>Mono's open dialog: the file name goes into the empty combo box (the first is the filter).</summary>
     Private Shared Function SetPassword(old As String, pw As String) As Action(Of Form)
         Return Use(Of dlgPassword)(Sub(p)
                                        p.txtOldPassword.Text = old

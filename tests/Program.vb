@@ -56,4 +56,23 @@ Friend Module Program
             Forms.frmDiary = Nothing
         End If
     End Sub
+
+    ''' <summary>The label of day d in the calendar's shown month.</summary>
+    Function DayLabel(d As Integer) As Label
+        Return Find(Of Label)(Forms.frmDiary, Function(l) l.Name.StartsWith("lblBox") AndAlso l.Text = d.ToString AndAlso l.ForeColor <> Drawing.Color.LightGray)
+    End Function
+
+    ''' <summary>Raises a mouse event (OnClick, OnDoubleClick, OnMouseUp) on day d of the shown month, as the mouse does.</summary>
+    Sub DayEvent(d As Integer, Optional ev As String = "OnClick", Optional b As MouseButtons = MouseButtons.Left)
+        GetType(Control).GetMethod(ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(DayLabel(d), {New MouseEventArgs(b, 1, 0, 0, 0)})
+    End Sub
+
+    ''' <summary>Writes an entry for the selected day: toolbar 新しい記事を書く, frmNote filled in, OK.</summary>
+    Sub WriteEntry(title As String, body As String, Optional category As String = "")
+        Ui.Answer(Use(Of frmNote)(Sub(n)
+                                      n.txtTitle.Text = title : n.txtCategory.Text = category : n.txtComment.Text = body
+                                      n.btnOK.PerformClick()
+                                  End Sub))
+        Forms.frmDiary.tsbNewWrite.PerformClick()
+    End Sub
 End Module

@@ -8,23 +8,6 @@ Public Class ToolTests
         Ui.Run(AddressOf Program.Close)
     End Sub
 
-    Private Shared Function DayLabel(day As Integer) As Label
-        Return Find(Of Label)(Forms.frmDiary, Function(l) l.Name.StartsWith("lblBox") AndAlso l.Text = day.ToString AndAlso l.ForeColor <> Color.LightGray)
-    End Function
-
-    ' a left click on a day of the calendar (its handler takes the mouse button)
-    Private Shared Sub ClickDay(day As Integer)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(DayLabel(day), {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
-    End Sub
-
-    ' 新しい記事を書く for the selected day
-    Private Shared Sub Write(title As String, body As String)
-        Ui.Answer(Use(Of frmNote)(Sub(n)
-                                      n.txtTitle.Text = title : n.txtComment.Text = body : n.btnOK.PerformClick()
-                                  End Sub))
-        Forms.frmDiary.tsbNewWrite.PerformClick()
-    End Sub
-
     ' おこづかい帳: one record, then the form is closed (it saves on closing)
     Private Shared Sub Money(item As String, shop As String, amount As String, Optional income As Boolean = False)
         Ui.Answer(Use(Of frmMoneyData)(Sub(m)
@@ -96,10 +79,10 @@ Public Class ToolTests
                 Dim ym As String = Format(Today, "yyyy/MM/")
                 PickColour(Color.Orange)
                 For Each day In {10, 12, 14}
-                    ClickDay(day) : d.tsbColorDay.PerformClick()
+                    DayEvent(day) : d.tsbColorDay.PerformClick()
                 Next
                 PickColour(Color.White)
-                ClickDay(12) : d.tsbColorDay.PerformClick()
+                DayEvent(12) : d.tsbColorDay.PerformClick()
                 Dim orange As String = " " & Color.Orange.ToArgb
                 Assert.Equal({ym & "10" & orange, ym & "14" & orange}, File.ReadAllLines(file1))
                 ' 日付の背景色を消去: the ticked day is cleared, the unticked one stays
@@ -111,7 +94,7 @@ Public Class ToolTests
                 Assert.Equal({ym & "10" & orange}, File.ReadAllLines(file1))
                 ' a later paint keeps the cleared day cleared
                 PickColour(Color.Pink)
-                ClickDay(16) : d.tsbColorDay.PerformClick()
+                DayEvent(16) : d.tsbColorDay.PerformClick()
                 Assert.Equal({ym & "10" & orange, ym & "16 " & Color.Pink.ToArgb}, File.ReadAllLines(file1))
                 Restart()
                 Assert.Equal(Color.Orange.ToArgb, DayLabel(10).BackColor.ToArgb)
@@ -129,7 +112,7 @@ Public Class ToolTests
                 File.WriteAllText(Path.Combine(img, "a.jpg"), "a")
                 File.WriteAllText(Path.Combine(img, "b.jpg"), "b")
                 ' a notebook with a single entry
-                Write("写真", "今日の写真 [[img:a.jpg]]")
+                WriteEntry("写真", "今日の写真 [[img:a.jpg]]")
                 Ui.Answer(Use(Of dlgCheckListBox)(Sub(c)
                                                       Assert.Equal({"b.jpg"}, c.clbSelectData.Items.Cast(Of String))
                                                       c.btnOK.PerformClick()
@@ -148,7 +131,7 @@ Public Class ToolTests
                 Dim d As frmDiary = Forms.frmDiary
                 Dim b1 As String = Path.Combine(Home, "backup1"), b2 As String = Path.Combine(Home, "backup2")
                 Directory.CreateDirectory(b1) : Directory.CreateDirectory(b2)
-                Write("記事", "バックアップする記事")
+                WriteEntry("記事", "バックアップする記事")
                 Dim month As String = Path.Combine("diary_text", Format(Today, "yyyyMM") & ".txt")
                 ' first backup: not in the data folder but in a chosen one, remembered in the HID
                 Ui.Answer(Reply(DialogResult.OK), Reply(DialogResult.No), Folder(b1))
@@ -179,13 +162,13 @@ Public Class ToolTests
             Sub()
                 Dim data As String = StartNew("clover_data_utf8")
                 Dim d As frmDiary = Forms.frmDiary, bk As String = Path.Combine(Home, "utf8_backup")
-                Write("前", "文字コードを変える前")
+                WriteEntry("前", "文字コードを変える前")
                 EnableCodes()
                 Ui.Answer(Reply(DialogResult.OK), Folder(bk), Reply(DialogResult.Yes))
                 d.tsmiUTF8.PerformClick()
                 Assert.Equal("UTF-8", d.tsslblCharCode.Text)
                 Assert.True(File.Exists(Path.Combine(bk, "diary_text", Format(Today, "yyyyMM") & ".txt")))
-                Write("後", "変えた後")
+                WriteEntry("後", "変えた後")
                 Restart()
                 Assert.Equal("UTF-8", Forms.frmDiary.tsslblCharCode.Text)
                 Assert.Equal("後:変えた後|前:文字コードを変える前", Bodies())
@@ -198,8 +181,8 @@ Public Class ToolTests
         Ui.Run(
             Sub()
                 Dim data As String = StartNew("clover_data_unicode")
-                Forms.frmDiary.btnBackMonth.PerformClick() : ClickDay(5)
-                Write("先月", "先月の記事")
+                Forms.frmDiary.btnBackMonth.PerformClick() : DayEvent(5)
+                WriteEntry("先月", "先月の記事")
                 Restart()
                 Dim d As frmDiary = Forms.frmDiary, bk As String = Path.Combine(Home, "unicode_backup")
                 Money("食費", "八百屋", "500")
@@ -210,7 +193,7 @@ Public Class ToolTests
                 ' the title is rewritten, not added to
                 Assert.Equal(d.sDiaryTitle, File.ReadAllText(Path.Combine(data, "cloverTitle.txt")))
                 ' files saved from now on are Unicode; those not saved since still read right
-                Write("今月", "今月の記事")
+                WriteEntry("今月", "今月の記事")
                 Money("本", "書店", "800")
                 Assert.Equal({&HFF, &HFE}, File.ReadAllBytes(Path.Combine(data, "diary_text", Format(Today, "yyyyMM") & ".txt")).Take(2).Select(Function(x) CInt(x)))
                 Restart()
@@ -225,13 +208,13 @@ Public Class ToolTests
     Private Shared Sub TwoNotebooks(name As String, ByRef a As String, ByRef b As String)
         b = StartNew("clover_data_" & name & "_b")
         File.WriteAllText(Path.Combine(b, "diary_img", "p.jpg"), "b")
-        ClickDay(10) : Write("B", "Bの記事 [[img:p.jpg]]")
-        ClickDay(20) : Write("Q", "Bの後の記事")
+        DayEvent(10) : WriteEntry("B", "Bの記事 [[img:p.jpg]]")
+        DayEvent(20) : WriteEntry("Q", "Bの後の記事")
         Money("本", "書店", "800")
         Money("食費", "八百屋", "500")
         Program.Close()
         a = StartNew("clover_data_" & name & "_a")
-        ClickDay(12) : Write("A", "Aの記事")
+        DayEvent(12) : WriteEntry("A", "Aの記事")
         Money("食費", "八百屋", "500")
     End Sub
 

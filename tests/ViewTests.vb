@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 
 ''' <summary>
@@ -19,8 +18,7 @@ Public Class ViewTests
         For i = 1 To Math.Abs(DateDiff(DateInterval.Month, cur, d))
             If d < cur Then f.btnBackMonth.PerformClick() Else f.btnForwardMonth.PerformClick()
         Next
-        Dim l As Label = Find(Of Label)(f, Function(x) x.Name.StartsWith("lblBox") AndAlso x.Text = d.Day.ToString AndAlso x.ForeColor <> Drawing.Color.LightGray)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        DayEvent(d.Day)
     End Sub
 
     ''' <summary>A new notebook with entries on several days, months, years and categories.</summary>
@@ -30,11 +28,7 @@ Public Class ViewTests
                        "2025/5/20|t0520|仕事|b0520" & extra, "2025/6/3|t0603|食|b0603 海"}
             Dim p() As String = e.Split("|"c)
             Pick(CDate(p(0)))
-            Ui.Answer(Use(Of frmNote)(Sub(n)
-                                          n.txtTitle.Text = p(1) : n.txtCategory.Text = p(2) : n.txtComment.Text = p(3)
-                                          n.btnOK.PerformClick()
-                                      End Sub))
-            Forms.frmDiary.tsbNewWrite.PerformClick()
+            WriteEntry(p(1), p(3), p(2))
         Next
     End Sub
 
