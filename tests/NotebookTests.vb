@@ -93,6 +93,13 @@ Public Class NotebookTests
                 StartNew("clover_data_nb_pw")
                 Dim hidFile As String = Hid("clover_data_nb_pw")
                 Forms.frmDiary.tsmFontSizeLarge.PerformClick()
+                ' two new passwords that differ are refused with a message, nothing is written
+                Ui.Answer(Use(Of dlgPassword)(Sub(p)
+                                                  p.txtNewPassword.Text = "kuro" : p.txtNewPassword2.Text = "kuru"
+                                                  p.btnOK.PerformClick() : p.btnCancel.PerformClick()
+                                              End Sub), Reply(DialogResult.OK))
+                Forms.frmDiary.tsmiPassword.PerformClick()
+                Assert.Equal("", Ini(hidFile, "Password"))
                 Ui.Answer(SetPassword("", "kuro"))
                 Forms.frmDiary.tsmiPassword.PerformClick()
                 Assert.NotEqual("", Ini(hidFile, "Password"))

@@ -64,6 +64,12 @@ Public Class ToolTests
                 Money("食費", "八百屋", "500")
                 Money("給料", "", "3000", True)
                 Assert.Equal(2, File.ReadAllLines(Path.Combine(data, "diary_money", "clover_Money.txt")).Length)
+                ' an empty amount is refused with a message, no record added
+                Ui.Answer(Use(Of frmMoneyData)(Sub(m)
+                                                   m.cobMoneyItem.Text = "食費" : m.txtAmount.Text = ""
+                                                   m.btnAdd.PerformClick() : m.btnClose.PerformClick()
+                                               End Sub), Reply(DialogResult.OK))
+                Forms.frmDiary.tsbMoney.PerformClick()
                 Restart()
                 Assert.Equal("2 残高：2,500 円 食費,給料 八百屋", MoneyShown())
                 Done()
