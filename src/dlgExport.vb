@@ -135,12 +135,10 @@ Public Class dlgExport
         Dim sfName As String = ""
         Dim sFolderName As String
         Dim scloverExeFolderName As String
-        sFolderName = frmDiary.sDiaryDataFolderName
+        sFolderName = frmDiary.sDiaryDataHIDFileName
         scloverExeFolderName = frmDiary.scloverExeFolderName
         If sFolderName <> "" Then
-            ' Drops the last 17 characters of the data folder path to get the starting folder. A
-            ' 40-character path keeps its first 23. A non-empty path shorter than 17 characters
-            ' makes Left throw.
+            ' Drops "\clover_diary.hid" (17 characters) to start in the data folder.
             sFolderName = Microsoft.VisualBasic.Left(sFolderName, Len(sFolderName) - 17)
         End If
 

@@ -242,6 +242,9 @@ Partial Public Class frmDiary
         If checkcloverData() = False Then
             Exit Sub
         End If
+        If CheckCalender() = False Then
+            Exit Sub
+        End If
         NewWriteNote()
     End Sub
 
@@ -405,11 +408,11 @@ Partial Public Class frmDiary
     End Sub
 
     Public Sub ChangeCategory(ByVal sSourceData As String, ByVal sChangeData As String)
-        ' The loaded grid is changed first, then every month file, then the browser view is
-        ' redrawn.
+        ' The loaded grid is changed first, then every month file; the month on screen is then
+        ' read again and the calendar and browser view are redrawn.
         ChangeCategoryDGV(dgvDisplayDataAll, sSourceData, sChangeData)
         ChangeCategoryData(sSourceData, sChangeData)
-        DisplayDayWeb() 'ブラウザ表示
+        DisplayCalenderAndWeb() 'ブラウザ表示
     End Sub
 
     ''' <summary>

@@ -670,6 +670,7 @@ Partial Public Class frmDiary
 
 
         '祝日を0クリアをする
+        ClearHoliday()
         sHolidayFileName = ""
         scEXEFolder = scloverExeFolderName
         bchk = My.Computer.FileSystem.DirectoryExists(scEXEFolder & "\holiday")

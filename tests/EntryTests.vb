@@ -74,6 +74,15 @@ Public Class EntryTests
             Assert.Contains(">tit" & vbCrLf & "t5" & vbCrLf & ">ctg" & vbCrLf & vbCrLf & ">con" & vbCrLf & "body5" & vbCrLf & "<" & vbCrLf, txt)
             For Each n In {3, 5, 7} : Assert.True(DayLabel(n).Font.Bold, n.ToString) : Next
             Assert.False(DayLabel(4).Font.Bold)
+            ' the menu with last month shown: the message, nothing written
+            Dim said = ""
+            d.btnBackMonth.PerformClick()
+            Ui.Answer(Sub(f)
+                said = f.Text : f.DialogResult = DialogResult.OK
+            End Sub)
+            d.tsmDiaryWrite.PerformClick()
+            Assert.Equal("思いつきノート", said)
+            Assert.Equal(txt, Read(MonthFile(data)))
             Restart()
             For Each n In {3, 5, 7} : Assert.True(DayLabel(n).Font.Bold, n.ToString) : Next
             DayEvent(5)
@@ -246,6 +255,11 @@ Public Class EntryTests
             Assert.Equal(m0.AddMonths(-1).AddDays(19), sel())
             d.tsbNewYear.PerformClick()
             Assert.Equal(m0.AddDays(4), sel())
+            If hol IsNot Nothing Then
+                DayEvent(CDate(hol.Split(" "c)(0)).Day)
+                Assert.NotEqual(hol.Split(" "c)(1), d.tsslblOperation.Text)
+                DayEvent(5)
+            End If
             ' back over the two entries of day 3 into last month, and forward again
             d.tsbPageButton.PerformClick()
             Assert.True(d.btn1Back.Visible)
@@ -278,6 +292,7 @@ Public Class EntryTests
             Dim data = StartNew("clover_data_e12")
             Dim d = Forms.frmDiary
             Write(3, "a", "bodya", "work;home") : Write(5, "b", "bodyb", "trip") : Write(7, "c", "bodyc", "home")
+            d.btnBackMonth.PerformClick() : Write(20, "p", "bodyp", "work") : d.btnForwardMonth.PerformClick()
             Dim pickName = Sub(s As dlgsetCategory, n As String) s.lstsetCategory.SelectedItem = n
             Dim seen = ""
             Ui.Answer(Use(Of dlgsetCategory)(Sub(s)
@@ -292,6 +307,11 @@ Public Class EntryTests
             Dim txt = Read(MonthFile(data))
             Assert.Contains(">ctg" & vbCrLf & "job;home" & vbCrLf, txt)
             Assert.DoesNotContain("trip", txt) : Assert.DoesNotContain("work", txt)
+            Assert.Contains(">ctg" & vbCrLf & "job" & vbCrLf, Read(MonthFile(data, Today.AddMonths(-1))))
+            ' the month on screen is loaded again: the next entry keeps this month's entries
+            Assert.True(DayLabel(3).Font.Bold) : Assert.False(DayLabel(20).Font.Bold)
+            Write(1, "d", "bodyd")
+            Assert.Contains("bodya", Read(MonthFile(data)))
             ' the names in use
             Ui.Answer(Use(Of dlggetCategorData)(Sub(g)
                 seen = String.Join(",", g.lstCategory.Items.Cast(Of Object))

@@ -230,14 +230,17 @@ Public Class ViewTests
                 Notebook("clover_data_v18")
                 Dim out As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
                 Dim previews As New List(Of String)
+                Dim start As String = ""
                 Ui.Answer(Use(Of dlgExport)(Sub(x)
                                                 For i = 0 To 2
                                                     x.cmbExportStyle.SelectedIndex = i
                                                     previews.Add(x.txtPreView.Text)
                                                 Next
                                                 x.btnExport.PerformClick()
+                                                start = x.SaveFileDialog1.InitialDirectory
                                             End Sub), Type(out))
                 Forms.frmDiary.tsmTextExport.PerformClick()
+                Assert.Equal(Forms.frmDiary.sDiaryDataFolderName, start)
                 Assert.StartsWith("t2023 --- 2023/05/10 (水)" & vbCrLf & "b2023" & vbCrLf & "t2024", previews(0))
                 Assert.StartsWith("t2023" & vbCrLf & "2023/05/10 (水)" & vbCrLf & "- - -", previews(1))
                 Assert.StartsWith("====================" & vbCrLf & "t2023  (2023/05/10 (水))" & vbCrLf & "=====", previews(2))
