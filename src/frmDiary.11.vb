@@ -10,6 +10,7 @@ Partial Public Class frmDiary
     Inherits System.Windows.Forms.Form
 
     Private Sub setOpenDiaryFileName(iFileNameNumber As Integer)
+        CloseDiaryData() '現在のデータが開いている場合閉じる
         tsslblOperation.Text = "ファイルを開いています"
         ' The form is repainted first, so the status text shows before the slow load.
         Me.Refresh()
@@ -46,9 +47,8 @@ Partial Public Class frmDiary
             Exit Sub
         End If
 
-        ' Takes the part after the last "\". For example, "C:\x\clover_data" gives "clover_data".
-        ' With no "\", InStrRev returns 0 and the whole string is kept.
-        sDataFolderName = Mid(sDiaryDataFolderName, InStrRev(sDiaryDataFolderName, "\") + 1, sDiaryDataFolderName.Length - InStrRev(sDiaryDataFolderName, "\"))
+        ' Takes the part after the last "\" or "/". For example, "C:\x\clover_data" gives "clover_data".
+        sDataFolderName = Mid(sDiaryDataFolderName, InStrRev(sDiaryDataFolderName.Replace("/", "\"), "\") + 1)
 
         ' The "clover_data" folder is backed up as "clover_backup". Every other folder becomes
         ' "<name>_backup".
@@ -222,7 +222,7 @@ Partial Public Class frmDiary
             sBackupFolderNameBuff = Mid(sBackupFolderNameBuff, 1, sBackupFolderNameBuff.Length - 1)
         End If
 
-        sDataFolderName = Mid(sDiaryDataFolderName, InStrRev(sDiaryDataFolderName, "\") + 1, sDiaryDataFolderName.Length - InStrRev(sDiaryDataFolderName, "\"))
+        sDataFolderName = Mid(sDiaryDataFolderName, InStrRev(sDiaryDataFolderName.Replace("/", "\"), "\") + 1)
 
 
         If sDataFolderName = "clover_data" Then

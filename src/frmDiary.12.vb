@@ -399,8 +399,8 @@ Partial Public Class frmDiary
 
         '■ ファイルの存在を確認する
         sHidFileName = sNoteDataName & "\clover_diary.hid"
-        ' Exact string comparison. The same folder written another way is not caught here.
-        If sHidFileName = sDiaryDataHIDFileName Then
+        ' Compared with "/" read as "\", so the same folder spelled either way matches.
+        If sHidFileName.Replace("/", "\") = sDiaryDataHIDFileName.Replace("/", "\") Then
             MessageBox.Show("現在開いている「思いつきノート」です", "作業中止", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             tsslblOperation.Text = ""
             Exit Sub

@@ -309,8 +309,8 @@ Partial Public Class frmDiary
             .FileName = ""
             .Filter = "hidファイル(*.hid)|*.hid"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' Exact string comparison against the current notebook's path.
-                If .FileName = sDiaryDataFolderName & "\clover_diary.hid" Then
+                ' Compared with "/" read as "\", so a path spelled either way matches.
+                If .FileName.Replace("/", "\") = (sDiaryDataFolderName & "\clover_diary.hid").Replace("/", "\") Then
                     MessageBox.Show("現在　開いている「思いつきノート」です", "思いつきノート", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     tsslblOperation.Text = ""
                     Exit Sub

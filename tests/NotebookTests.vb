@@ -58,6 +58,14 @@ Public Class NotebookTests
                 Assert.Equal(b, N(d.sDiaryDataHIDFileName))
                 Assert.Equal({b, a, "3.", "4.", "5."}, Recent())
 
+                ' 開く on the notebook that is open: only the message
+                Dim said As String = ""
+                Ui.Answer(Type(b), Sub(f)
+                                       said = f.Text : f.DialogResult = DialogResult.OK
+                                   End Sub)
+                d.tsbOpen.PerformClick()
+                Assert.Equal("思いつきノート", said)
+
                 ' 開く: the chosen notebook opens, heads the list and clover.ini at once
                 Ui.Answer(Type(a))
                 d.tsbOpen.PerformClick()
@@ -66,8 +74,10 @@ Public Class NotebookTests
                 Assert.Equal(a, N(Ini("clover.ini", "File0")))
                 Assert.Equal(b, N(Ini("clover.ini", "File1")))
 
-                ' 2. of the list opens B again
+                ' 2. of the list opens B again, A's memo is kept
+                d.txtMemo.Text = "memo A"
                 d.tsmDiaryName2.PerformClick()
+                Assert.Equal("memo A", File.ReadAllText(Path.Combine(Path.GetDirectoryName(a), "Memo.txt")))
                 Assert.Equal(b, N(d.sDiaryDataHIDFileName))
                 Assert.Equal({b, a}, Recent().Take(2))
 

@@ -133,7 +133,12 @@ Public Class ToolTests
     Public Sub BackupGoesWhereAskedThenWhereChanged()
         Ui.Run(
             Sub()
+                ' the notebook is opened with 開く, from another one
                 Dim data As String = StartNew("clover_data_backup")
+                Program.Close()
+                StartNew("clover_data_backup_other")
+                Ui.Answer(Type(Path.Combine(data, "clover_diary.hid")))
+                Forms.frmDiary.tsbOpen.PerformClick()
                 Dim d As frmDiary = Forms.frmDiary
                 Dim b1 As String = Path.Combine(Home, "backup1"), b2 As String = Path.Combine(Home, "backup2")
                 Directory.CreateDirectory(b1) : Directory.CreateDirectory(b2)
@@ -252,6 +257,13 @@ Public Class ToolTests
             Sub()
                 Dim a As String = "", b As String = ""
                 TwoNotebooks("nodouble", a, b)
+                ' the notebook that is open is refused
+                Dim said As String = ""
+                Ui.Answer(Folder(a), Sub(f)
+                                         said = f.Text : f.DialogResult = DialogResult.OK
+                                     End Sub)
+                Forms.frmDiary.tsmJoinNote.PerformClick()
+                Assert.Equal("作業中止", said)
                 Merge(b)
                 Assert.Equal("A:Aの記事|B:Bの記事 [[img:p.jpg]]|Q:Bの後の記事", Bodies())
                 ' each picture copied once
