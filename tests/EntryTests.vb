@@ -46,11 +46,6 @@ Public Class EntryTests
         End Sub)
     End Function
 
-    Private Shared Sub Done()
-        Assert.Equal(0, Ui.Pending())
-        Assert.Empty(Ui.Unexpected)
-    End Sub
-
     <Fact>
     Public Sub J06_NewEntriesOnTwoDays()
         Ui.Run(Sub()
@@ -75,13 +70,11 @@ Public Class EntryTests
             For Each n In {3, 5, 7} : Assert.True(DayLabel(n).Font.Bold, n.ToString) : Next
             Assert.False(DayLabel(4).Font.Bold)
             ' the menu with last month shown: the message, nothing written
-            Dim said = ""
+            Captions.Clear()
             d.btnBackMonth.PerformClick()
-            Ui.Answer(Sub(f)
-                said = f.Text : f.DialogResult = DialogResult.OK
-            End Sub)
+            Ui.Answer(Said())
             d.tsmDiaryWrite.PerformClick()
-            Assert.Equal("思いつきノート", said)
+            Assert.Equal({"思いつきノート"}, Captions)
             Assert.Equal(txt, Read(MonthFile(data)))
             Restart()
             For Each n In {3, 5, 7} : Assert.True(DayLabel(n).Font.Bold, n.ToString) : Next

@@ -59,12 +59,10 @@ Public Class NotebookTests
                 Assert.Equal({b, a, "3.", "4.", "5."}, Recent())
 
                 ' 開く on the notebook that is open: only the message
-                Dim said As String = ""
-                Ui.Answer(Type(b), Sub(f)
-                                       said = f.Text : f.DialogResult = DialogResult.OK
-                                   End Sub)
+                Captions.Clear()
+                Ui.Answer(Type(b), Said())
                 d.tsbOpen.PerformClick()
-                Assert.Equal("思いつきノート", said)
+                Assert.Equal({"思いつきノート"}, Captions)
 
                 ' 開く: the chosen notebook opens, heads the list and clover.ini at once
                 Ui.Answer(Type(a))
@@ -91,8 +89,7 @@ Public Class NotebookTests
                 d.tsmClearFileName.PerformClick()
                 Assert.Equal({"1.", "2.", "3.", "4.", "5."}, Recent())
                 Assert.Equal("", Ini("clover.ini", "File0") & Ini("clover.ini", "File1"))
-                Assert.Empty(Ui.Unexpected)
-                Assert.Equal(0, Ui.Pending())
+                Done()
             End Sub)
     End Sub
 
@@ -134,8 +131,7 @@ Public Class NotebookTests
                 Assert.Equal("", Ini(hidFile, "Password"))
                 Restart()
                 Assert.Equal(Path.GetDirectoryName(hidFile), N(Forms.frmDiary.sDiaryDataFolderName))
-                Assert.Empty(Ui.Unexpected)
-                Assert.Equal(0, Ui.Pending())
+                Done()
             End Sub)
     End Sub
 
@@ -212,8 +208,7 @@ Public Class NotebookTests
                 ' not reopened at the next start
                 Restart()
                 Assert.Equal("", Forms.frmDiary.sDiaryDataFolderName)
-                Assert.Empty(Ui.Unexpected)
-                Assert.Equal(0, Ui.Pending())
+                Done()
             End Sub)
     End Sub
 

@@ -30,8 +30,7 @@ Public Class StartTests
                 ' started again, it reopens that notebook without asking
                 Restart()
                 Assert.Equal(Path.Combine(data, "clover_diary.hid"), Forms.frmDiary.sDiaryDataHIDFileName.Replace("\", "/"))
-                Assert.Equal(0, Ui.Pending())
-                Assert.Empty(Ui.Unexpected)
+                Done()
             End Sub)
     End Sub
 End Class

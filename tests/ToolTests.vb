@@ -51,11 +51,6 @@ Public Class ToolTests
         Return String.Join("|", Enumerable.Range(0, g.RowCount - 1).Select(Function(r) CStr(g(3, r).Value) & ":" & CStr(g(5, r).Value).TrimEnd()).OrderBy(Function(s) s))
     End Function
 
-    Private Shared Sub Done()
-        Assert.Equal(0, Ui.Pending())
-        Assert.Empty(Ui.Unexpected)
-    End Sub
-
     <Fact>
     Public Sub PocketMoneyBookKeepsItsRecords()
         Ui.Run(
@@ -258,12 +253,10 @@ Public Class ToolTests
                 Dim a As String = "", b As String = ""
                 TwoNotebooks("nodouble", a, b)
                 ' the notebook that is open is refused
-                Dim said As String = ""
-                Ui.Answer(Folder(a), Sub(f)
-                                         said = f.Text : f.DialogResult = DialogResult.OK
-                                     End Sub)
+                Captions.Clear()
+                Ui.Answer(Folder(a), Said())
                 Forms.frmDiary.tsmJoinNote.PerformClick()
-                Assert.Equal("作業中止", said)
+                Assert.Equal({"作業中止"}, Captions)
                 Merge(b)
                 Assert.Equal("A:Aの記事|B:Bの記事 [[img:p.jpg]]|Q:Bの後の記事", Bodies())
                 ' each picture copied once

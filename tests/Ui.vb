@@ -91,6 +91,23 @@ Friend Module Ui
         Return Sub(f) f.DialogResult = result
     End Function
 
+    ''' <summary>Captions of the message boxes that Said closed, in order.</summary>
+    Friend ReadOnly Captions As New List(Of String)
+
+    ''' <summary>Closes a message box with OK and records its caption in Captions.</summary>
+    Function Said() As Action(Of Form)
+        Return Sub(f)
+                   Captions.Add(f.Text)
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    ''' <summary>Every queued answer was used, and no modal form came unasked.</summary>
+    Sub Done()
+        Assert.Equal(0, Pending())
+        Assert.Empty(Unexpected)
+    End Sub
+
     ''' <summary>Clicks the button, radio button or check box whose text is given.</summary>
     Function Click(text As String) As Action(Of Form)
         Return Sub(f) CObj(Find(Of ButtonBase)(f, Function(b) b.Text = text)).PerformClick()

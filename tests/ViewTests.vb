@@ -37,20 +37,6 @@ Public Class ViewTests
         Return Regex.Matches(CStr(page), "<h3>(.*?)</h3>").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToArray
     End Function
 
-    Private Shared ReadOnly captions As New List(Of String)
-    ''' <summary>Closes a message box with OK and records its caption.</summary>
-    Private Shared Function Said() As Action(Of Form)
-        Return Sub(f)
-                   captions.Add(f.Text)
-                   f.DialogResult = DialogResult.OK
-               End Sub
-    End Function
-
-    Private Shared Sub Done()
-        Assert.Equal(0, Ui.Pending())
-        Assert.Empty(Ui.Unexpected)
-    End Sub
-
     ' 15: 記事表示 (toolbar and menu) opens the list of all entries, selects a range, closes again.
     <Fact>
     Public Sub ListViewShowsAllAndSelection()
@@ -168,7 +154,7 @@ Public Class ViewTests
         Ui.Run(
             Sub()
                 Notebook("clover_data_v16b")
-                captions.Clear()
+                Captions.Clear()
                 Pick(#5/20/2025#)
                 Forms.frmDiary.tsmPrint.PerformClick()
                 Dim o As frmDisplay = Forms.frmDisplay
@@ -189,7 +175,7 @@ Public Class ViewTests
                 Ui.Answer(Said())
                 Forms.frmDiary.tsmPrint.PerformClick()
                 Assert.False(Forms.frmDisplay.Visible)
-                Assert.Equal({"記事なし", "確認"}, captions)
+                Assert.Equal({"記事なし", "確認"}, Captions)
                 Done()
             End Sub)
     End Sub
@@ -275,7 +261,7 @@ Public Class ViewTests
         Ui.Run(
             Sub()
                 StartNew("clover_data_v18b")
-                captions.Clear()
+                Captions.Clear()
                 Dim out As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
                 Ui.Answer(Use(Of dlgExport)(Sub(x)
                                                 x.btnExport.PerformClick()
@@ -287,7 +273,7 @@ Public Class ViewTests
                                                   x.Close()
                                               End Sub), Said())
                 Forms.frmDiary.tsmHTMLExport.PerformClick()
-                Assert.Equal({"作業中止", "作業中止"}, captions)
+                Assert.Equal({"作業中止", "作業中止"}, Captions)
                 Assert.False(File.Exists(out))
                 Done()
             End Sub)
