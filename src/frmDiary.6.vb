@@ -663,6 +663,7 @@ Partial Class frmDiary
 			Next
 		End With
 		With frmDisplayAll
+			.lstCategory.Items.Clear()
 			For iCount = 0 To Me.lstCategory.Items.Count - 1
 				.lstCategory.Items.Add(Me.lstCategory.Items(iCount).ToString)
 			Next

@@ -52,6 +52,8 @@ Public Class NotebookTests
             Sub()
                 StartNew("clover_data_nb_a")
                 Dim d As frmDiary = Forms.frmDiary
+                DayEvent(1)
+                WriteEntry("t", "body", "work;home")
                 Dim a As String = Hid("clover_data_nb_a"), b As String = Hid("clover_data_nb_b")
                 NewNotebook("clover_data_nb_b")
                 Assert.True(File.Exists(b))
@@ -71,6 +73,8 @@ Public Class NotebookTests
                 Assert.Equal({a, b}, Recent().Take(2))
                 Assert.Equal(a, N(Ini("clover.ini", "File0")))
                 Assert.Equal(b, N(Ini("clover.ini", "File1")))
+                ' its categories reach the list view's category list once each
+                Assert.Equal({"work", "home"}, Forms.frmDisplayAll.lstCategory.Items.Cast(Of String))
 
                 ' 2. of the list opens B again, A's memo is kept
                 d.txtMemo.Text = "memo A"
