@@ -56,13 +56,11 @@ Partial Public Class frmDiary
         ' value.
         Dim sOldDiaryDataFolder As String = sDiaryDataFolderName    '今のフォルダー(キャンセル用)
 
-        ' The current notebook is closed before the confirmation, so it stays closed even if the
-        ' user cancels.
-        CloseDiaryData() '現在のデータが開いている場合閉じる
-
         If MessageBox.Show("新しい「ノート」を作りますか?", "作成確認", _
             MessageBoxButtons.OKCancel, MessageBoxIcon.Information, _
             MessageBoxDefaultButton.Button2) = DialogResult.OK Then
+            ' Closed only once the user confirms: a cancel leaves the open notebook as it was.
+            CloseDiaryData() '現在のデータが開いている場合閉じる
             If makeMainFolder() = True Then
                 txtMemo.Clear() 'メモクリア
                 txtDayColorData.Clear()

@@ -609,6 +609,7 @@ Partial Class frmDiary
 			Me.tsmSSample.Checked = True
 			Me.tsmSMemo.Checked = False
 			Me.tsmSSimple.Checked = False
+			Me.tsmSReserve.Checked = False
 		End If
 		If GetElement.ToString = "Sample_Style" Then
 			Me.tsmSSample.Checked = True

@@ -271,9 +271,9 @@ Partial Public Class frmDiary
 
         Loop
 
-        ' When fewer than four entries were written, the keys after them up to File4 are written
+        ' When fewer than five entries were written, the keys after them up to File4 are written
         ' empty.
-        If iCount < 4 Then
+        If iCount <= 4 Then
             Do Until iCount > 4
                 KeyStr = "File" & iCount.ToString
                 iRet = WritePrivateProfileString("DataFolder", KeyStr, "", scloverINIFile)

@@ -294,9 +294,9 @@ Partial Public Class frmDiary
                 Exit Do
             End If
         Loop
-        ' When fewer than four files were written, the keys from File{i} through File4 are blanked
+        ' When fewer than five files were written, the keys from File{i} through File4 are blanked
         ' so older entries do not remain.
-        If i < 4 Then
+        If i <= 4 Then
             Do While i <= 4
                 iStyleDump = WritePrivateProfileString("DataFolder", "File" & i.ToString, "", scloverINIFileName)
                 i = i + 1
