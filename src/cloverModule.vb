@@ -94,15 +94,19 @@ Module cloverModule
         'SJISのStreamWriterを結び付ける
         Dim sw As New StreamWriter(fileNameDec, False, System.Text.Encoding.GetEncoding("sjis"))
         Dim sr As New StreamReader(cse, System.Text.Encoding.GetEncoding("sjis"))
-        sw.Write(sr.ReadToEnd())
+        ' A wrong password throws in ReadToEnd; the Finally still closes both files.
+        Try
+            sw.Write(sr.ReadToEnd())
 
-        sw.Flush()
-        sr.Close()
-        sw.Close()
+            sw.Flush()
+            sr.Close()
+        Finally
+            sw.Close()
 
-        '閉じる
+            '閉じる
+            fsDec.Close()
+        End Try
         cse.Close()
-        fsDec.Close()
     End Sub
 
     ''' <summary>
@@ -149,20 +153,24 @@ Module cloverModule
         Dim bytesOut(255) As Byte
         Dim readLen As Integer
         'ファイルから読み込みながら、複合化する
-        Do
-            'bytesOutの長さは関係ない
-            '複合化されたデータが取得される
-            readLen = cse.Read(bytesOut, 0, bytesOut.Length)
-            If readLen > 0 Then
-                'ファイルへ書き込む
-                fs.Write(bytesOut, 0, readLen)
-            End If
-        Loop While readLen > 0
+        ' A wrong password or a damaged file throws in Read; the Finally still closes both files.
+        Try
+            Do
+                'bytesOutの長さは関係ない
+                '複合化されたデータが取得される
+                readLen = cse.Read(bytesOut, 0, bytesOut.Length)
+                If readLen > 0 Then
+                    'ファイルへ書き込む
+                    fs.Write(bytesOut, 0, readLen)
+                End If
+            Loop While readLen > 0
 
-        '閉じる
-        cse.Close()
-        fsDec.Close()
-        fs.Close()
+            '閉じる
+            cse.Close()
+        Finally
+            fsDec.Close()
+            fs.Close()
+        End Try
     End Sub
 
     ''' <summary>

@@ -8,6 +8,12 @@ Public Class dlgDisplayPic
         If RadioButton1.Checked = True Then
             lblSize.Text = "100"
         End If
+        ' The picture read from the file in Load is released, so the file is not held open.
+        If lblFileName.Text <> "" Then
+            picBoxAutoSize.Image = Nothing
+            picLoadPicData.Image.Dispose()
+            picLoadPicData.Image = Nothing
+        End If
 
     End Sub
     Private Sub dlgDisplayPic_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -14,4 +14,9 @@ Public Class frmcloverTitle
 
     End Sub
 
+    Private Sub frmcloverTitle_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ' The picture read from cloverTitle.jpg is released with the form, so the file is not held.
+        If Me.BackgroundImage IsNot Nothing Then Me.BackgroundImage.Dispose()
+    End Sub
+
 End Class
