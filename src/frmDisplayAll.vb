@@ -633,9 +633,10 @@ Public Class frmDisplayAll
             iImgBunkatu = 0
             ' Reads up to the first "]". Characters from a "|" followed by "scl" or "act" go to
             ' sImgTotalWH, and those before it go to sTotalExpression. sWHTM collects all of them
-            ' as the raw markup.
+            ' as the raw markup. With no "]" left, the markup stays as written.
             Do
                 sChar = Mid(Me.txtCommentData.Text, iCount, 1)
+                If sChar = "" Then Exit While '閉じ括弧がないまま本文の終わり
                 sWHTM = sWHTM & sChar
                 If sChar = "|" Then
                     If Mid(Me.txtCommentData.Text, iCount + 1, 3) = "scl" Then
@@ -703,7 +704,8 @@ Public Class frmDisplayAll
             sChar = ""
             sTotalExpression = ""
             sBefore = ""
-            ' First collects "[[link:target|", then the display text up to the first "]".
+            ' First collects "[[link:target|", then the display text up to the first "]". Without
+            ' them before the body's end, the markup stays as written.
             Do
                 sChar = Mid(Me.txtCommentData.Text, iCount, 1)
                 sTotalExpression = sTotalExpression & sChar
@@ -711,7 +713,7 @@ Public Class frmDisplayAll
                 If sChar = "|" Then
                     Exit Do
                 End If
-            Loop Until sChar = "|"
+            Loop Until sChar = "|" Or sChar = ""
             Do
                 sChar = Mid(Me.txtCommentData.Text, iCount, 1)
                 If sChar = "]" Then
@@ -720,10 +722,10 @@ Public Class frmDisplayAll
                     sBefore = sBefore & sChar
                 End If
                 iCount += 1
-            Loop Until sChar = "]"
+            Loop Until sChar = "]" Or sChar = ""
 
             '[[link:]]形式のため、３文字分を１文字に切り替え
-            If InStr(sTotalExpression, "link:") > 0 Then
+            If InStr(sTotalExpression, "link:") > 0 And sChar = "]" Then
                 If InStr(sTotalExpression, "http:") > 0 Then
                     ' Substring(7, length - 8) drops "[[link:" and the trailing "|".
                     sHPBefore = "<a href=" & Chr(34) & sTotalExpression.Substring(7, sTotalExpression.Length - 8) & Chr(34) & ">" & sBefore & "</a> "

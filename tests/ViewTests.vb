@@ -118,6 +118,11 @@ Public Class ViewTests
                 a.cbComment.Checked = True
                 a.btnDisplay.PerformClick()
                 Assert.Contains("<img src=""" & data & "/diary_img/a.jpg""", CStr(a.WebBrowserAll.Tag).Replace("\", "/"))
+                ' faults 18, 24: markup left open (no "]", no "|") is shown as written, not read past the
+                ' body's end (put in the list's grid: the main form's own view of it is another job)
+                Forms.frmDiary.dgvDisplayDataAll.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value) = "t0520").Cells(5).Value &= " [[img:b.jpg [[link:c.txt"
+                a.btnDisplay.PerformClick()
+                Assert.Contains("a.jpg"" width=""100%"" height=""100%""> [[img:b.jpg [[link:c.txt", CStr(a.WebBrowserAll.Tag))
                 Done()
             End Sub)
     End Sub
