@@ -301,8 +301,8 @@ Public Class frmDisplayAll
 
     ''' <summary>
     ''' Turns txtCategory's ";"-separated names into one name per line in txtcmpCategory. A name
-    ''' already found anywhere in the list text, even inside a longer name, is not added again. When
-    ''' txtCategory is empty the list is left untouched.
+    ''' already listed as a whole line is not added again. When txtCategory is empty the list is
+    ''' left untouched.
     ''' </summary>
     Private Sub setcmpCategoryList()
         Dim iCount As Integer
@@ -315,7 +315,7 @@ Public Class frmDisplayAll
                 iPosi = InStr(iCount + 1, txtCategory.Text, ";") - 1
                 If iPosi = -1 Then iPosi = Len(txtCategory.Text)
                 sCatBuf = Mid(txtCategory.Text, iCount + 1, iPosi - iCount)
-                If InStr(txtcmpCategory.Text, sCatBuf) = 0 Then
+                If InStr(vbCrLf & txtcmpCategory.Text, vbCrLf & sCatBuf & vbCrLf) = 0 Then
                     txtcmpCategory.Text = txtcmpCategory.Text & sCatBuf & vbCrLf
                 End If
                 iCount = iCount + sCatBuf.Length + 1 '前後に";"があるため１を足す

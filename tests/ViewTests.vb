@@ -93,6 +93,9 @@ Public Class ViewTests
                 a.txtComment.Text = "" : a.txtCategory.Text = "食"
                 Assert.Equal({"t0603", "t0510"}, shown())
                 Assert.Contains("/ 旅;食</div>", CStr(a.WebBrowserAll.Tag))
+                ' fault 26: a chosen name inside an earlier, longer one still counts
+                a.txtCategory.Text = "旅行;旅"
+                Assert.Equal({"t0510", "t2023"}, shown())
                 ' fault 8: unticking 分類 disables the category filter group, ticking enables it again
                 a.cbCategory.Checked = False
                 Assert.False(a.gbCategory.Enabled)
