@@ -37,11 +37,11 @@ Public Class frmDisplay
                 lHTML = lHTML.Replace("@content", "この日のデータはありません。<br>")
             End If
         End With
-        ' Setting DocumentText starts a navigation. bDocComp stays False until DocumentCompleted,
-        ' so Navigating lets this load through.
+        ' Setting DocumentText starts a navigation, so bDocComp is cleared first and Navigating
+        ' lets this load through. DocumentCompleted sets it again.
         DayWebBrowser.Tag = hWebHeader & lHTML & hWebFooder   ' Mono の WebBrowser は表示しないので Tag にも残す
-        DayWebBrowser.DocumentText = DayWebBrowser.Tag
         bDocComp = False
+        DayWebBrowser.DocumentText = DayWebBrowser.Tag
     End Sub
 #End Region
     Private Sub frmDisplay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -242,12 +242,12 @@ Public Class frmDisplayAll
                 End If
 
                 Me.WebBrowserAll.Refresh()
-                ' bDocComp is cleared after assigning DocumentText so that
+                ' bDocComp is cleared before assigning DocumentText so that
                 ' WebBrowserAll_Navigating does not cancel this load. DocumentCompleted sets it
                 ' again.
                 Me.WebBrowserAll.Tag = sWebHead + sWebData + sWebFoot   ' Mono の WebBrowser は表示しないので Tag にも残す
-                Me.WebBrowserAll.DocumentText = Me.WebBrowserAll.Tag
                 bDocComp = False
+                Me.WebBrowserAll.DocumentText = Me.WebBrowserAll.Tag
             End With
 
             With tsslblDisplay
