@@ -33,6 +33,7 @@ Public Class frmDisplay
             Else
                 lHTML = hWebMain
                 lHTML = lHTML.Replace("@title", "現在の状況")
+                lHTML = lHTML.Replace("@date", Format(setDateTimePicker.Value, "yyyy/MM/dd (ddd)"))
                 lHTML = lHTML.Replace("@category", "")
                 lHTML = lHTML.Replace("@content", "この日のデータはありません。<br>")
             End If
@@ -60,6 +61,7 @@ Public Class frmDisplay
         OneDayDataWeb(iCount)
         ' Keeps the picker on the shown entry's date, so tsbSet and getiCount start from it.
         setDateTimePicker.Value = CDate(frmDiary.dgvDisplayDataAll.Item(1, iCount).Value)
+        bpushDayButton = False  '記事を表示したら読み飛ばしは解除
     End Sub
     '指定日付け記事の位置を検索し、そのレコードの数値をiCountへ代入する
     Private Function getiCount() As Integer

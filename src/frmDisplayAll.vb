@@ -249,18 +249,18 @@ Public Class frmDisplayAll
                 bDocComp = False
                 Me.WebBrowserAll.DocumentText = Me.WebBrowserAll.Tag
             End With
-
-            With tsslblDisplay
-                .Text = ""
-            End With
-            ' Cleared so the next run rebuilds the category list from txtCategory.
-            txtcmpCategory.Text = ""
-            Me.ToolStripStatusLabel4.Text = ""
-            Me.ToolStripStatusLabel2.Text = ""
-            bEnd = False
-
         Catch ex As Exception
+            MessageBox.Show("記事の表示中にエラーが発生しました" & vbNewLine & ex.Message, "表示エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+
+        With tsslblDisplay
+            .Text = ""
+        End With
+        ' Cleared so the next run rebuilds the category list from txtCategory.
+        txtcmpCategory.Text = ""
+        Me.ToolStripStatusLabel4.Text = ""
+        Me.ToolStripStatusLabel2.Text = ""
+        bEnd = False
     End Sub
 
     ''' <summary>
@@ -433,7 +433,7 @@ Public Class frmDisplayAll
     Private Sub nudNewMonth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudNewMonth.ValueChanged
         If CType(Me.nudNewYear.Value, Integer) >= iNewYear And CType(Me.nudNewMonth.Value, Integer) > iNewMonth Then
             Me.nudNewMonth.Value = iNewMonth
-        ElseIf CType(Me.nudNewYear.Value, Integer) >= iOldYear And CType(Me.nudNewMonth.Value, Integer) = 0 Then
+        ElseIf CType(Me.nudNewYear.Value, Integer) > iOldYear And CType(Me.nudNewMonth.Value, Integer) = 0 Then
             Me.nudNewYear.Value -= 1
             Me.nudNewMonth.Value = 12
         ElseIf CType(Me.nudNewYear.Value, Integer) <= iOldYear And CType(Me.nudNewMonth.Value, Integer) <= iOldMonth Then
@@ -726,7 +726,7 @@ Public Class frmDisplayAll
 
             '[[link:]]形式のため、３文字分を１文字に切り替え
             If InStr(sTotalExpression, "link:") > 0 And sChar = "]" Then
-                If InStr(sTotalExpression, "http:") > 0 Then
+                If InStr(sTotalExpression, "http:") > 0 Or InStr(sTotalExpression, "https:") > 0 Then
                     ' Substring(7, length - 8) drops "[[link:" and the trailing "|".
                     sHPBefore = "<a href=" & Chr(34) & sTotalExpression.Substring(7, sTotalExpression.Length - 8) & Chr(34) & ">" & sBefore & "</a> "
                 Else
