@@ -19,10 +19,13 @@ Public Class frm3YearData
         iDay = Microsoft.VisualBasic.DateAndTime.Day(dtpDisplayDate.Value)
         If (Date.IsLeapYear(iYear)) And (iMonth = 2) And (iDay = 29) Then
             ' Feb 29 exists only in the chosen year here, since one and two years before are not
-            ' leap years. So only this column is reset, and the other two keep their previous
-            ' dates and labels.
+            ' leap years. So the other two columns show Feb 28 of their years.
             dDate = "#" & iYear.ToString & "/" & iMonth.ToString & "/" & iDay.ToString & "#"
+            dDate1 = DateAdd(DateInterval.Year, -1, dDate)
+            dDate2 = DateAdd(DateInterval.Year, -2, dDate)
             lblLastYear.Text = Format(dDate, "yyyy年M月d日(ddd)")
+            lbl1LastYear.Text = Format(dDate1, "yyyy年M月d日(ddd)")
+            lbl2LastYear.Text = Format(dDate2, "yyyy年M月d日(ddd)")
         Else
             ' The "#y/m/d#" string is converted to Date when assigned. This branch never builds
             ' Feb 29 for a non-leap year, so all three conversions get valid days.
