@@ -163,8 +163,8 @@ Public Class dlgExport
                         End If
                         txtPreView.Clear()
 
+                        Dim yWriter As System.IO.TextWriter = Nothing
                         Try
-                            Dim yWriter As System.IO.TextWriter
 
                             ' False overwrites an existing file. The system ANSI code page matches
                             ' the one used to read templates.
@@ -178,8 +178,8 @@ Public Class dlgExport
                                 ' holding "@date" or "@content" gets those words replaced too.
                                 sExportStr = sExportStr.Replace("@title", CType(.dgvDisplayDataAll.Item(3, irowCount).Value, String))
                                 ' A date cell that is empty or not a date makes CDate throw, and
-                                ' the write stops at that row. ddd gives the current culture's
-                                ' short day name.
+                                ' the write stops at that row (the file is closed). ddd gives the
+                                ' current culture's short day name.
                                 sExportStr = sExportStr.Replace("@date", Format(CDate(.dgvDisplayDataAll.Item(1, irowCount).Value), "yyyy/MM/dd (ddd)"))
                                 sExportStr = sExportStr.Replace("@content", CType(.dgvDisplayDataAll.Item(5, irowCount).Value, String))
                                 ' WriteLine adds a line break after each entry on top of the
@@ -193,6 +193,7 @@ Public Class dlgExport
 
                         Catch exWEC As System.Exception
                             '何らかの形でアクセスエラーがある
+                            If yWriter IsNot Nothing Then yWriter.Close()
                             MessageBox.Show(("書き込みエラーが発生しました"), ("書込みエラー"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End With

@@ -10,8 +10,9 @@ Public Class dlgcloverQA
             cs = frmDiary.scloverExeFolderName & "\" & _
                 "「思いつきノート」質問・答え.html"
 
-            ' An exception while building the path or the Uri shows the error box and closes the
-            ' dialog.
+            ' A missing file, or an exception while building the path or the Uri, shows the error
+            ' box and closes the dialog.
+            If Not My.Computer.FileSystem.FileExists(cs) Then Throw New System.IO.FileNotFoundException(cs)
             wbcloverQA.Url = New System.Uri(cs)
         Catch ex As Exception
             MessageBox.Show("『「思いつきノート」質問・答え』を閉じます", _
