@@ -33,15 +33,16 @@ Public Class frmDisplay
             Else
                 lHTML = hWebMain
                 lHTML = lHTML.Replace("@title", "現在の状況")
+                lHTML = lHTML.Replace("@date", Format(setDateTimePicker.Value, "yyyy/MM/dd (ddd)"))
                 lHTML = lHTML.Replace("@category", "")
                 lHTML = lHTML.Replace("@content", "この日のデータはありません。<br>")
             End If
         End With
-        ' Setting DocumentText starts a navigation. bDocComp stays False until DocumentCompleted,
-        ' so Navigating lets this load through.
+        ' Setting DocumentText starts a navigation, so bDocComp is cleared first and Navigating
+        ' lets this load through. DocumentCompleted sets it again.
         DayWebBrowser.Tag = hWebHeader & lHTML & hWebFooder   ' Mono の WebBrowser は表示しないので Tag にも残す
-        DayWebBrowser.DocumentText = DayWebBrowser.Tag
         bDocComp = False
+        DayWebBrowser.DocumentText = DayWebBrowser.Tag
     End Sub
 #End Region
     Private Sub frmDisplay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -60,6 +61,7 @@ Public Class frmDisplay
         OneDayDataWeb(iCount)
         ' Keeps the picker on the shown entry's date, so tsbSet and getiCount start from it.
         setDateTimePicker.Value = CDate(frmDiary.dgvDisplayDataAll.Item(1, iCount).Value)
+        bpushDayButton = False  '記事を表示したら読み飛ばしは解除
     End Sub
     '指定日付け記事の位置を検索し、そのレコードの数値をiCountへ代入する
     Private Function getiCount() As Integer

@@ -242,25 +242,25 @@ Public Class frmDisplayAll
                 End If
 
                 Me.WebBrowserAll.Refresh()
-                ' bDocComp is cleared after assigning DocumentText so that
+                ' bDocComp is cleared before assigning DocumentText so that
                 ' WebBrowserAll_Navigating does not cancel this load. DocumentCompleted sets it
                 ' again.
                 Me.WebBrowserAll.Tag = sWebHead + sWebData + sWebFoot   ' Mono の WebBrowser は表示しないので Tag にも残す
-                Me.WebBrowserAll.DocumentText = Me.WebBrowserAll.Tag
                 bDocComp = False
+                Me.WebBrowserAll.DocumentText = Me.WebBrowserAll.Tag
             End With
-
-            With tsslblDisplay
-                .Text = ""
-            End With
-            ' Cleared so the next run rebuilds the category list from txtCategory.
-            txtcmpCategory.Text = ""
-            Me.ToolStripStatusLabel4.Text = ""
-            Me.ToolStripStatusLabel2.Text = ""
-            bEnd = False
-
         Catch ex As Exception
+            MessageBox.Show("記事の表示中にエラーが発生しました" & vbNewLine & ex.Message, "表示エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+
+        With tsslblDisplay
+            .Text = ""
+        End With
+        ' Cleared so the next run rebuilds the category list from txtCategory.
+        txtcmpCategory.Text = ""
+        Me.ToolStripStatusLabel4.Text = ""
+        Me.ToolStripStatusLabel2.Text = ""
+        bEnd = False
     End Sub
 
     ''' <summary>
@@ -301,8 +301,8 @@ Public Class frmDisplayAll
 
     ''' <summary>
     ''' Turns txtCategory's ";"-separated names into one name per line in txtcmpCategory. A name
-    ''' already found anywhere in the list text, even inside a longer name, is not added again. When
-    ''' txtCategory is empty the list is left untouched.
+    ''' already listed as a whole line is not added again. When txtCategory is empty the list is
+    ''' left untouched.
     ''' </summary>
     Private Sub setcmpCategoryList()
         Dim iCount As Integer
@@ -315,7 +315,7 @@ Public Class frmDisplayAll
                 iPosi = InStr(iCount + 1, txtCategory.Text, ";") - 1
                 If iPosi = -1 Then iPosi = Len(txtCategory.Text)
                 sCatBuf = Mid(txtCategory.Text, iCount + 1, iPosi - iCount)
-                If InStr(txtcmpCategory.Text, sCatBuf) = 0 Then
+                If InStr(vbCrLf & txtcmpCategory.Text, vbCrLf & sCatBuf & vbCrLf) = 0 Then
                     txtcmpCategory.Text = txtcmpCategory.Text & sCatBuf & vbCrLf
                 End If
                 iCount = iCount + sCatBuf.Length + 1 '前後に";"があるため１を足す
@@ -433,7 +433,7 @@ Public Class frmDisplayAll
     Private Sub nudNewMonth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudNewMonth.ValueChanged
         If CType(Me.nudNewYear.Value, Integer) >= iNewYear And CType(Me.nudNewMonth.Value, Integer) > iNewMonth Then
             Me.nudNewMonth.Value = iNewMonth
-        ElseIf CType(Me.nudNewYear.Value, Integer) >= iOldYear And CType(Me.nudNewMonth.Value, Integer) = 0 Then
+        ElseIf CType(Me.nudNewYear.Value, Integer) > iOldYear And CType(Me.nudNewMonth.Value, Integer) = 0 Then
             Me.nudNewYear.Value -= 1
             Me.nudNewMonth.Value = 12
         ElseIf CType(Me.nudNewYear.Value, Integer) <= iOldYear And CType(Me.nudNewMonth.Value, Integer) <= iOldMonth Then
@@ -633,9 +633,10 @@ Public Class frmDisplayAll
             iImgBunkatu = 0
             ' Reads up to the first "]". Characters from a "|" followed by "scl" or "act" go to
             ' sImgTotalWH, and those before it go to sTotalExpression. sWHTM collects all of them
-            ' as the raw markup.
+            ' as the raw markup. With no "]" left, the markup stays as written.
             Do
                 sChar = Mid(Me.txtCommentData.Text, iCount, 1)
+                If sChar = "" Then Exit While '閉じ括弧がないまま本文の終わり
                 sWHTM = sWHTM & sChar
                 If sChar = "|" Then
                     If Mid(Me.txtCommentData.Text, iCount + 1, 3) = "scl" Then
@@ -703,7 +704,8 @@ Public Class frmDisplayAll
             sChar = ""
             sTotalExpression = ""
             sBefore = ""
-            ' First collects "[[link:target|", then the display text up to the first "]".
+            ' First collects "[[link:target|", then the display text up to the first "]". Without
+            ' them before the body's end, the markup stays as written.
             Do
                 sChar = Mid(Me.txtCommentData.Text, iCount, 1)
                 sTotalExpression = sTotalExpression & sChar
@@ -711,7 +713,7 @@ Public Class frmDisplayAll
                 If sChar = "|" Then
                     Exit Do
                 End If
-            Loop Until sChar = "|"
+            Loop Until sChar = "|" Or sChar = ""
             Do
                 sChar = Mid(Me.txtCommentData.Text, iCount, 1)
                 If sChar = "]" Then
@@ -720,11 +722,11 @@ Public Class frmDisplayAll
                     sBefore = sBefore & sChar
                 End If
                 iCount += 1
-            Loop Until sChar = "]"
+            Loop Until sChar = "]" Or sChar = ""
 
             '[[link:]]形式のため、３文字分を１文字に切り替え
-            If InStr(sTotalExpression, "link:") > 0 Then
-                If InStr(sTotalExpression, "http:") > 0 Then
+            If InStr(sTotalExpression, "link:") > 0 And sChar = "]" Then
+                If InStr(sTotalExpression, "http:") > 0 Or InStr(sTotalExpression, "https:") > 0 Then
                     ' Substring(7, length - 8) drops "[[link:" and the trailing "|".
                     sHPBefore = "<a href=" & Chr(34) & sTotalExpression.Substring(7, sTotalExpression.Length - 8) & Chr(34) & ">" & sBefore & "</a> "
                 Else

@@ -93,6 +93,9 @@ Public Class ViewTests
                 a.txtComment.Text = "" : a.txtCategory.Text = "食"
                 Assert.Equal({"t0603", "t0510"}, shown())
                 Assert.Contains("/ 旅;食</div>", CStr(a.WebBrowserAll.Tag))
+                ' fault 26: a chosen name inside an earlier, longer one still counts
+                a.txtCategory.Text = "旅行;旅"
+                Assert.Equal({"t0510", "t2023"}, shown())
                 ' fault 8: unticking 分類 disables the category filter group, ticking enables it again
                 a.cbCategory.Checked = False
                 Assert.False(a.gbCategory.Enabled)
@@ -118,6 +121,11 @@ Public Class ViewTests
                 a.cbComment.Checked = True
                 a.btnDisplay.PerformClick()
                 Assert.Contains("<img src=""" & data & "/diary_img/a.jpg""", CStr(a.WebBrowserAll.Tag).Replace("\", "/"))
+                ' faults 18, 24: markup left open (no "]", no "|") is shown as written, not read past the
+                ' body's end (put in the list's grid: the main form's own view of it is another job)
+                Forms.frmDiary.dgvDisplayDataAll.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value) = "t0520").Cells(5).Value &= " [[img:b.jpg [[link:c.txt"
+                a.btnDisplay.PerformClick()
+                Assert.Contains("a.jpg"" width=""100%"" height=""100%""> [[img:b.jpg [[link:c.txt", CStr(a.WebBrowserAll.Tag))
                 Done()
             End Sub)
     End Sub
