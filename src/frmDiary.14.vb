@@ -985,6 +985,7 @@ Partial Public Class frmDiary
                 "（今まで読めた文字が読めなくなる文字になるものがあります。）" & vbCrLf &
                 "一度、文字化けした文字は「文字コード」を変更しても元の文字に戻りません。", "確認",
                 MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) <> MsgBoxResult.Ok Then
+                sCharCode = tsslblCharCode.Text
                 Exit Sub
             End If
         Else
@@ -1041,6 +1042,8 @@ Partial Public Class frmDiary
                 iWrite = WritePrivateProfileString("DiaryData", "Backup", "", sDiaryDataHIDFileName)
 
                 setCharCode(beforeCode, sCharCode)
+            Else
+                sCharCode = tsslblCharCode.Text
             End If
         Else
             sCharCode = tsslblCharCode.Text

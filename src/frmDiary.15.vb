@@ -129,10 +129,10 @@ Partial Public Class frmDiary
 
     Private Sub setCharCode(ByVal orgCharCode As String, ByVal CharCode As String)
         Try
-            ' Nothing is written unless the title file already exists; the title replaces it.
+            ' Nothing is written unless the title file already exists; the title replaces it, in the new code.
             If (My.Computer.FileSystem.FileExists(sDiaryDataFolderName & "\cloverTitle.txt") = True) Then
                 ' An encoding name other than these three writes nothing.
-                Select Case orgCharCode
+                Select Case CharCode
                     Case "Default"
                         My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Default)
                     Case "UTF-8"
@@ -143,7 +143,7 @@ Partial Public Class frmDiary
             End If
 
         Catch ex As Exception
-            ' Errors are dropped without any message.
+            MessageBox.Show("タイトルを新しい「文字コード」で書き込めませんでした", "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
