@@ -539,7 +539,7 @@ Partial Public Class frmDiary
                         Exit Do
                     End If
                     iLen = Len(sText)
-                    iEndPos = InStr(sText, "]]")
+                    iEndPos = InStr(iImgPos, sText, "]]")
                     If iEndPos - iImgPos <= 0 Then
                         Exit Do
                     End If
@@ -547,7 +547,8 @@ Partial Public Class frmDiary
                     lstPicData.Items.Add(sPicName)
                     iStart = iEndPos + 2
                     sText = Mid(sText, iStart, iLen)
-                Loop While iLen - iStart >= 22 AndAlso iStart < iLen
+                    ' Goes on while the rest can hold a tag, the shortest being "[[img:x]]" (9 characters).
+                Loop While iLen - iStart >= 8 AndAlso iStart < iLen
             End If
         Next
     End Sub

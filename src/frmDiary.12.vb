@@ -530,6 +530,10 @@ Partial Public Class frmDiary
                                     txtMoneyData.Text = My.Computer.FileSystem.ReadAllText(sDiaryDataFolderName & "\diary_money\clover_Money.txt", System.Text.Encoding.Default)
                             End Select
                         Catch ex As Exception
+                            MessageBox.Show("現在の『おこずかい帳』が読めないので統合を中止します", "作業中止", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Cursor = Cursors.Default
+                            tsslblOperation.Text = ""
+                            Exit Sub
                         End Try
                     End If
 
@@ -557,8 +561,6 @@ Partial Public Class frmDiary
                             Select Case sCharCode
                                 Case "Default"
                                     ' Rewrites the whole current file with the merged text.
-                                    ' Errors, such as a missing diary_money folder here, are
-                                    ' ignored.
                                     My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\diary_money\clover_Money.txt", txtMoneyData.Text, False, System.Text.Encoding.Default)
                                 Case "UTF-8"
                                     My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\diary_money\clover_Money.txt", txtMoneyData.Text, False, System.Text.Encoding.UTF8)
@@ -568,6 +570,7 @@ Partial Public Class frmDiary
                                     My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\diary_money\clover_Money.txt", txtMoneyData.Text, False, System.Text.Encoding.Default)
                             End Select
                         Catch ex As Exception
+                            MessageBox.Show("『おこずかい帳』の書き込みに失敗しました", "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
 
@@ -722,6 +725,7 @@ Partial Public Class frmDiary
                             '■新しい「動画」「写真」データがある場合、コピーする
                             My.Computer.FileSystem.CopyFile(sJoinFolderName & "\diary_img\" & sIMGFile, sDiaryDataFolderName & "\diary_img\" & sIMGFile)
                         Catch ex As Exception
+                            MessageBox.Show("「" & sIMGFile & "」を取り込めませんでした", "取り込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
                 Next

@@ -156,8 +156,8 @@ Partial Public Class frmDiary
                     If instringCount <= 0 Then Exit Do
 
                     iLength = Len(sMakeDataText)
-                    instringEndCount = InStr(sMakeDataText, "]]")
-                    ' Stops when there is no "]]" or when it lies before the tag start.
+                    instringEndCount = InStr(instringCount, sMakeDataText, "]]")
+                    ' Stops when there is no "]]" after the tag start.
                     If instringEndCount - instringCount <= 0 Then Exit Do
 
                     ' Cuts from "[[img:" through the closing "]]". For "abc[[img:x.jpg]]" the
@@ -195,14 +195,14 @@ Partial Public Class frmDiary
                         End If
 
                     Catch ex As Exception
-
+                        MessageBox.Show("「" & picFileName & "」を取り込めませんでした", "取り込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
                     ' The search continues in the text after this tag's "]]", so each tag is
-                    ' handled once.
+                    ' handled once, while the rest can hold a tag ("[[img:x]]" is 9 characters).
                     instringCount = instringEndCount + 2
                     sMakeDataText = Mid(sMakeDataText, instringCount, iLength)
-                    If iLength - instringCount < 22 Then Exit Do
+                    If iLength - instringCount < 8 Then Exit Do
 
                 Loop While instringCount < iLength
 
@@ -315,13 +315,13 @@ Partial Public Class frmDiary
         MoneyDataPath = sFileName & "\diary_money\MoneySetData.txt"
         ItemData = ""
 
-        sbData.Capacity = 256
+        sbData.Capacity = 32767
 
         txtObject.Clear()
         lstObject.Items.Clear()
 
-        ' Reads key ListName in section MoneyData of diary_money\MoneySetData.txt into a
-        ' 256-character buffer; a longer value comes back cut short.
+        ' Reads key ListName in section MoneyData of diary_money\MoneySetData.txt into a buffer
+        ' as large as the one frmMoneyData reads it with.
         iret = GetPrivateProfileString("MoneyData", ListName, "", sbData, sbData.Capacity, MoneyDataPath)
 
 

@@ -111,15 +111,20 @@ Public Class ToolTests
                 Dim data As String = StartNew("clover_data_pics")
                 Dim img As String = Path.Combine(data, "diary_img")
                 File.WriteAllText(Path.Combine(img, "a.jpg"), "a")
-                File.WriteAllText(Path.Combine(img, "b.jpg"), "b")
-                ' a notebook with a single entry
-                WriteEntry("写真", "今日の写真 [[img:a.jpg]]")
+                For Each n In {"b", "c", "d"}
+                    File.WriteAllText(Path.Combine(img, n & ".jpg"), n)
+                Next
+                ' two tags close together at the end; a link's "]]" before the first tag
+                WriteEntry("写真", "今日の写真 [[img:a.jpg]][[img:c.jpg]]")
+                WriteEntry("リンク", "[[link:http://example.com|例]] の後の写真 [[img:d.jpg]]")
+                Dim listed As String() = Nothing
                 Ui.Answer(Use(Of dlgCheckListBox)(Sub(c)
-                                                      Assert.Equal({"b.jpg"}, c.clbSelectData.Items.Cast(Of String))
+                                                      listed = c.clbSelectData.Items.Cast(Of String).ToArray()
                                                       c.btnOK.PerformClick()
                                                   End Sub))
                 Forms.frmDiary.tsmNotDiaryPic.PerformClick()
-                Assert.Equal({"a.jpg"}, Directory.GetFiles(img).Select(AddressOf Path.GetFileName))
+                Assert.Equal({"b.jpg"}, listed)
+                Assert.Equal({"a.jpg", "c.jpg", "d.jpg"}, Directory.GetFiles(img).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
                 Done()
             End Sub)
     End Sub
@@ -220,11 +225,12 @@ Public Class ToolTests
             End Sub)
     End Sub
 
-    ' notebook B (day 10: entry with p.jpg, day 20: entry; two money records), then notebook A (day 12; one of those records)
+    ' notebook B (day 10: entry with a link, p.jpg and q.jpg; day 20: entry; two money records), then notebook A (day 12; one of those records)
     Private Shared Sub TwoNotebooks(name As String, ByRef a As String, ByRef b As String)
         b = StartNew("clover_data_" & name & "_b")
         File.WriteAllText(Path.Combine(b, "diary_img", "p.jpg"), "b")
-        DayEvent(10) : WriteEntry("B", "Bの記事 [[img:p.jpg]]")
+        File.WriteAllText(Path.Combine(b, "diary_img", "q.jpg"), "q")
+        DayEvent(10) : WriteEntry("B", "[[link:http://example.com|例]] Bの記事 [[img:p.jpg]][[img:q.jpg]]")
         DayEvent(20) : WriteEntry("Q", "Bの後の記事")
         Money("本", "書店", "800")
         Money("食費", "八百屋", "500")
@@ -247,11 +253,21 @@ Public Class ToolTests
                 TwoNotebooks("merge", a, b)
                 ' a picture of the same name here: the incoming one is renamed, and its entry with it
                 File.WriteAllText(Path.Combine(a, "diary_img", "p.jpg"), "a")
+                ' this book's shop list runs past 256 characters
+                Ui.Answer(Use(Of frmMoneyData)(Sub(m)
+                                                   For i = 10 To 49
+                                                       m.cobMoneyItem.Text = "雑費" : m.cobShopName.Text = "商店街の店" & i : m.txtAmount.Text = "1"
+                                                       m.btnAdd.PerformClick()
+                                                   Next
+                                                   m.btnClose.PerformClick()
+                                               End Sub))
+                Forms.frmDiary.tsbMoney.PerformClick()
                 Merge(b)
-                Assert.Equal("A:Aの記事|B:Bの記事 [[img:p(0).jpg]]|Q:Bの後の記事", Bodies())
+                Assert.Equal("A:Aの記事|B:[[link:http://example.com|例]] Bの記事 [[img:p(0).jpg]][[img:q.jpg]]|Q:Bの後の記事", Bodies())
                 Assert.Equal("a", File.ReadAllText(Path.Combine(a, "diary_img", "p.jpg")))
                 Assert.Equal("b", File.ReadAllText(Path.Combine(a, "diary_img", "p(0).jpg")))
-                Assert.Contains("書店", MoneyShown())
+                Assert.Equal("q", File.ReadAllText(Path.Combine(a, "diary_img", "q.jpg")))
+                Assert.EndsWith("商店街の店49,書店", MoneyShown())
                 Done()
             End Sub)
     End Sub
@@ -267,10 +283,18 @@ Public Class ToolTests
                 Ui.Answer(Folder(a), Said())
                 Forms.frmDiary.tsmJoinNote.PerformClick()
                 Assert.Equal({"作業中止"}, Captions)
+                ' this book's money file can't be read (held by another program): its money is not merged, nor lost
+                Dim money As String = Path.Combine(a, "diary_money", "clover_Money.txt"), had As String = File.ReadAllText(money)
+                Using held As New FileStream(money, FileMode.Open, FileAccess.Read, FileShare.Write)
+                    Ui.Answer(Folder(b), Reply(DialogResult.Yes), Said())
+                    Forms.frmDiary.tsmJoinNote.PerformClick()
+                End Using
+                Assert.Equal(had, File.ReadAllText(money))
+                Assert.Equal({"作業中止", "作業中止"}, Captions)
                 Merge(b)
-                Assert.Equal("A:Aの記事|B:Bの記事 [[img:p.jpg]]|Q:Bの後の記事", Bodies())
+                Assert.Equal("A:Aの記事|B:[[link:http://example.com|例]] Bの記事 [[img:p.jpg]][[img:q.jpg]]|Q:Bの後の記事", Bodies())
                 ' each picture copied once
-                Assert.Equal({"p.jpg"}, Directory.GetFiles(Path.Combine(a, "diary_img")).Select(AddressOf Path.GetFileName))
+                Assert.Equal({"p.jpg", "q.jpg"}, Directory.GetFiles(Path.Combine(a, "diary_img")).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
                 ' the record both books hold (lines as frmMoneyData wrote them) is kept once, each name once
                 Assert.Equal("2 残高：-1,300 円 食費,本 八百屋,書店", MoneyShown())
                 Done()
