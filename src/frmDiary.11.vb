@@ -86,6 +86,8 @@ Partial Public Class frmDiary
                         sBackGetFolderName = fbdclover.SelectedPath
                     Else
                         MessageBox.Show("バックアップを中止します", "作業中止", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        tsslblOperation.Text = ""
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                     sBackupFolderName = sBackGetFolderName & "\" & sDataFolderName & "_backup"
@@ -96,6 +98,8 @@ Partial Public Class frmDiary
                                            "よろしいですか？", "上書き確認", MessageBoxButtons.OKCancel,
                                            MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) =
                                            DialogResult.Cancel Then
+                            tsslblOperation.Text = ""
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If

@@ -879,6 +879,8 @@ Partial Public Class frmDiary
                     MessageBox.Show("スタイルフォルダー内に「style.css」ファイルの元ファイルがありません", "フォント解除できず", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Catch ex As Exception
+                MessageBox.Show("「style.css」を元に戻せませんでした", "フォント解除できず", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
             'メニューのサイズを直す
@@ -886,7 +888,7 @@ Partial Public Class frmDiary
 
             'フォントサイズ大小のメニューチェックを外す
             tsmFontSizeLarge.Checked = False
-            ' These menu states are set even when the restore was skipped or threw.
+            ' These menu states are set even when style.org was missing.
             tsmFontSizeMedium.Checked = True
             tsmFontSizeSmall.Checked = False
             tsmFontSizeXLarge.Checked = False

@@ -114,8 +114,7 @@ Partial Class frmDiary
 					Case 16
 						Me.tsmFontSizeXLarge.Checked = True
 				End Select
-				' The CSS is rewritten only when the INI file exists. Any failure here is
-				' swallowed without a message.
+				' The CSS is rewritten only when the INI file exists.
 				setWebFontSize()
 			End If
 		Catch ex As Exception
@@ -169,7 +168,7 @@ Partial Class frmDiary
 
 			End If
 		Catch ex As Exception
-
+			MessageBox.Show("「style.css」にフォントサイズを書き込めませんでした", "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 
 	End Sub
