@@ -86,6 +86,8 @@ Partial Public Class frmDiary
                         sBackGetFolderName = fbdclover.SelectedPath
                     Else
                         MessageBox.Show("バックアップを中止します", "作業中止", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        tsslblOperation.Text = ""
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                     sBackupFolderName = sBackGetFolderName & "\" & sDataFolderName & "_backup"
@@ -96,6 +98,8 @@ Partial Public Class frmDiary
                                            "よろしいですか？", "上書き確認", MessageBoxButtons.OKCancel,
                                            MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) =
                                            DialogResult.Cancel Then
+                            tsslblOperation.Text = ""
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -539,7 +543,7 @@ Partial Public Class frmDiary
                         Exit Do
                     End If
                     iLen = Len(sText)
-                    iEndPos = InStr(sText, "]]")
+                    iEndPos = InStr(iImgPos, sText, "]]")
                     If iEndPos - iImgPos <= 0 Then
                         Exit Do
                     End If
@@ -547,7 +551,8 @@ Partial Public Class frmDiary
                     lstPicData.Items.Add(sPicName)
                     iStart = iEndPos + 2
                     sText = Mid(sText, iStart, iLen)
-                Loop While iLen - iStart >= 22 AndAlso iStart < iLen
+                    ' Goes on while the rest can hold a tag, the shortest being "[[img:x]]" (9 characters).
+                Loop While iLen - iStart >= 8 AndAlso iStart < iLen
             End If
         Next
     End Sub
