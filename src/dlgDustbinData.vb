@@ -118,8 +118,8 @@ Public Class dlgDustbinData
     Private Sub tslRevive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tslRevive.Click
         Dim iRowCount As Integer
 
-        '呼び出し元に保存
-        Call savetoMonthDataFile(iGCount)
+        '呼び出し元に保存 (書き込めなかった記事はゴミ箱に残す)
+        If Not savetoMonthDataFile(iGCount) Then Exit Sub
         frmDiary.DataLoaddgv(iGCount, dgvDustbinData, frmDiary.dgvMainDustbinData)
 
         ' The month file is written before the row is removed, because savetoMonthDataFile reads
@@ -227,6 +227,7 @@ Public Class dlgDustbinData
             End If
 
         Catch ex As Exception
+            MessageBox.Show("ゴミ箱の書き込みにエラーです", "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -234,7 +235,7 @@ Public Class dlgDustbinData
     '********************************************************************
     '	機能	：	元のファイルに保存
     '********************************************************************
-    Private Sub savetoMonthDataFile(ByVal irow As Integer)
+    Private Function savetoMonthDataFile(ByVal irow As Integer) As Boolean
         Dim sMonthFile As String
         Dim s As String = ""
         Dim ifolderYear, ifolderMonth As Integer
@@ -253,9 +254,9 @@ Public Class dlgDustbinData
         Try
             bIsExist = My.Computer.FileSystem.FileExists(sMonthFile)
 
-            ' A missing month file is created by the write below.
+            ' A missing month file is created by the write below, holding only this entry.
+            txtOneMonthDateData.Clear()
             If bIsExist Then
-                txtOneMonthDateData.Clear()
                 txtOneMonthDateData.Text = My.Computer.FileSystem.ReadAllText(sMonthFile, System.Text.Encoding.Default)
             End If
 
@@ -282,13 +283,14 @@ Public Class dlgDustbinData
                 Case Else
                     My.Computer.FileSystem.WriteAllText(sMonthFile, txtOneMonthDateData.Text, False, System.Text.Encoding.Default)
             End Select
+            Return True
         Catch ex As Exception
-            ' Write errors are reported here and are not passed to the caller.
+            ' Write errors are reported here; the caller gets False and keeps the entry in the bin.
             MessageBox.Show("月データの書き込みにエラーです", "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
-    End Sub
+    End Function
 
     '********************************************************************
     '	機能	：	すべて削除が押下された時に動作する
