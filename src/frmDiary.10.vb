@@ -313,9 +313,9 @@ Partial Public Class frmDiary
                         pos = InStr(sCategory, ";") '検索文字の場所
                         If pos > 0 Then
                             sCategoryData = Mid(sCategory, 1, pos - 1) '検索した文字までを「分類」に追加
-                            ' Duplicates are tested by substring against the whole list text, so a
-                            ' name contained in one already listed is not added again.
-                            If InStr(txtCheckCategory.Text, sCategoryData) = 0 Then '既存の分類と重複していないか?
+                            ' Duplicates are tested against whole lines, so a name that is only part
+                            ' of one already listed is still added.
+                            If Array.IndexOf(txtCheckCategory.Lines, sCategoryData) < 0 Then '既存の分類と重複していないか?
                                 '重複していないなら追加する 
                                 txtCheckCategory.Text = txtCheckCategory.Text & _
                                                             sCategoryData & vbCrLf

@@ -330,7 +330,7 @@ Public Class EntryTests
             Assert.Contains(">ctg" & vbCrLf & "job" & vbCrLf, Read(MonthFile(data, Today.AddMonths(-1))))
             ' the month on screen is loaded again: the next entry keeps this month's entries
             Assert.True(DayLabel(3).Font.Bold) : Assert.False(DayLabel(20).Font.Bold)
-            Write(1, "d", "bodyd")
+            Write(1, "d", "bodyd", "jo")
             Assert.Contains("bodya", Read(MonthFile(data)))
             ' the names in use
             Ui.Answer(Use(Of dlggetCategorData)(Sub(g)
@@ -338,7 +338,8 @@ Public Class EntryTests
                 g.Close()
             End Sub))
             d.tsmGetCategory.PerformClick()
-            Assert.Equal("job,home", seen)
+            ' fault 13: "jo", part of "job", is a name of its own
+            Assert.Equal("job,home,jo", seen)
             ' the filter: only days with "job" are bold, moves stop at them
             d.cobCategoryDisplay.SelectedItem = "job"
             Assert.True(DayLabel(3).Font.Bold) : Assert.False(DayLabel(7).Font.Bold)
