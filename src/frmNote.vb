@@ -187,17 +187,15 @@ Public Class frmNote
         Dim iStartRow As Integer = 0
         Dim iEndRow As Integer
 
-        ' Any exception inside the loop ends it, so the remaining pictures are skipped with no
-        ' message.
-        Try
+        iEndRow = dgvPicData.RowCount
 
-            iEndRow = dgvPicData.RowCount
-
-            If iEndRow > -1 Then
-                ' RowCount includes the blank new-row line the grid shows by default, so only rows
-                ' 0 to RowCount-2 hold pictures; with two pictures RowCount is 3 and the loop
-                ' reads rows 0 and 1.
-                Do While iStartRow <= iEndRow - 2
+        If iEndRow > -1 Then
+            ' RowCount includes the blank new-row line the grid shows by default, so only rows
+            ' 0 to RowCount-2 hold pictures; with two pictures RowCount is 3 and the loop
+            ' reads rows 0 and 1.
+            Do While iStartRow <= iEndRow - 2
+                ' A picture that cannot be written is reported, and the loop goes on to the next.
+                Try
                     ' A picture is written only if its stored file name still appears in the
                     ' comment, so deleting the tag from the text drops the picture.
                     If InStr(txtComment.Text, dgvPicData.Item(2, iStartRow).Value.ToString) > 0 Then
@@ -214,14 +212,14 @@ Public Class frmNote
 
                     End If
 
-                    iStartRow += 1
-                Loop
+                Catch ex As Exception
+                    MessageBox.Show("画像の書き込みにエラーです" & vbCrLf & dgvPicData.Item(2, iStartRow).Value, "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
 
-            End If
+                iStartRow += 1
+            Loop
 
-        Catch ex As Exception
-
-        End Try
+        End If
     End Sub
 
     Private Sub loadCategory()

@@ -241,6 +241,32 @@ Public Class EntryTests
             Dim html = Forms.frmDiary.txtMotoHP.Text.Replace("\", "/")
             Assert.Contains("<img src=""" & data & "/diary_img/" & stem & "1.jpg""", html)
             Assert.Contains("<a href=""http://example.com/"">", html)
+            ' fault 12: a picture whose file is gone by OK is told of, and the pasted one after it is still saved
+            Dim gone = Path.Combine(Path.GetTempPath(), "clover_e10b.png")
+            bmp.Save(gone, Drawing.Imaging.ImageFormat.Png)
+            DayEvent(5)
+            Captions.Clear()
+            Ui.Answer(Use(Of frmNote)(Sub(n)
+                n.txtComment.Text = "gone "
+                n.tsbLoadPic.PerformClick()
+                File.Delete(gone)
+                Clipboard.SetImage(bmp)
+                n.tsbPaste.PerformClick()
+                n.btnOK.PerformClick()
+            End Sub),
+                Type(gone), Use(Of dlgDisplayPic)(Sub(p) p.btnOK.PerformClick()),
+                Use(Of dlgDisplayPic)(Sub(p)
+                ' as above; the paste takes the first or the second box
+                For Each pb In {Forms.frmNote.PictureBox1, Forms.frmNote.PictureBox2}
+                    If pb.Image Is Nothing Then pb.Image = bmp
+                Next
+                p.btnOK.PerformClick()
+            End Sub), Said())
+            Forms.frmDiary.tsbNewWrite.PerformClick()
+            Assert.Equal({"書き込みエラー"}, Captions)
+            Dim stem5 = Today.ToString("yyyyMM") & "05_"
+            Assert.Contains("[[img:" & stem5 & "1.jpg]]", Read(MonthFile(data)))
+            Assert.True(File.Exists(Path.Combine(data, "diary_img", stem5 & "1.jpg")))
             Done()
         End Sub)
     End Sub
