@@ -8,7 +8,7 @@ Public Class frmNote
     Dim bCategoryFlag As Boolean = False
     Dim iPicNumber As Integer
     ''' <summary>
-    ''' Number of picBox slots already filled from the clipboard, 0 to 10.
+    ''' Number of picBox slots already filled from the clipboard in this note, 0 to 10.
     ''' </summary>
     Dim iPicstockNumber As Integer = 0
     ''' <summary>
@@ -50,6 +50,8 @@ Public Class frmNote
 
         ' Starts one below zero so the first picture gets number 0.
         iPicNumber = -1
+        ' Each note starts with all ten clipboard slots free.
+        iPicstockNumber = 0
 
         sIMGFolderName = frmDiary.sDiaryDataFolderName & "\diary_img"
         ofdNote.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyPictures
@@ -252,13 +254,13 @@ Public Class frmNote
                 iHalfend = 0
                 sWork = ""
 
-                ' Splits on ";" first and looks for the full-width "；" only when no ";" is left.
+                ' Splits at whichever of ";" and the full-width "；" comes first.
                 ' For "a;b": first pass cuts "a" and moves the start to 2, second pass finds no
                 ' separator and takes "b" to the end.
                 Do While iStartPoint < Len(txtCategory.Text)
                     iEndPoint = InStr(iStartPoint + 1, txtCategory.Text, ";") - 1
-                    If iEndPoint <= -1 Then
-                        iZenkaku = InStr(iStartPoint + 1, txtCategory.Text, "；") - 1
+                    iZenkaku = InStr(iStartPoint + 1, txtCategory.Text, "；") - 1
+                    If iEndPoint <= -1 OrElse (iZenkaku > -1 AndAlso iZenkaku < iEndPoint) Then
                         iEndPoint = 0
                         iEndPoint = iEndPoint + iZenkaku
                     End If
@@ -325,9 +327,8 @@ Public Class frmNote
 
         If txtCategory.Text <> "" Then
 
-            ' InStr matches substrings, so a name contained in text already present is not
-            ' appended.
-            If InStr(txtCategory.Text, CStr(lstCategory.SelectedItem)) <= 0 Then
+            ' A name already present as a whole piece is not appended again.
+            If Array.IndexOf(Split(Replace(txtCategory.Text, "；", ";"), ";"), CStr(lstCategory.SelectedItem)) < 0 Then
                 txtCategory.Text = txtCategory.Text & ";"
                 txtCategory.Text = txtCategory.Text & lstCategory.SelectedItem
             End If
@@ -364,9 +365,8 @@ Public Class frmNote
 
         If InStrRev(PicFileName, IO.Path.DirectorySeparatorChar) > 0 Then
             sFileName = Microsoft.VisualBasic.Right(PicFileName, Len(PicFileName) - InStrRev(PicFileName, IO.Path.DirectorySeparatorChar))
-            ' The extension is the last three characters of the file name, e.g. "x.png" gives
-            ' "png".
-            sExtension = Microsoft.VisualBasic.Right(sFileName, 3)
+            ' The extension is what follows the file name's last ".", e.g. "x.jpeg" gives "jpeg".
+            sExtension = Mid(sFileName, InStrRev(sFileName, ".") + 1)
             setDGVPicData(PicFileName, sExtension)
         End If
 
@@ -486,6 +486,9 @@ Public Class frmNote
                 dgvPicData.Rows.Add(sDgvdata)
                 insertDateDatatotxtComment(sDgvdata(1))
 
+            Else
+                ' A cancelled paste gives its slot back.
+                Me.iPicstockNumber -= 1
             End If
         End With
     End Sub

@@ -375,6 +375,15 @@ Public Class EntryTests
             Assert.True(DayLabel(7).Font.Bold)
             d.tsbNewYear.PerformClick()
             Assert.Equal(7, CDate(d.tsslblSelectDateData.Text).Day)
+            ' frmNote's list adds "jo" to "job"
+            DayEvent(2)
+            Ui.Answer(Use(Of frmNote)(Sub(n)
+                n.txtComment.Text = "bodye" : n.txtCategory.Text = "job"
+                n.lstCategory.SelectedItem = "jo"
+                n.btnOK.PerformClick()
+            End Sub))
+            d.tsbNewWrite.PerformClick()
+            Assert.Contains(">ctg" & vbCrLf & "job;jo" & vbCrLf, Read(MonthFile(data)))
             Done()
         End Sub)
     End Sub
