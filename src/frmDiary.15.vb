@@ -152,9 +152,6 @@ Partial Public Class frmDiary
     Private Sub LinkDatatoLst()
         Dim lst As String
 
-        lblLinkData.Text = ""
-        lblLinkDisplayChar.Text = ""
-
         If Not lblLinkData.Text = "" Then
             If lblLinkDisplayChar.Text = "" Then
                 lblLinkDisplayChar.Text = lblLinkData.Text
