@@ -172,6 +172,33 @@ Public Class EntryTests
             d.tsbDustbin.PerformClick()
             Assert.False(File.Exists(Path.Combine(data, "Dustbin.txt")))
             Assert.False(d.tsbDustbin.Visible)
+            ' fault 2: an entry restored to a month without a file is alone in it, whatever was restored before
+            Dim del = Sub(n As Integer)
+                          DayEvent(n) : Ui.Answer(Reply(DialogResult.Yes)) : DayEvent(n, "OnMouseUp", MouseButtons.Right)
+                      End Sub
+            Write(11, "t11", "body11") : del(11)
+            d.btnBackMonth.PerformClick() : Write(20, "p", "bodyp") : del(20) : d.btnForwardMonth.PerformClick()
+            Assert.False(File.Exists(MonthFile(data, Today.AddMonths(-1))))
+            Ui.Answer(Use(Of dlgDustbinData)(Sub(b)
+                b.tslRevive.PerformClick() : b.tslRevive.PerformClick()
+            End Sub))
+            d.tsbDustbin.PerformClick()
+            Dim last = Read(MonthFile(data, Today.AddMonths(-1)))
+            Assert.Equal(1, Count(last, ">dat")) : Assert.Contains("bodyp", last)
+            Assert.Contains("body11", Read(MonthFile(data)))
+            ' fault 19: a restore whose month file cannot be written leaves the entry in the bin
+            del(11)
+            Dim dir = Path.Combine(data, "diary_text")
+            Directory.Move(dir, dir & "_")
+            Captions.Clear()
+            Ui.Answer(Use(Of dlgDustbinData)(Sub(b)
+                b.tslRevive.PerformClick() : b.tslClose.PerformClick()
+            End Sub), Said())
+            d.tsbDustbin.PerformClick()
+            Directory.Move(dir & "_", dir)
+            Assert.Equal({"書き込みエラー"}, Captions)
+            Assert.Contains("body11", Read(Path.Combine(data, "Dustbin.txt")))
+            Assert.DoesNotContain("body11", Read(MonthFile(data)))
             Done()
         End Sub)
     End Sub
@@ -214,6 +241,32 @@ Public Class EntryTests
             Dim html = Forms.frmDiary.txtMotoHP.Text.Replace("\", "/")
             Assert.Contains("<img src=""" & data & "/diary_img/" & stem & "1.jpg""", html)
             Assert.Contains("<a href=""http://example.com/"">", html)
+            ' fault 12: a picture whose file is gone by OK is told of, and the pasted one after it is still saved
+            Dim gone = Path.Combine(Path.GetTempPath(), "clover_e10b.png")
+            bmp.Save(gone, Drawing.Imaging.ImageFormat.Png)
+            DayEvent(5)
+            Captions.Clear()
+            Ui.Answer(Use(Of frmNote)(Sub(n)
+                n.txtComment.Text = "gone "
+                n.tsbLoadPic.PerformClick()
+                File.Delete(gone)
+                Clipboard.SetImage(bmp)
+                n.tsbPaste.PerformClick()
+                n.btnOK.PerformClick()
+            End Sub),
+                Type(gone), Use(Of dlgDisplayPic)(Sub(p) p.btnOK.PerformClick()),
+                Use(Of dlgDisplayPic)(Sub(p)
+                ' as above; the paste takes the first or the second box
+                For Each pb In {Forms.frmNote.PictureBox1, Forms.frmNote.PictureBox2}
+                    If pb.Image Is Nothing Then pb.Image = bmp
+                Next
+                p.btnOK.PerformClick()
+            End Sub), Said())
+            Forms.frmDiary.tsbNewWrite.PerformClick()
+            Assert.Equal({"書き込みエラー"}, Captions)
+            Dim stem5 = Today.ToString("yyyyMM") & "05_"
+            Assert.Contains("[[img:" & stem5 & "1.jpg]]", Read(MonthFile(data)))
+            Assert.True(File.Exists(Path.Combine(data, "diary_img", stem5 & "1.jpg")))
             Done()
         End Sub)
     End Sub
@@ -303,7 +356,7 @@ Public Class EntryTests
             Assert.Contains(">ctg" & vbCrLf & "job" & vbCrLf, Read(MonthFile(data, Today.AddMonths(-1))))
             ' the month on screen is loaded again: the next entry keeps this month's entries
             Assert.True(DayLabel(3).Font.Bold) : Assert.False(DayLabel(20).Font.Bold)
-            Write(1, "d", "bodyd")
+            Write(1, "d", "bodyd", "jo")
             Assert.Contains("bodya", Read(MonthFile(data)))
             ' the names in use
             Ui.Answer(Use(Of dlggetCategorData)(Sub(g)
@@ -311,7 +364,8 @@ Public Class EntryTests
                 g.Close()
             End Sub))
             d.tsmGetCategory.PerformClick()
-            Assert.Equal("job,home", seen)
+            ' fault 13: "jo", part of "job", is a name of its own
+            Assert.Equal("job,home,jo", seen)
             ' the filter: only days with "job" are bold, moves stop at them
             d.cobCategoryDisplay.SelectedItem = "job"
             Assert.True(DayLabel(3).Font.Bold) : Assert.False(DayLabel(7).Font.Bold)
@@ -321,6 +375,15 @@ Public Class EntryTests
             Assert.True(DayLabel(7).Font.Bold)
             d.tsbNewYear.PerformClick()
             Assert.Equal(7, CDate(d.tsslblSelectDateData.Text).Day)
+            ' frmNote's list adds "jo" to "job"
+            DayEvent(2)
+            Ui.Answer(Use(Of frmNote)(Sub(n)
+                n.txtComment.Text = "bodye" : n.txtCategory.Text = "job"
+                n.lstCategory.SelectedItem = "jo"
+                n.btnOK.PerformClick()
+            End Sub))
+            d.tsbNewWrite.PerformClick()
+            Assert.Contains(">ctg" & vbCrLf & "job;jo" & vbCrLf, Read(MonthFile(data)))
             Done()
         End Sub)
     End Sub
