@@ -466,7 +466,7 @@ Partial Public Class frmDiary
                 End If
                 i = i + 1
 
-            Loop While strChar <> "]"
+            Loop While strChar <> "]" And strChar <> ""
 
             ' Web表示に必要なHTMLタグを生成する
 
@@ -474,7 +474,7 @@ Partial Public Class frmDiary
             '   <img src="\格納フォルダパス>",width="nn%,height="nn%">
             ' という文字列を格納する
 
-            If InStr(strHedder, "img:") > 0 Then
+            If InStr(strHedder, "img:") > 0 And strChar = "]" Then
 
                 strIMGLine = strIMGLine & "]"
 
@@ -561,7 +561,7 @@ Partial Public Class frmDiary
                 If strChar = "|" Then
                     Exit Do
                 End If
-            Loop While strChar <> "|"
+            Loop While strChar <> "|" And strChar <> ""
 
             Do
                 strChar = Mid$(txtCommentData.Text, i, 1)
@@ -570,14 +570,14 @@ Partial Public Class frmDiary
                 End If
                 sVaribleNames = sVaribleNames & strChar
                 i = i + 1
-            Loop While strChar <> "]"
+            Loop While strChar <> "]" And strChar <> ""
 
             ' Web表示に必要なHTMLタグを生成する
 
-            If InStr(sNamePath, "link:") > 0 Then
+            If InStr(sNamePath, "link:") > 0 And strChar = "]" Then
 
 
-                If InStr(sNamePath, "http:") > 0 Then
+                If InStr(sNamePath, "http:") > 0 Or InStr(sNamePath, "https:") > 0 Then
                     strLinkHTML = "<a href=""" & sNamePath.Substring(7, sNamePath.Length - 8) & """>" & sVaribleNames & "</a> "
                 Else
 

@@ -46,6 +46,19 @@ Public Class EntryTests
         End Sub)
     End Function
 
+    ''' <summary>Builds the page of a body on a thread of its own: an endless loop fails the test and leaves the UI thread free.</summary>
+    Private Shared Sub PageEnds(body As String)
+        Dim d = Forms.frmDiary
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              d.makeWebpageData(body)
+                                          Catch ex As Exception
+                                          End Try
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        Assert.True(t.Join(20000), "endless loop")
+    End Sub
+
     <Fact>
     Public Sub J06_NewEntriesOnTwoDays()
         Ui.Run(Sub()
@@ -214,6 +227,13 @@ Public Class EntryTests
             Dim html = Forms.frmDiary.txtMotoHP.Text.Replace("\", "/")
             Assert.Contains("<img src=""" & data & "/diary_img/" & stem & "1.jpg""", html)
             Assert.Contains("<a href=""http://example.com/"">", html)
+            ' a secure link keeps its address; tags left open stay text, and the page is still made
+            PageEnds("[[link:https://example.org/|ex]] [[link:nobar") : PageEnds("[[img:x.png [[link:a|b")
+            Write(5, "l", "[[link:https://example.org/|ex]] [[link:nobar") : Write(7, "o", "[[img:x.png [[link:a|b")
+            DayEvent(5)
+            Assert.Contains("<a href=""https://example.org/"">ex</a>  [[link:nobar", Forms.frmDiary.txtMotoHP.Text)
+            DayEvent(7)
+            Assert.Contains("[[img:x.png [[link:a|b", Forms.frmDiary.txtMotoHP.Text)
             Done()
         End Sub)
     End Sub
