@@ -594,14 +594,13 @@ Partial Public Class frmDiary
         Dim bDisplay As Boolean
         Dim iRowCount As Integer
 
-        ' Read before DayClick runs, so the search below starts from the row that was current
-        ' before the click.
-        iRowCount = clsDiaryData.GridViewRowCount
         If CheckCalender() = False Then
             Exit Sub
         End If
 
         DayClick()
+        ' Read after DayClick, which sets the day's first row, so the search below starts on this day.
+        iRowCount = clsDiaryData.GridViewRowCount
 
         If checkDisplayCategory() = False Then
             ' With a category filter active, scans forward from that row until an entry's category

@@ -295,6 +295,14 @@ Public Class EntryTests
             Assert.Contains("bodya", d.txtMotoHP.Text)
             d.tsb1Next.PerformClick()
             Assert.Contains("bodyb", d.txtMotoHP.Text)
+            ' with a category filter, one by one starts at the day's first entry of the category, also after an entry of another category was written
+            Write(8, "j1", "bodyj1", "job") : Write(8, "j2", "bodyj2", "job")
+            Restart() : d = Forms.frmDiary ' the filter lists the category from the start
+            d.cobCategoryDisplay.SelectedItem = "job"
+            Pump(1100) ' a later second: the new entry is the month's last row
+            Write(8, "h", "bodyh", "home")
+            d.tsbDisplayFB.PerformClick()
+            Assert.Contains("bodyj1", d.txtMotoHP.Text)
             Done()
         End Sub)
     End Sub
