@@ -40,7 +40,7 @@ Partial Public Class frmDiary
                     iHBDataEndIndex = iLen - 2   '--- 最後のデータ終了位置
                 End If
 
-                sDiaryOneData = Mid$(sDiaryAllData, iHBDataStartIndex, iHBDataEndIndex)  '----- １記事を格納する文字列
+                sDiaryOneData = Mid$(sDiaryAllData, iHBDataStartIndex, iHBDataEndIndex - iHBDataStartIndex + 1)  '----- １記事を格納する文字列
 
                 iHBTitleIndex = InStr(sDiaryOneData, ">dat")           '----- ">dat"の位置を探す
                 iHBCTMIndex = InStr(sDiaryOneData, ">ctm")
@@ -52,7 +52,7 @@ Partial Public Class frmDiary
                 sDiaryLableData(2) = Mid$(sDiaryOneData, iHBCTMIndex + 6, iHBTITIndex - iHBCTMIndex - 8)
                 sDiaryLableData(3) = Mid$(sDiaryOneData, iHBTITIndex + 6, iHBCTGIndex - iHBTITIndex - 8)
                 sDiaryLableData(4) = Mid$(sDiaryOneData, iHBCTGIndex + 6, iHBConIndex - iHBCTGIndex - 8)
-                sDiaryLableData(5) = Mid$(sDiaryOneData, iHBConIndex + 6, iHBDataEndIndex - iHBConIndex - 8)
+                sDiaryLableData(5) = Mid$(sDiaryOneData, iHBConIndex + 6, Len(sDiaryOneData) - iHBConIndex - 8)
 
                 If sDiaryLableData(3) = "" Then
                     sDiaryLableData(3) = "無題"
@@ -628,6 +628,9 @@ Partial Public Class frmDiary
                     If sData <> "" Then
                         txtMemo.Text = sData
                         sMemo = sData
+                    Else
+                        txtMemo.Clear()
+                        sMemo = ""
                     End If
 
                     ' Memoファイル存在無し
@@ -638,7 +641,9 @@ Partial Public Class frmDiary
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("メモ帳の読み込みエラーが発生しました", "読み込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtMemo.Clear()
+            sMemo = ""
         End Try
 
     End Sub
@@ -696,7 +701,7 @@ Partial Public Class frmDiary
                 Next
             End If
         Catch ex As Exception
-
+            MessageBox.Show("日記データの読み込みにエラーです", "読み込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -812,6 +812,7 @@ Partial Public Class frmDiary
                 makeDateGVIDCount(dgvOneMonthData)
                 setBackNextButton()
             Catch ex As Exception
+                MessageBox.Show("記事の書き込みにエラーです", "書き込みエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
             MessageBox.Show("日付が特定できませんでした。書かれる日付をクリックしてください。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
