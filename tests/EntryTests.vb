@@ -46,6 +46,19 @@ Public Class EntryTests
         End Sub)
     End Function
 
+    ''' <summary>Builds the page of a body on a thread of its own: an endless loop fails the test and leaves the UI thread free.</summary>
+    Private Shared Sub PageEnds(body As String)
+        Dim d = Forms.frmDiary
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              d.makeWebpageData(body)
+                                          Catch ex As Exception
+                                          End Try
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        Assert.True(t.Join(20000), "endless loop")
+    End Sub
+
     <Fact>
     Public Sub J06_NewEntriesOnTwoDays()
         Ui.Run(Sub()
@@ -267,6 +280,13 @@ Public Class EntryTests
             Dim stem5 = Today.ToString("yyyyMM") & "05_"
             Assert.Contains("[[img:" & stem5 & "1.jpg]]", Read(MonthFile(data)))
             Assert.True(File.Exists(Path.Combine(data, "diary_img", stem5 & "1.jpg")))
+            ' a secure link keeps its address; tags left open stay text, and the page is still made
+            PageEnds("[[link:https://example.org/|ex]] [[link:nobar") : PageEnds("[[img:x.png [[link:a|b")
+            Write(5, "l", "[[link:https://example.org/|ex]] [[link:nobar") : Write(7, "o", "[[img:x.png [[link:a|b")
+            DayEvent(5)
+            Assert.Contains("<a href=""https://example.org/"">ex</a>  [[link:nobar", Forms.frmDiary.txtMotoHP.Text)
+            DayEvent(7)
+            Assert.Contains("[[img:x.png [[link:a|b", Forms.frmDiary.txtMotoHP.Text)
             Done()
         End Sub)
     End Sub
@@ -328,6 +348,14 @@ Public Class EntryTests
             Assert.Contains("bodya", d.txtMotoHP.Text)
             d.tsb1Next.PerformClick()
             Assert.Contains("bodyb", d.txtMotoHP.Text)
+            ' with a category filter, one by one starts at the day's first entry of the category, also after an entry of another category was written
+            Write(8, "j1", "bodyj1", "job") : Write(8, "j2", "bodyj2", "job")
+            Restart() : d = Forms.frmDiary ' the filter lists the category from the start
+            d.cobCategoryDisplay.SelectedItem = "job"
+            Pump(1100) ' a later second: the new entry is the month's last row
+            Write(8, "h", "bodyh", "home")
+            d.tsbDisplayFB.PerformClick()
+            Assert.Contains("bodyj1", d.txtMotoHP.Text)
             Done()
         End Sub)
     End Sub
