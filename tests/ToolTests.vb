@@ -78,28 +78,31 @@ Public Class ToolTests
                 Dim data As String = StartNew("clover_data_colour")
                 Dim d As frmDiary = Forms.frmDiary, file1 As String = Path.Combine(data, "DayBackColor.txt")
                 Dim ym As String = Format(Today, "yyyy/MM/")
+                ' four days two apart, none of them today (today's label has a colour of its own)
+                Dim day1 As Integer = If(Today.Day Mod 2 = 0, 9, 10), day2 = day1 + 2, day3 = day1 + 4, day4 = day1 + 6
+                Dim dd = Function(n As Integer) ym & n.ToString("00")
                 PickColour(Color.Orange)
-                For Each day In {10, 12, 14}
+                For Each day In {day1, day2, day3}
                     DayEvent(day) : d.tsbColorDay.PerformClick()
                 Next
                 PickColour(Color.White)
-                DayEvent(12) : d.tsbColorDay.PerformClick()
+                DayEvent(day2) : d.tsbColorDay.PerformClick()
                 Dim orange As String = " " & Color.Orange.ToArgb
-                Assert.Equal({ym & "10" & orange, ym & "14" & orange}, File.ReadAllLines(file1))
+                Assert.Equal({dd(day1) & orange, dd(day3) & orange}, File.ReadAllLines(file1))
                 ' 日付の背景色を消去: the ticked day is cleared, the unticked one stays
                 Ui.Answer(Use(Of dlgCheckListBox)(Sub(c)
-                                                      Assert.Equal({ym & "10 ", ym & "14 "}, c.clbSelectData.Items.Cast(Of String))
+                                                      Assert.Equal({dd(day1) & " ", dd(day3) & " "}, c.clbSelectData.Items.Cast(Of String))
                                                       c.clbSelectData.SetItemChecked(0, False) : c.btnOK.PerformClick()
                                                   End Sub))
                 d.tsmAllClearDayColor.PerformClick()
-                Assert.Equal({ym & "10" & orange}, File.ReadAllLines(file1))
+                Assert.Equal({dd(day1) & orange}, File.ReadAllLines(file1))
                 ' a later paint keeps the cleared day cleared
                 PickColour(Color.Pink)
-                DayEvent(16) : d.tsbColorDay.PerformClick()
-                Assert.Equal({ym & "10" & orange, ym & "16 " & Color.Pink.ToArgb}, File.ReadAllLines(file1))
+                DayEvent(day4) : d.tsbColorDay.PerformClick()
+                Assert.Equal({dd(day1) & orange, dd(day4) & " " & Color.Pink.ToArgb}, File.ReadAllLines(file1))
                 Restart()
-                Assert.Equal(Color.Orange.ToArgb, DayLabel(10).BackColor.ToArgb)
-                Assert.Equal(Color.Pink.ToArgb, DayLabel(16).BackColor.ToArgb)
+                Assert.Equal(Color.Orange.ToArgb, DayLabel(day1).BackColor.ToArgb)
+                Assert.Equal(Color.Pink.ToArgb, DayLabel(day4).BackColor.ToArgb)
                 Done()
             End Sub)
     End Sub
