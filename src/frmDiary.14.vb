@@ -195,7 +195,7 @@ Partial Public Class frmDiary
         Dim iSelectIndex As Integer
 
         ' GridViewRowCount was set by the Click handler, which Windows Forms raises before
-        ' DoubleClick, so it points to the first row of the clicked day.
+        ' DoubleClick, so it points to the first row that the clicked day's page lists.
         iRows = clsDiaryData.GridViewRowCount
 
         ' When the day has no entries, a new note starts without asking.
@@ -219,9 +219,8 @@ Partial Public Class frmDiary
                         '選択された行が返される
                         iSelectIndex = dlgSelectBox.lsbTitiles.SelectedIndex
                         If iSelectIndex <> -1 Then
-                            ' The chosen title's index is added to the day's first row. For
-                            ' example, first row 5 with the third title (index 2) gives row 7.
-                            iRows = iRows + iSelectIndex
+                            ' The chosen title's index gives its row among those the day's page lists.
+                            iRows = lstDayRows(iSelectIndex)
 
                             'GridViewとWebデータを一致させる
                             OneDayDataWeb(iRows)

@@ -134,6 +134,7 @@ Partial Public Class frmDiary
         bCtgFlg = False
 
         My.Forms.dlgSelectBox.lsbTitiles.Items.Clear()
+        lstDayRows.Clear()
 
         If sDiaryTitle = "" Then
             sWebHeader = sWebHeader.Replace("@name", "新しいノート")
@@ -173,6 +174,7 @@ Partial Public Class frmDiary
                     '　リストボックスに記事タイトルを追加する
                     '        日記表示時に現在表示している記事リストを表示している
                     My.Forms.dlgSelectBox.lsbTitiles.Items.Add(dgvOneMonthData(3, iRow).Value)
+                    lstDayRows.Add(iRow)
                     sDisplayAllData = sDisplayAllData & "<br>" & sDisplayData
 
                 End If
@@ -213,7 +215,7 @@ Partial Public Class frmDiary
         ' リストの0行目の内容を編集する場合、
         ' リストの0行目のデータをdgvDisplayDataAllに複写する
         If iDayDataCount >= 1 Then
-            clsDiaryData.GridViewRowCount = RowCount(clsDayDate.cloverDay)
+            clsDiaryData.GridViewRowCount = lstDayRows(0)   '表示した最初の記事の行
 
             If iDayDataCount > 1 Then
                 tsbDisplayFB.Enabled = True
@@ -288,7 +290,7 @@ Partial Public Class frmDiary
 
         If cobCategoryDisplay.Text = "表示条件なし" Then
             checkDisplayCategory = True
-        ElseIf InStr(sDayCategory, cobCategoryDisplay.Text) <> 0 Then
+        ElseIf Array.IndexOf(Split(Replace(sDayCategory, "；", ";"), ";"), cobCategoryDisplay.Text) >= 0 Then  '分類名の一部ではなく、分類名と一致するか
             checkDisplayCategory = True
         End If
 

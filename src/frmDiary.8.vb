@@ -654,8 +654,7 @@ Partial Public Class frmDiary
         iRowCount = clsDiaryData.GridViewRowCount
 
         ' A single selected entry is cleared directly. When several entries share the day, the
-        ' user picks one, and its list index is added to GridViewRowCount. This relies on that
-        ' day's entries being consecutive rows in the order the dialog lists them.
+        ' user picks one, and the row listed at its index (lstDayRows) is cleared.
         If iDayDataCount >= 1 And tsbDisplayFB.Enabled = False Then
             clearDayData(iRowCount)
         ElseIf iDayDataCount > 1 And tsbDisplayFB.Enabled = True Then
@@ -663,7 +662,7 @@ Partial Public Class frmDiary
                 Dim iSelect As Integer
                 iSelect = dlgSelectBox.lsbTitiles.SelectedIndex
                 If iSelect <> -1 Then
-                    iRowCount = iRowCount + iSelect
+                    iRowCount = lstDayRows(iSelect)
                     tsbDisplayFB.Enabled = False
                     OneDayDataWeb(iRowCount)
                     clearDayData(iRowCount)
@@ -789,8 +788,7 @@ Partial Public Class frmDiary
         ' -1 means no entry row is selected.
         If iRowCount <> -1 Then
             Try
-                ' Same selection rule as clearDateData: index from the dialog plus
-                ' GridViewRowCount.
+                ' Same selection rule as clearDateData: the row listed at the dialog's index.
                 If iDayDataCount >= 1 And tsbDisplayFB.Enabled = False Then
                     ContinueWrite(iRowCount)
                 ElseIf iDayDataCount > 1 And tsbDisplayFB.Enabled = True Then
@@ -798,7 +796,7 @@ Partial Public Class frmDiary
                         Dim iSelect As Integer
                         iSelect = dlgSelectBox.lsbTitiles.SelectedIndex
                         If iSelect <> -1 Then
-                            iRowCount = iRowCount + iSelect
+                            iRowCount = lstDayRows(iSelect)
                             tsbDisplayFB.Enabled = False
                             OneDayDataWeb(iRowCount)
                             ContinueWrite(iRowCount)

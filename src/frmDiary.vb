@@ -167,6 +167,7 @@ Partial Public Class frmDiary
     ''' String.
     ''' </summary>
     Dim iDayDataCount As Integer
+    Dim lstDayRows As New List(Of Integer)  '表示中の日の記事の行（dlgSelectBoxのリスト順）
     Dim sWebHeader2 As String
 
     Dim bBNButtonSW As Boolean

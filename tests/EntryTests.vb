@@ -412,6 +412,22 @@ Public Class EntryTests
             End Sub))
             d.tsbNewWrite.PerformClick()
             Assert.Contains(">ctg" & vbCrLf & "job;jo" & vbCrLf, Read(MonthFile(data)))
+            ' the filter takes whole names, and an entry is edited as the filter lists it
+            Write(9, "r", "bodyr", "renew") : Write(11, "f", "bodyf", "home") : Write(11, "g", "bodyg", "new") : Write(11, "h", "bodyh", "new")
+            Write(13, "i", "bodyi", "home") : Write(13, "j", "bodyj", "new")
+            d.cobCategoryDisplay.SelectedItem = "new"
+            Assert.False(DayLabel(9).Font.Bold) : Assert.True(DayLabel(11).Font.Bold)
+            Dim edited As New List(Of String)
+            Dim cancel = Use(Of frmNote)(Sub(n)
+                edited.Add(n.txtTitle.Text) : n.btnCancel.PerformClick()
+            End Sub)
+            DayEvent(11)
+            Ui.Answer(Pick(1), cancel, Reply(DialogResult.Yes))
+            d.tsbWrite.PerformClick()
+            DayEvent(13)
+            Ui.Answer(cancel, Reply(DialogResult.Yes))
+            d.tsbWrite.PerformClick()
+            Assert.Equal({"h", "j"}, edited)
             Done()
         End Sub)
     End Sub
