@@ -315,7 +315,7 @@ Public Class frmDisplayAll
                 iPosi = InStr(iCount + 1, txtCategory.Text, ";") - 1
                 If iPosi = -1 Then iPosi = Len(txtCategory.Text)
                 sCatBuf = Mid(txtCategory.Text, iCount + 1, iPosi - iCount)
-                If InStr(vbCrLf & txtcmpCategory.Text, vbCrLf & sCatBuf & vbCrLf) = 0 Then
+                If Array.IndexOf(txtcmpCategory.Lines, sCatBuf) < 0 Then
                     txtcmpCategory.Text = txtcmpCategory.Text & sCatBuf & vbCrLf
                 End If
                 iCount = iCount + sCatBuf.Length + 1 '前後に";"があるため１を足す

@@ -155,11 +155,12 @@ Public Class EntryTests
         Ui.Run(Sub()
             Dim data = StartNew("clover_data_e9")
             Dim d = Forms.frmDiary
+            ' right-click on the selected day deletes its entry
+            Dim del = Sub(n As Integer)
+                          DayEvent(n) : Ui.Answer(Reply(DialogResult.Yes)) : DayEvent(n, "OnMouseUp", MouseButtons.Right)
+                      End Sub
             For Each n In {3, 5, 7}
-                Write(n, "t" & n, "body" & n)
-                DayEvent(n)
-                Ui.Answer(Reply(DialogResult.Yes))
-                DayEvent(n, "OnMouseUp", MouseButtons.Right)
+                Write(n, "t" & n, "body" & n) : del(n)
             Next
             Assert.False(File.Exists(MonthFile(data)))
             ' restore the first, delete the second, close
@@ -186,9 +187,6 @@ Public Class EntryTests
             Assert.False(File.Exists(Path.Combine(data, "Dustbin.txt")))
             Assert.False(d.tsbDustbin.Visible)
             ' fault 2: an entry restored to a month without a file is alone in it, whatever was restored before
-            Dim del = Sub(n As Integer)
-                          DayEvent(n) : Ui.Answer(Reply(DialogResult.Yes)) : DayEvent(n, "OnMouseUp", MouseButtons.Right)
-                      End Sub
             Write(11, "t11", "body11") : del(11)
             d.btnBackMonth.PerformClick() : Write(20, "p", "bodyp") : del(20) : d.btnForwardMonth.PerformClick()
             Assert.False(File.Exists(MonthFile(data, Today.AddMonths(-1))))
