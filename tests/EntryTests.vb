@@ -46,19 +46,6 @@ Public Class EntryTests
         End Sub)
     End Function
 
-    ''' <summary>Builds the page of a body on a thread of its own: an endless loop fails the test and leaves the UI thread free.</summary>
-    Private Shared Sub PageEnds(body As String)
-        Dim d = Forms.frmDiary
-        Dim t As New Threading.Thread(Sub()
-                                          Try
-                                              d.makeWebpageData(body)
-                                          Catch ex As Exception
-                                          End Try
-                                      End Sub) With {.IsBackground = True}
-        t.Start()
-        Assert.True(t.Join(20000), "endless loop")
-    End Sub
-
     <Fact>
     Public Sub J06_NewEntriesOnTwoDays()
         Ui.Run(Sub()
@@ -218,7 +205,11 @@ Public Class EntryTests
     Public Sub J10_PicturesAndLink()
         Ui.Run(Sub()
             Dim data = StartNew("clover_data_e10")
-            Dim png = Path.Combine(Path.GetTempPath(), "clover_e10.png")
+            ' Mono's file dialog can hang on Open while it makes thumbnails of the pictures in the folder
+            ' it shows (the last one used): each picture is in that folder only while it is picked
+            Dim pics = Path.Combine(Path.GetTempPath(), "clover-pics-" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(Path.Combine(pics, "gone"))
+            Dim png = Path.Combine(pics, "clover_e10.png")
             Dim bmp As New Drawing.Bitmap(8, 6)
             bmp.Save(png, Drawing.Imaging.ImageFormat.Png)
             DayEvent(3)
@@ -241,6 +232,7 @@ Public Class EntryTests
                 l.OK_Button.PerformClick()
             End Sub))
             Forms.frmDiary.tsbNewWrite.PerformClick()
+            File.Delete(png)
             Dim txt = Read(MonthFile(data))
             Dim stem = Today.ToString("yyyyMM") & "03_"
             For Each f In {"0.png", "1.jpg"}
@@ -252,8 +244,8 @@ Public Class EntryTests
             Dim html = Forms.frmDiary.txtMotoHP.Text.Replace("\", "/")
             Assert.Contains("<img src=""" & data & "/diary_img/" & stem & "1.jpg""", html)
             Assert.Contains("<a href=""http://example.com/"">", html)
-            ' fault 12: a picture whose file is gone by OK is told of, and the pasted one after it is still saved
-            Dim gone = Path.Combine(Path.GetTempPath(), "clover_e10b.png")
+            ' fault 12: a picture whose file is gone by OK is told of, and the picture after it is still saved
+            Dim gone = Path.Combine(pics, "gone", "clover_e10b.png")
             bmp.Save(gone, Drawing.Imaging.ImageFormat.Png)
             DayEvent(5)
             Captions.Clear()
@@ -261,25 +253,19 @@ Public Class EntryTests
                 n.txtComment.Text = "gone "
                 n.tsbLoadPic.PerformClick()
                 File.Delete(gone)
-                Clipboard.SetImage(bmp)
-                n.tsbPaste.PerformClick()
+                bmp.Save(png, Drawing.Imaging.ImageFormat.Png)
+                n.tsbLoadPic.PerformClick()
                 n.btnOK.PerformClick()
             End Sub),
                 Type(gone), Use(Of dlgDisplayPic)(Sub(p) p.btnOK.PerformClick()),
-                Use(Of dlgDisplayPic)(Sub(p)
-                ' as above; the paste takes the first or the second box
-                For Each pb In {Forms.frmNote.PictureBox1, Forms.frmNote.PictureBox2}
-                    If pb.Image Is Nothing Then pb.Image = bmp
-                Next
-                p.btnOK.PerformClick()
-            End Sub), Said())
+                Type(png), Use(Of dlgDisplayPic)(Sub(p) p.btnOK.PerformClick()), Said())
             Forms.frmDiary.tsbNewWrite.PerformClick()
+            File.Delete(png)
             Assert.Equal({"書き込みエラー"}, Captions)
             Dim stem5 = Today.ToString("yyyyMM") & "05_"
-            Assert.Contains("[[img:" & stem5 & "1.jpg]]", Read(MonthFile(data)))
-            Assert.True(File.Exists(Path.Combine(data, "diary_img", stem5 & "1.jpg")))
-            ' a secure link keeps its address; tags left open stay text, and the page is still made
-            PageEnds("[[link:https://example.org/|ex]] [[link:nobar") : PageEnds("[[img:x.png [[link:a|b")
+            Assert.Contains("[[img:" & stem5 & "1.png]]", Read(MonthFile(data)))
+            Assert.True(File.Exists(Path.Combine(data, "diary_img", stem5 & "1.png")))
+            ' a secure link keeps its address; tags left open stay text (an endless loop times the test out)
             Write(5, "l", "[[link:https://example.org/|ex]] [[link:nobar") : Write(7, "o", "[[img:x.png [[link:a|b")
             DayEvent(5)
             Assert.Contains("<a href=""https://example.org/"">ex</a>  [[link:nobar", Forms.frmDiary.txtMotoHP.Text)

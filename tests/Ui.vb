@@ -34,6 +34,9 @@ Friend Module Ui
     ''' <summary>Runs the action on the UI thread; fails after two minutes.</summary>
     Sub Run(action As Action)
         start()
+        ' libgdiplus can corrupt its heap (and hang the run) when the finalizer frees fonts while the UI
+        ' thread makes new ones: the garbage is finalized here, while the UI thread waits
+        GC.Collect() : GC.WaitForPendingFinalizers()
         Dim err As Exception = Nothing
         Dim done As New ManualResetEvent(False)
         host.BeginInvoke(New MethodInvoker(
