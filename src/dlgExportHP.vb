@@ -21,7 +21,7 @@ Public Class dlgExportHP
         End With
     End Sub
 
-    ' DisplayDayWeb (frmDiary.7.vb) builds one day the same way: header, entries joined by <br>, footer.
+    ' DisplayDayWeb (frmDiary.DayPage.vb) builds one day the same way: header, entries joined by <br>, footer.
     Private Sub writeHtmlFile(ByVal sfName As String)
         Dim irowCount As Integer
         Dim sHeader As String

@@ -260,7 +260,6 @@ Partial Public Class frmDiary
         Dim i As Integer
         Dim iListCount As Integer
         Dim currentVersion As Version
-        Dim sINIFormWindowStyle As String
         Dim t As FormWindowState
 
         sAP = "FormStyle"
@@ -326,7 +325,6 @@ Partial Public Class frmDiary
         Dim iStyleDump As Integer
 
         Dim i As Integer
-        Dim iListCount As Integer
 
         sADT = "DiaryData"
         sAP = clsDiaryData.StyleFolder

@@ -495,7 +495,6 @@ Partial Class frmDiary
 
 	Private Sub getDiaryData()
 
-		Dim iGetString As Integer
 		Dim GetElement As New StringBuilder
 		If Me.sDiaryDataFolderName = "" Then
 			Exit Sub

@@ -78,7 +78,6 @@ Partial Public Class frmDiary
                     sBackupFolderName = sDiaryDataFolderName & "\" & sDataFolderName & "_backup"
                 Else
                     Dim sBackGetFolderName As String = ""
-                    Dim sBufff As String
                     With fbdclover
                         .Description = "バックアップの場所を指定してください"
                     End With

@@ -1,13 +1,7 @@
-Imports clover.clsFileSettings
-Imports clover.clsFolderSettings
-Imports clover.clsDiaryData
-Imports clover.clsDayDate
-
 Partial Public Class frmDiary
     Inherits System.Windows.Forms.Form
 
     Public Sub setDataToDataGridView(ByVal txtObject As Object, ByVal dgvObject As Object)
-        Dim iLineCount As Integer           '----- 行数
         Dim iHBTitleIndex As Integer        '----- HBのインデックス
         '------ 開始制御文字列
         Dim iHBDataStartIndex As Integer    '----- HBのスタートインデックス
@@ -19,7 +13,6 @@ Partial Public Class frmDiary
         Dim sDiaryAllData As String = ""        '----- 全文字列
         Dim sDiaryOneData As String = ""        '----- １記事
         Dim sDiaryLableData(5) As String        '----- タイトルを格納する配列
-        Dim strIndex As Integer             '----- 文字列のインデックスを格納する変数
         Dim iLen As Integer                 '----- 文字列の長さ
 
         dgvObject.Rows.Clear()

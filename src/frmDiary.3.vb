@@ -1,4 +1,0 @@
-Partial Public Class frmDiary
-    Inherits System.Windows.Forms.Form
-
-End Class
