@@ -15,9 +15,6 @@ Partial Public Class frmDiary
     Public sDiaryDataFolderName As String = ""  '日記データフォルダ名
     Public sDiaryDataHIDFileName As String = ""  '月暗号化ファイル保存名
     Public scloverINIFileName As String = ""    'cloverINIファイル情報
-    ''' <summary>
-    ''' Upper bound 30 gives 31 elements, indices 0 to 30.
-    ''' </summary>
     Private sHolidayName(30) As String
     Private sAutoRunSW As String = "False"         'cloverカスタム入力デバイスをいれたときに起動
 

@@ -202,7 +202,6 @@ Partial Public Class frmDiary
         ' testNewDiary returns "" when clover.ini already exists, so none of the cases run.
         sDataKind = testNewDiary()
         Select Case sDataKind
-            ' WriteAllText with append False replaces any existing file with the template text.
             Case "NewDiary"  '新しいcloverフォルダー
                 'iniファイルの作成
                 My.Computer.FileSystem.WriteAllText(scloverINIFileName, txtINIFileData.Text, False, System.Text.Encoding.Default)
@@ -315,7 +314,6 @@ Partial Public Class frmDiary
                 '説明文
                 .Description = sTitle
 
-                ' SelectedPath is taken only on OK, so Cancel returns "".
                 If .ShowDialog = DialogResult.OK Then
                     sFolderName = fbdclover.SelectedPath
                 End If
@@ -364,8 +362,6 @@ Partial Public Class frmDiary
     Private Sub setCalenderFontData()
         Dim iFontSize As Integer
         Dim sHIDFileName As New StringBuilder
-        ' The same buffer is reused for both reads; each call replaces its contents. Values longer
-        ' than 255 characters are cut off.
         sHIDFileName.Capacity = 256
         Dim iDummy As Integer
         Dim sFontname As String
@@ -594,10 +590,6 @@ Partial Public Class frmDiary
         setDateDataGridView(dgvJoinOneMothData)
     End Sub
 
-    ''' <summary>
-    ''' The parameter is untyped, so members bind at run time. Any object passed needs ColumnCount,
-    ''' Columns and Rows.
-    ''' </summary>
     Private Sub setDateDataGridView(ByVal dgvObjectName)
         With dgvObjectName
             .ColumnCount = 6
@@ -609,7 +601,6 @@ Partial Public Class frmDiary
             .Columns(4).HeaderText = "Category"
             .Columns(5).HeaderText = "Comment"
 
-            ' Clears the rows but keeps the six columns just set up.
             .Rows.Clear()
         End With
     End Sub
@@ -647,7 +638,6 @@ Partial Public Class frmDiary
         tsslblSelectDateData.Text = ""
         '削除処理
         tsbErase.Visible = False
-        ' The character-code menu stays disabled until a diary is opened.
         tsbDisplayFB.Enabled = False
 
         '戻る、進むボタン
@@ -774,7 +764,6 @@ Partial Public Class frmDiary
     '土日+今月、来月テーブルのクリア
     Private Sub ClearHoliday()
         Dim i As Integer
-        ' Clears entries 0 to 30, so sHolidayName must hold at least 31 elements.
         For i = 0 To 30
             sHolidayName(i) = ""
         Next

@@ -703,8 +703,6 @@ Partial Class frmDiary
 	''' <param name="txtObject">取り込むデータテキストボックス</param>
 	''' <param name="dgvObject">取り込むデータグリッドビュー</param>
 	Private Sub LoadMonthData(ByVal filename As String, ByVal txtObject As Object, ByVal dgvObject As Object)
-		' txtObject and dgvObject are late-bound, so the members used here must exist on the
-		' objects passed in.
 		txtObject.Clear()
 
 		If My.Computer.FileSystem.FileExists(filename) Then

@@ -7,16 +7,8 @@ Imports System.Runtime.InteropServices
 Partial Public Class frmDiary
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Holds non-control components, such as the tooltip, that belong to this form and not to any
-    ''' control's collection.
-    ''' </summary>
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets methods attach with Handles clauses; assigning a new object to one of these
-    ''' fields moves those handlers to it, and assigning Nothing detaches them.
-    ''' </summary>
     Friend WithEvents msclover As MenuStrip
     Friend WithEvents ssclover As StatusStrip
     Friend WithEvents dgvOneMonthData As DataGridView
@@ -47,10 +39,6 @@ Partial Public Class frmDiary
     Friend WithEvents txtStyleHtmlEx As TextBox
     Friend WithEvents dgvDisplayDataAll As DataGridView
     Friend WithEvents tsmPrint As ToolStripMenuItem
-    ''' <summary>
-    ''' Though named like a menu item, this field is a ToolStripSeparator and cannot be clicked or
-    ''' carry text.
-    ''' </summary>
     Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
     Friend WithEvents tsmHelp As ToolStripMenuItem
     Friend WithEvents tsmDiaryOperation As ToolStripMenuItem
@@ -96,10 +84,6 @@ Partial Public Class frmDiary
     Friend WithEvents tsmFontSizeXLarge As ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem9 As ToolStripSeparator
     Friend WithEvents ToolStripMenuItem10 As ToolStripSeparator
-    ''' <summary>
-    ''' The calendar is a plain Panel, not a MonthCalendar control, so the layout and day selection
-    ''' of its labels are left to the form's own code.
-    ''' </summary>
     Friend WithEvents myMonthCalendar As Panel
     Friend WithEvents Label1 As Label
     Friend WithEvents Label2 As Label
@@ -113,10 +97,6 @@ Partial Public Class frmDiary
     Friend WithEvents btnForwardMonth As Button
     Friend WithEvents btnBackMonth As Button
     Friend WithEvents lblYMData As Label
-    ''' <summary>
-    ''' The day labels are named by two digits, the first from 0 to 5 and the second from 0 to 6,
-    ''' giving 42 fields (6 times 7).
-    ''' </summary>
     Friend WithEvents lblDay26 As Label
     Friend WithEvents lblDay25 As Label
     Friend WithEvents lblDay24 As Label
@@ -162,10 +142,6 @@ Partial Public Class frmDiary
     Public sWebMain As String
     Public sDiaryTitle As String
 
-    ''' <summary>
-    ''' Class fields start at their type's default: 0 for Integer, False for Boolean and Nothing for
-    ''' String.
-    ''' </summary>
     Dim iDayDataCount As Integer
     Dim lstDayRows As New List(Of Integer)  '表示中の日の記事の行（dlgSelectBoxのリスト順）
     Dim sWebHeader2 As String
@@ -175,10 +151,6 @@ Partial Public Class frmDiary
     Dim sMemo As String
     Dim sSelectCategory As String
 
-    ''' <summary>
-    ''' Stays Nothing until a Font is assigned, so any code that uses it must check for Nothing
-    ''' first.
-    ''' </summary>
     Dim CalenderFont As Font
 
     '動的に生成するカレンダーのラベル用の配列
@@ -186,9 +158,6 @@ Partial Public Class frmDiary
 
     ' DocumentCompleted_Flg
     Dim DocumentCompleted_Flg As Boolean
-    ''' <summary>
-    ''' Stays Nothing until a page address is assigned.
-    ''' </summary>
     Dim open_page_url As String
 
 End Class
