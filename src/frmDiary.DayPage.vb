@@ -157,9 +157,9 @@ Partial Public Class frmDiary
 
                     sDisplayData = sWebMain
 
-                    sDisplayData = sDisplayData.Replace("@title", System.Net.WebUtility.HtmlEncode(CStr(dgvOneMonthData(3, iRow).Value))).ToString
+                    sDisplayData = sDisplayData.Replace("@title", System.Net.WebUtility.HtmlEncode(CStr(dgvOneMonthData(3, iRow).Value)))
                     sDisplayData = sDisplayData.Replace("@date", Format(CDate(dgvOneMonthData(1, iRow).Value), "yyyy/MM/dd (ddd)"))
-                    sDisplayData = sDisplayData.Replace("@category", System.Net.WebUtility.HtmlEncode(CStr(dgvOneMonthData(4, iRow).Value))).ToString
+                    sDisplayData = sDisplayData.Replace("@category", System.Net.WebUtility.HtmlEncode(CStr(dgvOneMonthData(4, iRow).Value)))
                     sDisplayData = sDisplayData.Replace("@content", txtMotoHP.Text)
 
                     iDayDataCount = iDayDataCount + 1
