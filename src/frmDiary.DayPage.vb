@@ -516,7 +516,6 @@ Partial Public Class frmDiary
         Dim strLinkHTML As String
         Dim strCommentData As String
         Dim sNamePath As String
-        Dim sSetName As String
         Dim sVaribleNames As String
 
         ' i初期値
@@ -542,7 +541,6 @@ Partial Public Class frmDiary
             ' [[link:が存在する場合
             '   1文字が"["かを判断する
             '       "["の場合、フラグを1にして、次の処理へ
-            sSetName = ""
             sNamePath = ""
             strChar = ""
             sVaribleNames = ""

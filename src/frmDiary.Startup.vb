@@ -198,10 +198,8 @@ Partial Public Class frmDiary
     Private Sub setINIFile()
         Dim sNewFolder As String = ""
 
-        Dim sDataKind As String = ""
         ' testNewDiary returns "" when clover.ini already exists, so none of the cases run.
-        sDataKind = testNewDiary()
-        Select Case sDataKind
+        Select Case testNewDiary()
             Case "NewDiary"  '新しいcloverフォルダー
                 'iniファイルの作成
                 My.Computer.FileSystem.WriteAllText(scloverINIFileName, txtINIFileData.Text, False, System.Text.Encoding.Default)
@@ -424,7 +422,6 @@ Partial Public Class frmDiary
     Private Sub checkPassword()
         Dim iCount As Integer
         Dim sHIDFileName As New StringBuilder
-        Dim sPassword As String = ""
 
         If sDiaryDataHIDFileName <> "" Then
             Try
@@ -458,7 +455,6 @@ Partial Public Class frmDiary
     Private Function checkPassword(ByVal sHIDFileName As String) As Boolean
         Dim iCount As Integer
         Dim sHIDFileName1 As New StringBuilder
-        Dim sPassword As String = ""
         Dim bReturn As Boolean
         Dim sOldDiaryDataHIDFileName As String = ""
 
@@ -499,7 +495,6 @@ Partial Public Class frmDiary
     Private Sub getCharacterCode()
         Dim iCount As Integer
         Dim sHIDFileName As New StringBuilder
-        Dim sPassword As String = ""
 
         If sDiaryDataHIDFileName <> "" Then
             Try
@@ -772,15 +767,8 @@ Partial Public Class frmDiary
 
     'cloverフォルダー名　の取得 2015/3/13
     Private Sub getcloverFolderName()
-        Dim sCurrentFolderPathName As String
-        Dim sReturnFolderName As String = ""
-
         'My.Computer.FileSystem.CurrentDirectoryはフォルダー名
-        sCurrentFolderPathName = (My.Computer.FileSystem.CurrentDirectory)
-
-        sReturnFolderName = sCurrentFolderPathName
-
-        scloverExeFolderName = sReturnFolderName
+        scloverExeFolderName = My.Computer.FileSystem.CurrentDirectory
         scloverINIFileName = scloverExeFolderName & "\clover.ini"
     End Sub
 

@@ -340,8 +340,7 @@ Partial Class frmDiary
 			cloverFolder = cloverDataFolderName()
 			' InputBox returns "" on Cancel, so an empty name aborts without creating anything.
 			If cloverFolder = "" Then Exit Function
-			Dim sFile As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + cloverFolder
-			bWirteData = My.Computer.FileSystem.DirectoryExists(sFile)
+			bWirteData = My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + cloverFolder)
 			If sMyFolderName = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + cloverFolder Then
 				MessageBox.Show("現在開いています", "思いつくノート", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Exit Function
@@ -495,7 +494,6 @@ Partial Class frmDiary
 
 	Private Sub getDiaryData()
 
-		Dim GetElement As New StringBuilder
 		If Me.sDiaryDataFolderName = "" Then
 			Exit Sub
 		End If
