@@ -75,13 +75,13 @@ Partial Public Class frmDiary
         Dim iCntID As Integer
         Dim iMonth As Integer
         Dim iYear As Integer
-        Dim iBeforeDay As Integer
+        Dim iNextDay As Integer
         Dim iDay As Integer
 
         dgvObject.Sort(dgvObject.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
 
         iDay = 0
-        iBeforeDay = 0
+        iNextDay = 0
         iCntID = 0
 
         For iRow = 0 To dgvObject.RowCount - 2
@@ -92,12 +92,12 @@ Partial Public Class frmDiary
 
             dgvObject.Item(0, iRow).Value = (iYear * iYearDataCNumber) + (iMonth * iMonthDataCNumber) + (iDay * iDayDataCNumber) + iCntID
 
-            iBeforeDay = Microsoft.VisualBasic.DateAndTime.Day(CDate(dgvObject.Item(1, iRow + 1).Value))
+            iNextDay = Microsoft.VisualBasic.DateAndTime.Day(CDate(dgvObject.Item(1, iRow + 1).Value))
             If dgvObject.Item(1, iRow + 1).Value = Nothing Then
-                iBeforeDay = 0
+                iNextDay = 0
             End If
 
-            If iDay = iBeforeDay AndAlso CDate(dgvObject.Item(1, iRow + 1).Value).Date = CDate(dgvObject.Item(1, iRow).Value).Date Then
+            If iDay = iNextDay AndAlso CDate(dgvObject.Item(1, iRow + 1).Value).Date = CDate(dgvObject.Item(1, iRow).Value).Date Then
                 iCntID = iCntID + 1
             Else
                 iCntID = 0
@@ -116,9 +116,9 @@ Partial Public Class frmDiary
     End Sub
     Private Sub DisplayDayWeb()
 
-        Dim iRowCountData As Integer                        '----- DGVの行数
+        Dim iDayCNumber As Integer                          '----- DGVの行数
         Dim iRow As Integer                                 '----- DGVの行数
-        Dim iHourData As Integer                            '----- GVのデータ年月日
+        Dim iRowCNumber As Integer                          '----- GVのデータ年月日
         Dim sCategory As String                             '----- DGVの分類
         Dim sDisplayAllData As String = ""                  '----- 日記データ格納変数
         Dim sDisplayData As String = ""                     '----- 日記データ格納変数２
@@ -135,16 +135,16 @@ Partial Public Class frmDiary
             sWebHeader = sWebHeader.Replace("@name", sDiaryTitle)
         End If
 
-        iRowCountData = clsDayDate.calenderYear * iYearDataCNumber + clsDayDate.calenderMonth * iMonthDataCNumber + clsDayDate.calenderDay * iDayDataCNumber
+        iDayCNumber = clsDayDate.calenderYear * iYearDataCNumber + clsDayDate.calenderMonth * iMonthDataCNumber + clsDayDate.calenderDay * iDayDataCNumber
 
         iDayDataCount = 0
         For iRow = 0 To dgvOneMonthData.RowCount - 2
 
-            iHourData = CInt(dgvOneMonthData(0, iRow).Value)
+            iRowCNumber = CInt(dgvOneMonthData(0, iRow).Value)
 
             ' DGVの行の年月日とカレンダーの年月日を比較する
             '　年月日が一致したら、その行の年月日を文字列として変数に入れる
-            If iHourData - iRowCountData >= 0 And iHourData - iRowCountData < iDayDataCNumber Then
+            If iRowCNumber - iDayCNumber >= 0 And iRowCNumber - iDayCNumber < iDayDataCNumber Then
 
                 sCategory = dgvOneMonthData(4, iRow).Value.ToString
                 bCtgFlg = checkDisplayCategory(sCategory)
@@ -388,7 +388,7 @@ Partial Public Class frmDiary
         '******************************************************
 
         Dim i As Integer
-        Dim n2 As Integer
+        Dim iSizeKind As Integer
         Dim strIMGFolder As String
         Dim strChar As String
         Dim strHedder As String
@@ -411,7 +411,7 @@ Partial Public Class frmDiary
         strImgHTML = ""
         strIMGSize = ""
 
-        n2 = 0
+        iSizeKind = 0
 
         ' 写真データがないか調査する
         '   データがあれば、Web用HTMLに変換する
@@ -432,7 +432,7 @@ Partial Public Class frmDiary
             strChar = ""
             strIMGSize = ""
 
-            n2 = 0
+            iSizeKind = 0
 
             '           次の文字が"img:"なら、ファイル名とみなす                    
             '                "img:"でなければ、同じ処理を繰り返す
@@ -444,14 +444,14 @@ Partial Public Class frmDiary
 
                 If strChar = "|" Then
                     If Mid(txtCommentData.Text, i + 1, 3) = "scl" Then
-                        n2 = 1
+                        iSizeKind = 1
                     ElseIf Mid(txtCommentData.Text, i + 1, 3) = "act" Then
-                        n2 = 2
+                        iSizeKind = 2
                     End If
                 End If
 
                 ' |があったら、それ以降文字列をヘッダーに格納する
-                If n2 = 0 Then
+                If iSizeKind = 0 Then
                     strHedder = strHedder & strChar
                 Else
                     '               |を分割した後もファイル名を含んでいる
@@ -473,13 +473,13 @@ Partial Public Class frmDiary
 
                 strIMGLine = strIMGLine & "]"
 
-                If n2 = 0 Then
+                If iSizeKind = 0 Then
                     strHedder = strHedder & "]"
                     strIMGSize = "100"
-                ElseIf n2 = 1 Then
+                ElseIf iSizeKind = 1 Then
                     strHedder = strHedder & "]]"
                     strIMGSize = Mid$(strIMGSize, 6, Len(strIMGSize) - 6)
-                ElseIf n2 = 2 Then
+                ElseIf iSizeKind = 2 Then
                     strHedder = strHedder & "]"
                     strIMGSize = "0"
                 End If
@@ -516,7 +516,7 @@ Partial Public Class frmDiary
         Dim strLinkHTML As String
         Dim strCommentData As String
         Dim sNamePath As String
-        Dim sVaribleNames As String
+        Dim sLinkName As String
 
         ' i初期値
         i = 0
@@ -543,7 +543,7 @@ Partial Public Class frmDiary
             '       "["の場合、フラグを1にして、次の処理へ
             sNamePath = ""
             strChar = ""
-            sVaribleNames = ""
+            sLinkName = ""
 
             ' リンク先を取得するループ
 
@@ -561,7 +561,7 @@ Partial Public Class frmDiary
                 If strChar = "]" Then
                     Exit Do
                 End If
-                sVaribleNames = sVaribleNames & strChar
+                sLinkName = sLinkName & strChar
                 i = i + 1
             Loop While strChar <> "]" And strChar <> ""
 
@@ -571,13 +571,13 @@ Partial Public Class frmDiary
 
 
                 If InStr(sNamePath, "http:") > 0 Or InStr(sNamePath, "https:") > 0 Then
-                    strLinkHTML = "<a href=""" & sNamePath.Substring(7, sNamePath.Length - 8) & """>" & sVaribleNames & "</a> "
+                    strLinkHTML = "<a href=""" & sNamePath.Substring(7, sNamePath.Length - 8) & """>" & sLinkName & "</a> "
                 Else
 
-                    strLinkHTML = "<a href=""" & "file:///" & sNamePath.Substring(7, sNamePath.Length - 8) & """>" & sVaribleNames & "</a> "
+                    strLinkHTML = "<a href=""" & "file:///" & sNamePath.Substring(7, sNamePath.Length - 8) & """>" & sLinkName & "</a> "
                 End If
 
-                sNamePath = sNamePath & sVaribleNames & "]]"
+                sNamePath = sNamePath & sLinkName & "]]"
 
                 strCommentData = txtCommentData.Text
                 strCommentData = strCommentData.Replace(sNamePath, strLinkHTML)

@@ -339,8 +339,8 @@ Partial Public Class frmDiary
 
     '自動起動チェック
     Private Function checkAutoRunSW() As String
-        Dim sHIDFileName As New StringBuilder
-        sHIDFileName.Capacity = 256
+        Dim sbAutoRun As New StringBuilder
+        sbAutoRun.Capacity = 256
         Dim iDummy As Integer
         Dim sReturnSW As String = "False"
         Try
@@ -348,8 +348,8 @@ Partial Public Class frmDiary
             bReturn = My.Computer.FileSystem.FileExists(scloverINIFileName)
             If bReturn = True Then
                 'iniファイルから書き込みスイッチを取り出す
-                iDummy = GetPrivateProfileString("SetDataS", "AutoRun", "", sHIDFileName, sHIDFileName.Capacity, scloverINIFileName)
-                sReturnSW = sHIDFileName.ToString
+                iDummy = GetPrivateProfileString("SetDataS", "AutoRun", "", sbAutoRun, sbAutoRun.Capacity, scloverINIFileName)
+                sReturnSW = sbAutoRun.ToString
             End If
         Catch ex As Exception
         End Try
@@ -359,25 +359,25 @@ Partial Public Class frmDiary
     'カレンダーデータの字体取得
     Private Sub setCalenderFontData()
         Dim iFontSize As Integer
-        Dim sHIDFileName As New StringBuilder
-        sHIDFileName.Capacity = 256
+        Dim sbFontData As New StringBuilder
+        sbFontData.Capacity = 256
         Dim iDummy As Integer
         Dim sFontname As String
         Try
             Dim bReturn As Boolean
             bReturn = My.Computer.FileSystem.FileExists(scloverINIFileName)
             If bReturn = True Then
-                iDummy = GetPrivateProfileString("FontSize", "CalenderFontName", "", sHIDFileName, sHIDFileName.Capacity, scloverINIFileName)
-                If sHIDFileName.ToString <> "" Then
-                    sFontname = sHIDFileName.ToString
+                iDummy = GetPrivateProfileString("FontSize", "CalenderFontName", "", sbFontData, sbFontData.Capacity, scloverINIFileName)
+                If sbFontData.ToString <> "" Then
+                    sFontname = sbFontData.ToString
                 Else
                     sFontname = "MS UI Gothic"
                 End If
-                iDummy = GetPrivateProfileString("FontSize", "CalenderFontSize", "", sHIDFileName, sHIDFileName.Capacity, scloverINIFileName)
-                If sHIDFileName.ToString <> "" Then
+                iDummy = GetPrivateProfileString("FontSize", "CalenderFontSize", "", sbFontData, sbFontData.Capacity, scloverINIFileName)
+                If sbFontData.ToString <> "" Then
                     ' A non-numeric size throws, and the Catch then skips the font setup and the
                     ' tsmiReset update as a whole.
-                    iFontSize = CInt(sHIDFileName.ToString)
+                    iFontSize = CInt(sbFontData.ToString)
                 Else
                     iFontSize = 9
                 End If
@@ -396,10 +396,7 @@ Partial Public Class frmDiary
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The parameter shadows the field of the same name.
-    ''' </summary>
-    Private Sub writeINIFile0(ByVal sIniFile As String, ByVal sDiaryDataFolderName As String)
+    Private Sub writeINIFile0(ByVal sIniFile As String, ByVal sHIDFileName As String)
         Try
             Dim bReturn As Boolean
             bReturn = My.Computer.FileSystem.FileExists(sIniFile)
@@ -408,7 +405,7 @@ Partial Public Class frmDiary
                 Dim iDummy As Integer
                 ' Writes only into an existing ini file. Recording a diary folder always turns
                 ' AutoRun on as well.
-                iDummy = WritePrivateProfileString("DataFolder", "File0", sDiaryDataFolderName, sIniFile)
+                iDummy = WritePrivateProfileString("DataFolder", "File0", sHIDFileName, sIniFile)
 
                 'メインソース側で対応  20130929
                 '自動起動スイッチの設定
@@ -421,17 +418,17 @@ Partial Public Class frmDiary
     'パスワードの確認
     Private Sub checkPassword()
         Dim iCount As Integer
-        Dim sHIDFileName As New StringBuilder
+        Dim sbPassword As New StringBuilder
 
         If sDiaryDataHIDFileName <> "" Then
             Try
-                sHIDFileName.Capacity = 256
+                sbPassword.Capacity = 256
                 ' The .hid file is read as an INI file. The stored password is put into
                 ' txtPassword for dlgInputPassword to compare against.
-                iCount = GetPrivateProfileString("DiaryData", "Password", "", sHIDFileName, sHIDFileName.Capacity, sDiaryDataHIDFileName)
+                iCount = GetPrivateProfileString("DiaryData", "Password", "", sbPassword, sbPassword.Capacity, sDiaryDataHIDFileName)
                 lblPassword.Text = ""
                 txtPassword.Clear()
-                txtPassword.Text = sHIDFileName.ToString
+                txtPassword.Text = sbPassword.ToString
 
                 If txtPassword.Text <> "" Then
                     dlgInputPassword.ShowDialog()
@@ -454,7 +451,7 @@ Partial Public Class frmDiary
     'パスワードの確認
     Private Function checkPassword(ByVal sHIDFileName As String) As Boolean
         Dim iCount As Integer
-        Dim sHIDFileName1 As New StringBuilder
+        Dim sbPassword As New StringBuilder
         Dim bReturn As Boolean
         Dim sOldDiaryDataHIDFileName As String = ""
 
@@ -465,13 +462,13 @@ Partial Public Class frmDiary
             sOldDiaryDataHIDFileName = sDiaryDataHIDFileName
             sDiaryDataHIDFileName = sHIDFileName
             Try
-                sHIDFileName1.Capacity = 256
+                sbPassword.Capacity = 256
                 ' Returns True only when the file has no password or the dialog reported "OK". An
                 ' empty file name returns False.
-                iCount = GetPrivateProfileString("DiaryData", "Password", "", sHIDFileName1, sHIDFileName1.Capacity, sHIDFileName)
+                iCount = GetPrivateProfileString("DiaryData", "Password", "", sbPassword, sbPassword.Capacity, sHIDFileName)
                 lblPassword.Text = ""
                 txtPassword.Clear()
-                txtPassword.Text = sHIDFileName1.ToString
+                txtPassword.Text = sbPassword.ToString
 
                 If txtPassword.Text <> "" Then
                     dlgInputPassword.ShowDialog()
@@ -494,16 +491,16 @@ Partial Public Class frmDiary
     '文字コードの取得
     Private Sub getCharacterCode()
         Dim iCount As Integer
-        Dim sHIDFileName As New StringBuilder
+        Dim sbCharCode As New StringBuilder
 
         If sDiaryDataHIDFileName <> "" Then
             Try
-                sHIDFileName.Capacity = 256
+                sbCharCode.Capacity = 256
                 ' A missing CharacterCode means "Default". An unknown value is still shown in the
                 ' labels, but no menu item changes.
-                iCount = GetPrivateProfileString("DiaryData", "CharacterCode", "", sHIDFileName, sHIDFileName.Capacity, sDiaryDataHIDFileName)
-                If sHIDFileName.ToString <> "" Then
-                    sCharCode = sHIDFileName.ToString
+                iCount = GetPrivateProfileString("DiaryData", "CharacterCode", "", sbCharCode, sbCharCode.Capacity, sDiaryDataHIDFileName)
+                If sbCharCode.ToString <> "" Then
+                    sCharCode = sbCharCode.ToString
                 Else
                     sCharCode = "Default"
                 End If

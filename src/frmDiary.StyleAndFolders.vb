@@ -324,29 +324,29 @@ Partial Class frmDiary
 	''' </summary>
 	Private Function makeMainFolder() As Boolean
 
-		Dim bWirteData As Boolean
-		Dim bYetData As Boolean
+		Dim bFolderExists As Boolean
+		Dim bMadeFolder As Boolean
 		Dim sMyFolderName As String
-		Dim sTestFolderName As String
+		Dim sExeFolderName As String
 
-		sTestFolderName = Me.scloverExeFolderName
+		sExeFolderName = Me.scloverExeFolderName
 		sMyFolderName = Me.sDiaryDataFolderName
 
 		Dim cloverFolder As String = "clover_data"
-		bYetData = False
+		bMadeFolder = False
 		If MessageBox.Show("マイドキュメント内でいいですか？", "設定場所確認", _
 			  MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
 			  MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
 			cloverFolder = cloverDataFolderName()
 			' InputBox returns "" on Cancel, so an empty name aborts without creating anything.
 			If cloverFolder = "" Then Exit Function
-			bWirteData = My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + cloverFolder)
+			bFolderExists = My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + cloverFolder)
 			If sMyFolderName = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + cloverFolder Then
 				MessageBox.Show("現在開いています", "思いつくノート", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Exit Function
 			End If
 
-			If bWirteData = True Then
+			If bFolderExists = True Then
 				MessageBox.Show("マイドキュメント内に「" + cloverFolder + "」フォルダーが有ります" + vbCrLf + _
 					 "「" + cloverFolder + "」内の「clover_diary.hid」ファイルを選択してください", "フォルダ存在", _
 					 MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -355,7 +355,7 @@ Partial Class frmDiary
 				Me.sDiaryDataFolderName = ""
 			Else
 				makeDataFolder(My.Computer.FileSystem.SpecialDirectories.MyDocuments, cloverFolder)
-				bYetData = True
+				bMadeFolder = True
 			End If
 		ElseIf MessageBox.Show("「思いつきノート」の実行ファイル(clover.exe)のあるフォルダー内に作成していいですか？", "設定場所確認", _
 			  MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
@@ -365,15 +365,15 @@ Partial Class frmDiary
 				MessageBox.Show("現在開いています", "思いつくノート", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Exit Function
 			End If
-			bWirteData = My.Computer.FileSystem.DirectoryExists(Me.scloverExeFolderName + "\" + cloverFolder)
-			If bWirteData = True Then
+			bFolderExists = My.Computer.FileSystem.DirectoryExists(Me.scloverExeFolderName + "\" + cloverFolder)
+			If bFolderExists = True Then
 				MessageBox.Show("「clover」のあるフォルダー内に「" + cloverFolder + "」フォルダーが有ります" + vbCrLf + _
 					 "「" + cloverFolder + "」内の「clover_diary.hid」ファイルを選択してください", "フォルダ存在", _
 					 MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Me.sDiaryDataFolderName = ""
 			Else
-				makeDataFolder(sTestFolderName, cloverFolder)
-				bYetData = True
+				makeDataFolder(sExeFolderName, cloverFolder)
+				bMadeFolder = True
 			End If
 		Else
 			Dim sDataFolderName As String = ""
@@ -392,24 +392,24 @@ Partial Class frmDiary
 
 			cloverFolder = cloverDataFolderName()
 			If cloverFolder = "" Then Exit Function
-			bWirteData = My.Computer.FileSystem.DirectoryExists(sDataFolderName + "\" + cloverFolder)
+			bFolderExists = My.Computer.FileSystem.DirectoryExists(sDataFolderName + "\" + cloverFolder)
 
 			If sMyFolderName = sDataFolderName + "\" + cloverFolder Then
 				MessageBox.Show("現在開いています", "思いつくノート", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Exit Function
 			End If
-			If bWirteData = True Then
+			If bFolderExists = True Then
 
 				MessageBox.Show("『" + sDataFolderName + "』内に「" + cloverFolder + "」フォルダーが有ります" + vbCrLf + _
 					"「" + cloverFolder + "」内の「clover_diary.hid」ファイルを選択してください", "フォルダ存在", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Me.sDiaryDataFolderName = ""
 			Else
 				makeDataFolder(sDataFolderName, cloverFolder)
-				bYetData = True
+				bMadeFolder = True
 			End If
 		End If
 
-		Return bYetData
+		Return bMadeFolder
 
 	End Function
 
