@@ -507,7 +507,6 @@ Partial Public Class frmDiary
                             My.Computer.FileSystem.WriteAllText(sFileName, txt1MonthDateData.Text, False, Encoding.UTF8)
                         Case "Unicode"
                             My.Computer.FileSystem.WriteAllText(sFileName, txt1MonthDateData.Text, False, Encoding.Unicode)
-                        ' Any other sCharCode value falls back to Encoding.Default.
                         Case Else
                             My.Computer.FileSystem.WriteAllText(sFileName, txt1MonthDateData.Text, False, Encoding.Default)
                     End Select

@@ -84,8 +84,6 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub tsbOldYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOldYear.Click
-        ' The no-argument checkDisplayCategory chooses between the plain search and the
-        ' category-filtered search and year.
         If checkDisplayCategory() Then
             searchBackDay()
             setYearData(clsDiaryData.OldYear)
@@ -111,7 +109,6 @@ Partial Public Class frmDiary
         DisplayCalenderAndWeb()
         setBackColorBlue()
         setBackNextButton()
-        ' Set after setBackNextButton, so this value is the one left in place.
         tsb1Next.Enabled = False
         setBNButton()
     End Sub
@@ -161,8 +158,6 @@ Partial Public Class frmDiary
             b = dgvOneMonthData.Item(0, i).Value
             iCurrntDay = b - (clsDayDate.cloverYear * iYearDataCNumber)
             iCurrntDay = iCurrntDay - (clsDayDate.cloverMonth * iMonthDataCNumber)
-            ' CInt rounds the quotient to the nearest whole number, with halves going to the even
-            ' number.
             If iDay = CInt(iCurrntDay / iDayDataCNumber) Then
                 iRetu = i
                 Exit For

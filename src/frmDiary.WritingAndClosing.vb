@@ -203,7 +203,6 @@ Partial Public Class frmDiary
     Private Sub tsbNewWrite_Click(sender As Object, e As EventArgs) Handles tsbNewWrite.Click
 
 
-        ' Both the data check and the calendar check must pass before a new entry is opened.
         If checkcloverData() = False Then
             Exit Sub
         End If
@@ -494,7 +493,6 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub wbDisplay_ContextMenuShowing(ByVal sender As Object, ByVal e As HtmlElementEventArgs)
-        ' Returning False suppresses the browser's own context menu.
         e.ReturnValue = False
     End Sub
 
