@@ -574,7 +574,6 @@ Partial Public Class frmDiary
 
     Private Sub loadDataFileNametotxtlstObject(sFolderName As String, sSearchWord As String, txtObject As Object, lstObject As Object)
         Dim i As Integer
-        Dim sBuff As String = ""
 
         Try
             loadDataFileNametotxtObject(sFolderName, txtObject, sSearchWord)
@@ -593,7 +592,6 @@ Partial Public Class frmDiary
 
     Private Sub getPicNameslst(FolderName As String, txtObject As Object, lstObject As Object)
         Dim i As Integer
-        Dim sBuff As String = ""
         Dim folder As DirectoryInfo
         Dim foundFile As FileInfo
 

@@ -465,13 +465,11 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub saveMonthData(ByVal sFileName As String)
-        Dim i, index As Integer
-        Dim sMonthData, sData1 As String
+        Dim index As Integer
+        Dim sData1 As String
 
-        i = 0
         index = 0
         sData1 = ""
-        sMonthData = ""
 
         ' Nothing is written unless the text folder path contains "diary_text"; otherwise the user
         ' is asked to set the folder.

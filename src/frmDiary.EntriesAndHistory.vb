@@ -13,14 +13,10 @@ Partial Public Class frmDiary
     ''' </summary>
     Private Sub saveMonthData()
         Dim iLine As Integer = 0
-        Dim iRow As Integer = 0
         Dim sData As String = ""
-        Dim sBuf As String
         Dim sSaveFileName As String
 
         Dim sDistination As String
-
-        sBuf = ""
 
         sDistination = clsDiaryData.TXTFolder
         If lblChangFlag.Text = "True" Then
@@ -287,10 +283,6 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub setOpenDiaryFile()
-        Dim sFileName As String
-
-        sFileName = ""
-
         ' CloseDiaryData runs before the dialog, so it has already run when the user cancels or
         ' picks the file already open.
         CloseDiaryData()
@@ -672,12 +664,10 @@ Partial Public Class frmDiary
     Private Sub clearDayData(ByVal iGridViewRowCount As Integer)
         Dim iRowCount As Integer
         Dim iDate As Integer
-        Dim iDay As Integer
         Dim sMessage As String
 
         iDate = dgvOneMonthData.Item(0, iGridViewRowCount).Value
         iRowCount = 0
-        iDay = 0
         sMessage = "この日(" & Format(clsDayDate.cloverDate, "yyyy/MM/dd") & ")のデータを消去します。" & Chr(13) + Chr(10) & "『" & dgvOneMonthData.Item(3, iGridViewRowCount).Value & "』"
         ' The default button is No, so pressing Enter does not delete.
         If MessageBox.Show(sMessage, "消去確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.Yes Then

@@ -7,18 +7,13 @@ Partial Public Class frmDiary
 
     Private Sub ContinueWrite(ByVal iGridViewRowCount As Integer)
         Dim dtmDiaryMonth As Date
-        Dim sTemCloverDate As String
-        Dim sImg As String
         Dim sTitleData As String
 
-        sImg = clsDiaryData.IMGFolder
         sTitleData = ""
-        sTemCloverDate = ""
 
         dtmDiaryMonth = CDate(tsslblSelectDateData.Text)
-        sTemCloverDate = Format(clsDayDate.cloverDate, "d")
 
-        If sTemCloverDate <> tsslblSelectDateData.Text Then
+        If Format(clsDayDate.cloverDate, "d") <> tsslblSelectDateData.Text Then
             clsDayDate.calenderYear = Year(dtmDiaryMonth)
             clsDayDate.calenderMonth = Month(dtmDiaryMonth)
             clsDayDate.calenderDay = Microsoft.VisualBasic.Day(dtmDiaryMonth)
@@ -258,8 +253,6 @@ Partial Public Class frmDiary
         Dim iStyleDump As Integer
         Dim i As Integer
         Dim iListCount As Integer
-        Dim currentVersion As Version
-        Dim t As FormWindowState
 
         sAP = "FormStyle"
         iStyleDump = 0
@@ -301,10 +294,9 @@ Partial Public Class frmDiary
             Loop
         End If
 
-        t = Me.WindowState
         ' Size and position are saved only in the Normal state, so maximized or minimized bounds
         ' never replace the restored layout.
-        Select Case t
+        Select Case Me.WindowState
             Case FormWindowState.Normal
                 iStyleDump = WritePrivateProfileString(sAP, "WidthSize", CStr(Me.Width), scloverINIFileName)
                 iStyleDump = WritePrivateProfileString(sAP, "HeightSize", CStr(Me.Height), scloverINIFileName)
@@ -313,7 +305,6 @@ Partial Public Class frmDiary
         End Select
 
         iStyleDump = WritePrivateProfileString("FontSize", "FontSize", lblWebFontSize.Text, scloverINIFileName)
-        currentVersion = My.Application.Info.Version
         iStyleDump = WritePrivateProfileString("SoftData", "Version", My.Application.Info.Version.ToString, scloverINIFileName)
 
 
@@ -429,7 +420,6 @@ Partial Public Class frmDiary
     Private Sub setDayColorWrite()
 
         Dim sReadFullPath As String
-        Dim checkExists As Boolean
 
         Try
             sReadFullPath = sDiaryDataFolderName & "\DayBackColor.txt"
@@ -440,8 +430,7 @@ Partial Public Class frmDiary
                 txtDayColorData.Text = My.Computer.FileSystem.ReadAllText(sReadFullPath, System.Text.Encoding.Default)
 
             Else
-                checkExists = My.Computer.FileSystem.FileExists(sReadFullPath)
-                If checkExists = True Then
+                If My.Computer.FileSystem.FileExists(sReadFullPath) = True Then
                     My.Computer.FileSystem.DeleteFile(sReadFullPath)
                 End If
             End If
