@@ -141,7 +141,7 @@ Partial Public Class frmDiary
                         ' skips it. With 3 files, Lines has 4 entries and the loop runs over 0 to
                         ' 2.
                         For iLine = 0 To txtIMGFileName.Lines.GetUpperBound(0) - 1
-                            fInfoo = My.Computer.FileSystem.GetFileInfo(sBackupFolderName & "\diary_img\" & txtIMGFileName.Lines(iLine).ToString)
+                            fInfoo = My.Computer.FileSystem.GetFileInfo(sBackupFolderName & "\diary_img\" & txtIMGFileName.Lines(iLine))
                             If (fInfoo.Attributes And FileAttributes.ReadOnly) <> 0 Then
                                 fInfoo.Attributes = fInfoo.Attributes And Not FileAttributes.ReadOnly
                             End If

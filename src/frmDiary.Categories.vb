@@ -333,8 +333,8 @@ Partial Public Class frmDiary
             ' are kept.
             If txtCheckCategory.Text <> "" Then
                 For i = 0 To txtCheckCategory.Lines.GetUpperBound(0)
-                    If checkCategoryLst(txtCheckCategory.Lines(i).ToString) = False Then
-                        lstCategory.Items.Add(txtCheckCategory.Lines(i).ToString)
+                    If checkCategoryLst(txtCheckCategory.Lines(i)) = False Then
+                        lstCategory.Items.Add(txtCheckCategory.Lines(i))
                     End If
                 Next i
             End If
@@ -387,7 +387,7 @@ Partial Public Class frmDiary
             ' The text ends with vbCrLf, so its last line is empty and is left out by looping
             ' below the upper bound; with a single line nothing matches.
             Do While i < txtCheckCategory.Lines.GetUpperBound(0)
-                If txtCheckCategory.Lines(i).ToString = sctg Then
+                If txtCheckCategory.Lines(i) = sctg Then
                     bSW = True
                     Exit Do
                 End If
@@ -549,10 +549,10 @@ Partial Public Class frmDiary
                         ' Example: renaming "仕事" to "業務" turns "旅行;仕事" into "旅行;業務", while "仕事場"
                         ' is left unchanged.
                         For i = 0 To txtCheckCategory.Lines.GetUpperBound(0)
-                            If txtCheckCategory.Lines(i).ToString = sSourceData Then
+                            If txtCheckCategory.Lines(i) = sSourceData Then
                                 s = s & sChangeData & ";"
                             Else
-                                s = s & txtCheckCategory.Lines(i).ToString & ";"
+                                s = s & txtCheckCategory.Lines(i) & ";"
                             End If
                         Next i
 
