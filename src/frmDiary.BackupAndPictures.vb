@@ -124,8 +124,8 @@ Partial Public Class frmDiary
                 If bFolder = True Then
                     '２．０１．１８　チェック　
                     Dim folder1 As DirectoryInfo
-                    Dim foundFilee As FileInfo
-                    Dim fInfoo As FileInfo
+                    Dim foundFile As FileInfo
+                    Dim fInfo As FileInfo
                     Dim iLine As Integer
                     ' Read-only flags on the backup's images are cleared first, because deleting a
                     ' folder that holds read-only files would fail.
@@ -133,17 +133,17 @@ Partial Public Class frmDiary
                     If bFolder = True Then
                         folder1 = New DirectoryInfo(sBackupFolderName & "\diary_img")
                         txtIMGFileName.Clear()
-                        For Each foundFilee In folder1.GetFiles("*.*")
-                            txtIMGFileName.Text = txtIMGFileName.Text & foundFilee.Name & vbCrLf
+                        For Each foundFile In folder1.GetFiles("*.*")
+                            txtIMGFileName.Text = txtIMGFileName.Text & foundFile.Name & vbCrLf
                         Next
 
                         ' The text ends with vbCrLf, so its last line is empty. GetUpperBound - 1
                         ' skips it. With 3 files, Lines has 4 entries and the loop runs over 0 to
                         ' 2.
                         For iLine = 0 To txtIMGFileName.Lines.GetUpperBound(0) - 1
-                            fInfoo = My.Computer.FileSystem.GetFileInfo(sBackupFolderName & "\diary_img\" & txtIMGFileName.Lines(iLine))
-                            If (fInfoo.Attributes And FileAttributes.ReadOnly) <> 0 Then
-                                fInfoo.Attributes = fInfoo.Attributes And Not FileAttributes.ReadOnly
+                            fInfo = My.Computer.FileSystem.GetFileInfo(sBackupFolderName & "\diary_img\" & txtIMGFileName.Lines(iLine))
+                            If (fInfo.Attributes And FileAttributes.ReadOnly) <> 0 Then
+                                fInfo.Attributes = fInfo.Attributes And Not FileAttributes.ReadOnly
                             End If
                         Next
                     End If
@@ -390,16 +390,16 @@ Partial Public Class frmDiary
 
     Private Sub tsmAllClearDayColor_Click(sender As Object, e As EventArgs) Handles tsmAllClearDayColor.Click
         Dim bFile As Boolean
-        Dim sFolderName As String = sDiaryDataHIDFileName
+        Dim sHIDFileName As String = sDiaryDataHIDFileName
         tsslblOperation.Text = "日付の印を消去します"
         Me.Cursor = Cursors.WaitCursor
         Dim sColorFolderName As String
 
         Try
-            If sFolderName <> "" Then
+            If sHIDFileName <> "" Then
                 ' Same 16-character cut as in setDayColorPaint. The kept part must end with "\"
                 ' because "DayBackColor.txt" is appended with no separator.
-                sColorFolderName = Mid(sFolderName, 1, Len(sFolderName) - 16)
+                sColorFolderName = Mid(sHIDFileName, 1, Len(sHIDFileName) - 16)
                 bFile = My.Computer.FileSystem.FileExists(sColorFolderName & "DayBackColor.txt")
                 If bFile Then
                     With dlgCheckListBox

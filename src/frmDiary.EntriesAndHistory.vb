@@ -146,13 +146,13 @@ Partial Public Class frmDiary
     Private Function RowCount(ByVal iDay As Integer) As Integer
         Dim i As Integer
         Dim iRetu As Integer
-        Dim b As Integer
+        Dim iDataNumber As Integer
         Dim iCurrntDay As Integer
 
         iRetu = 0
         For i = 0 To dgvOneMonthData.RowCount - 2
-            b = dgvOneMonthData.Item(0, i).Value
-            iCurrntDay = b - (clsDayDate.cloverYear * iYearDataCNumber)
+            iDataNumber = dgvOneMonthData.Item(0, i).Value
+            iCurrntDay = iDataNumber - (clsDayDate.cloverYear * iYearDataCNumber)
             iCurrntDay = iCurrntDay - (clsDayDate.cloverMonth * iMonthDataCNumber)
             If iDay = CInt(iCurrntDay / iDayDataCNumber) Then
                 iRetu = i

@@ -7,9 +7,9 @@ Partial Public Class frmDiary
 
     Private Sub ContinueWrite(ByVal iGridViewRowCount As Integer)
         Dim dtmDiaryMonth As Date
-        Dim sTitleData As String
+        Dim sCommentData As String
 
-        sTitleData = ""
+        sCommentData = ""
 
         dtmDiaryMonth = CDate(tsslblSelectDateData.Text)
 
@@ -21,12 +21,12 @@ Partial Public Class frmDiary
 
         tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d")
 
-        sTitleData = dgvOneMonthData.Item(5, iGridViewRowCount).Value
+        sCommentData = dgvOneMonthData.Item(5, iGridViewRowCount).Value
 
         ' Only &lt; and &gt; are turned back into < and >. Other entities stay as they are in the
         ' text box.
-        sTitleData = Replace(sTitleData, "&lt;", "<")
-        sTitleData = Replace(sTitleData, "&gt;", ">")
+        sCommentData = Replace(sCommentData, "&lt;", "<")
+        sCommentData = Replace(sCommentData, "&gt;", ">")
 
         ' An empty title is replaced with 無題 in the grid row itself, not only in the dialog.
         If dgvOneMonthData.Item(3, iGridViewRowCount).Value = "" Then
@@ -39,7 +39,7 @@ Partial Public Class frmDiary
 
             .lblDate.Text = tsslblSelectDateData.Text
             .txtTitle.Text = dgvOneMonthData.Item(3, iGridViewRowCount).Value
-            .txtComment.Text = sTitleData
+            .txtComment.Text = sCommentData
             .txtCategory.Text = dgvOneMonthData.Item(4, iGridViewRowCount).Value
             ' The row index travels to frmNote as label text, so the row being edited can be
             ' identified there.
