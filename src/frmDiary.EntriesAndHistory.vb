@@ -13,14 +13,10 @@ Partial Public Class frmDiary
     ''' </summary>
     Private Sub saveMonthData()
         Dim iLine As Integer = 0
-        Dim iRow As Integer = 0
         Dim sData As String = ""
-        Dim sBuf As String
         Dim sSaveFileName As String
 
         Dim sDistination As String
-
-        sBuf = ""
 
         sDistination = clsDiaryData.TXTFolder
         If lblChangFlag.Text = "True" Then
@@ -84,8 +80,6 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub tsbOldYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbOldYear.Click
-        ' The no-argument checkDisplayCategory chooses between the plain search and the
-        ' category-filtered search and year.
         If checkDisplayCategory() Then
             searchBackDay()
             setYearData(clsDiaryData.OldYear)
@@ -111,7 +105,6 @@ Partial Public Class frmDiary
         DisplayCalenderAndWeb()
         setBackColorBlue()
         setBackNextButton()
-        ' Set after setBackNextButton, so this value is the one left in place.
         tsb1Next.Enabled = False
         setBNButton()
     End Sub
@@ -153,16 +146,14 @@ Partial Public Class frmDiary
     Private Function RowCount(ByVal iDay As Integer) As Integer
         Dim i As Integer
         Dim iRetu As Integer
-        Dim b As Integer
+        Dim iDataNumber As Integer
         Dim iCurrntDay As Integer
 
         iRetu = 0
         For i = 0 To dgvOneMonthData.RowCount - 2
-            b = dgvOneMonthData.Item(0, i).Value
-            iCurrntDay = b - (clsDayDate.cloverYear * iYearDataCNumber)
+            iDataNumber = dgvOneMonthData.Item(0, i).Value
+            iCurrntDay = iDataNumber - (clsDayDate.cloverYear * iYearDataCNumber)
             iCurrntDay = iCurrntDay - (clsDayDate.cloverMonth * iMonthDataCNumber)
-            ' CInt rounds the quotient to the nearest whole number, with halves going to the even
-            ' number.
             If iDay = CInt(iCurrntDay / iDayDataCNumber) Then
                 iRetu = i
                 Exit For
@@ -292,10 +283,6 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub setOpenDiaryFile()
-        Dim sFileName As String
-
-        sFileName = ""
-
         ' CloseDiaryData runs before the dialog, so it has already run when the user cancels or
         ' picks the file already open.
         CloseDiaryData()
@@ -677,12 +664,10 @@ Partial Public Class frmDiary
     Private Sub clearDayData(ByVal iGridViewRowCount As Integer)
         Dim iRowCount As Integer
         Dim iDate As Integer
-        Dim iDay As Integer
         Dim sMessage As String
 
         iDate = dgvOneMonthData.Item(0, iGridViewRowCount).Value
         iRowCount = 0
-        iDay = 0
         sMessage = "この日(" & Format(clsDayDate.cloverDate, "yyyy/MM/dd") & ")のデータを消去します。" & Chr(13) + Chr(10) & "『" & dgvOneMonthData.Item(3, iGridViewRowCount).Value & "』"
         ' The default button is No, so pressing Enter does not delete.
         If MessageBox.Show(sMessage, "消去確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.Yes Then

@@ -7,18 +7,13 @@ Partial Public Class frmDiary
 
     Private Sub ContinueWrite(ByVal iGridViewRowCount As Integer)
         Dim dtmDiaryMonth As Date
-        Dim sTemCloverDate As String
-        Dim sImg As String
-        Dim sTitleData As String
+        Dim sCommentData As String
 
-        sImg = clsDiaryData.IMGFolder
-        sTitleData = ""
-        sTemCloverDate = ""
+        sCommentData = ""
 
         dtmDiaryMonth = CDate(tsslblSelectDateData.Text)
-        sTemCloverDate = Format(clsDayDate.cloverDate, "d")
 
-        If sTemCloverDate <> tsslblSelectDateData.Text Then
+        If Format(clsDayDate.cloverDate, "d") <> tsslblSelectDateData.Text Then
             clsDayDate.calenderYear = Year(dtmDiaryMonth)
             clsDayDate.calenderMonth = Month(dtmDiaryMonth)
             clsDayDate.calenderDay = Microsoft.VisualBasic.Day(dtmDiaryMonth)
@@ -26,12 +21,12 @@ Partial Public Class frmDiary
 
         tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d")
 
-        sTitleData = dgvOneMonthData.Item(5, iGridViewRowCount).Value
+        sCommentData = dgvOneMonthData.Item(5, iGridViewRowCount).Value
 
         ' Only &lt; and &gt; are turned back into < and >. Other entities stay as they are in the
         ' text box.
-        sTitleData = Replace(sTitleData, "&lt;", "<")
-        sTitleData = Replace(sTitleData, "&gt;", ">")
+        sCommentData = Replace(sCommentData, "&lt;", "<")
+        sCommentData = Replace(sCommentData, "&gt;", ">")
 
         ' An empty title is replaced with 無題 in the grid row itself, not only in the dialog.
         If dgvOneMonthData.Item(3, iGridViewRowCount).Value = "" Then
@@ -44,7 +39,7 @@ Partial Public Class frmDiary
 
             .lblDate.Text = tsslblSelectDateData.Text
             .txtTitle.Text = dgvOneMonthData.Item(3, iGridViewRowCount).Value
-            .txtComment.Text = sTitleData
+            .txtComment.Text = sCommentData
             .txtCategory.Text = dgvOneMonthData.Item(4, iGridViewRowCount).Value
             ' The row index travels to frmNote as label text, so the row being edited can be
             ' identified there.
@@ -203,7 +198,6 @@ Partial Public Class frmDiary
     Private Sub tsbNewWrite_Click(sender As Object, e As EventArgs) Handles tsbNewWrite.Click
 
 
-        ' Both the data check and the calendar check must pass before a new entry is opened.
         If checkcloverData() = False Then
             Exit Sub
         End If
@@ -259,8 +253,6 @@ Partial Public Class frmDiary
         Dim iStyleDump As Integer
         Dim i As Integer
         Dim iListCount As Integer
-        Dim currentVersion As Version
-        Dim t As FormWindowState
 
         sAP = "FormStyle"
         iStyleDump = 0
@@ -302,10 +294,9 @@ Partial Public Class frmDiary
             Loop
         End If
 
-        t = Me.WindowState
         ' Size and position are saved only in the Normal state, so maximized or minimized bounds
         ' never replace the restored layout.
-        Select Case t
+        Select Case Me.WindowState
             Case FormWindowState.Normal
                 iStyleDump = WritePrivateProfileString(sAP, "WidthSize", CStr(Me.Width), scloverINIFileName)
                 iStyleDump = WritePrivateProfileString(sAP, "HeightSize", CStr(Me.Height), scloverINIFileName)
@@ -314,7 +305,6 @@ Partial Public Class frmDiary
         End Select
 
         iStyleDump = WritePrivateProfileString("FontSize", "FontSize", lblWebFontSize.Text, scloverINIFileName)
-        currentVersion = My.Application.Info.Version
         iStyleDump = WritePrivateProfileString("SoftData", "Version", My.Application.Info.Version.ToString, scloverINIFileName)
 
 
@@ -430,7 +420,6 @@ Partial Public Class frmDiary
     Private Sub setDayColorWrite()
 
         Dim sReadFullPath As String
-        Dim checkExists As Boolean
 
         Try
             sReadFullPath = sDiaryDataFolderName & "\DayBackColor.txt"
@@ -441,8 +430,7 @@ Partial Public Class frmDiary
                 txtDayColorData.Text = My.Computer.FileSystem.ReadAllText(sReadFullPath, System.Text.Encoding.Default)
 
             Else
-                checkExists = My.Computer.FileSystem.FileExists(sReadFullPath)
-                If checkExists = True Then
+                If My.Computer.FileSystem.FileExists(sReadFullPath) = True Then
                     My.Computer.FileSystem.DeleteFile(sReadFullPath)
                 End If
             End If
@@ -494,7 +482,6 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub wbDisplay_ContextMenuShowing(ByVal sender As Object, ByVal e As HtmlElementEventArgs)
-        ' Returning False suppresses the browser's own context menu.
         e.ReturnValue = False
     End Sub
 
