@@ -11,8 +11,6 @@ Partial Public Class frmDiary
     Private Sub sethelp()
         Dim bFileCheck As Boolean = False
 
-        ' The help dialog opens only if Help.html is in the program folder; otherwise the menu
-        ' does nothing.
         bFileCheck = My.Computer.FileSystem.FileExists(scloverExeFolderName & "\Help.html")
         If bFileCheck = True Then
             'helpファイルを表示する
@@ -23,8 +21,6 @@ Partial Public Class frmDiary
     Private Sub tsmcloverQA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmcloverQA.Click
         Dim bFileCheck As Boolean = False
 
-        ' The Q&A dialog opens only if its HTML file is in the program folder; otherwise the menu
-        ' does nothing.
         bFileCheck = My.Computer.FileSystem.FileExists(scloverExeFolderName & "\「思いつきノート」質問・答え.html")
         If bFileCheck = True Then
             'helpファイルを表示する
@@ -152,7 +148,6 @@ Partial Public Class frmDiary
                 'データがあればveb表示する
                 DisplayDayWeb()
 
-                ' When the day has more than one entry, the FB display is enabled.
                 If iDayDataCount > 1 Then
                     'データが複数の時はFB表示をする
                     tsbDisplayFB.Enabled = True
@@ -566,8 +561,6 @@ Partial Public Class frmDiary
                         With lblBoxs(iCount)
 
                             If .Text = iDay.ToString Then
-                                ' Built from the label's current font, so the calendar font's name
-                                ' and size are kept and only the style changes.
                                 .Font = New Font(.Font, FontStyle.Bold)
 
                                 Exit For
@@ -857,7 +850,6 @@ Partial Public Class frmDiary
 
         ssloverExeFolder = scloverExeFolderName
 
-        ' Runs only when the reset is not already active.
         If tsmiFontReset.Checked = False Then
             Try
                 bchk = My.Computer.FileSystem.FileExists(ssloverExeFolder & "\clover_style\" & clsDiaryData.StyleFolder & "\style.org")
@@ -934,8 +926,6 @@ Partial Public Class frmDiary
     '******************************************************************************************************
     Private Sub tsmiDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiDefault.Click
 
-        ' checkcloverData must pass before the encoding can change; otherwise the menu does
-        ' nothing.
         If Not checkcloverData() Then Exit Sub
 
         sCharCode = "Default"

@@ -27,8 +27,6 @@ Partial Public Class frmDiary
         End With
 
         tsslblOperation.Text = "バックアップ場所：" & backupFolder
-        ' Forces the status text to paint now, because the copy below runs on the UI thread and
-        ' blocks repainting until it ends.
         Me.Refresh()
 
 
@@ -54,8 +52,6 @@ Partial Public Class frmDiary
 
         Catch ex As Exception
             MessageBox.Show("「文字コード変更」のバックアップ中に書き込みエラーが発生しました", "バックアップエラー", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
-            ' Any copy or delete failure ends here, and the label and cursor are still reset
-            ' below.
             cloverDataBackupCharCode = False
         End Try
 
@@ -91,7 +87,6 @@ Partial Public Class frmDiary
         Next
         'サブディレクトリを処理する
         Dim d As System.IO.DirectoryInfo
-        ' Recurses once per folder level, so deep trees give deep recursion.
         For Each d In dirInfo.GetDirectories()
             RemoveReadonlyAttribute(d)
         Next
@@ -108,8 +103,6 @@ Partial Public Class frmDiary
         If ans = Windows.Forms.DialogResult.Yes Then
             MessageBox.Show("メニューバーの「設定」－「文字コード」で行ってください。", "文字コード変更", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
 
-            ' Yes enables all four encoding menu items and No disables them, so they always switch
-            ' together.
             If tsmiCharCode.Enabled = False Then
                 tsmiCharCode.Enabled = True
                 tsmiDefault.Enabled = True
@@ -131,7 +124,6 @@ Partial Public Class frmDiary
         Try
             ' Nothing is written unless the title file already exists; the title replaces it, in the new code.
             If (My.Computer.FileSystem.FileExists(sDiaryDataFolderName & "\cloverTitle.txt") = True) Then
-                ' An encoding name other than these three writes nothing.
                 Select Case CharCode
                     Case "Default"
                         My.Computer.FileSystem.WriteAllText(sDiaryDataFolderName & "\cloverTitle.txt", sDiaryTitle, False, Encoding.Default)

@@ -18,8 +18,6 @@ Partial Public Class frmDiary
 
         tsslblOperation.Text = "「" & sTXTFileName & "」の処理中..."
 
-        ' Refresh repaints now so the status text is visible while the copy keeps the UI thread
-        ' busy.
         Me.Refresh()
 
         txtJoinDateFileName.Clear()

@@ -155,7 +155,6 @@ Partial Public Class frmDiary
 #Region "「HTMLファイル」を書き出す"
     Private Sub tsmHTMLExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmHTMLExport.Click
         tsslblOperation.Text = "日付データをHTML形式で書き出します --- 作業中..."
-        ' The wait cursor stays on until the modal export dialog closes.
         Cursor = Cursors.WaitCursor
         Refresh()
         With dlgExportHP
@@ -169,7 +168,6 @@ Partial Public Class frmDiary
 
 #Region "おこずかい帳を表示する"
     Private Sub tsbMoney_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMoney.Click
-        ' Nothing opens when checkcloverData returns False.
         If checkcloverData() = False Then Exit Sub
         MoneyData()
     End Sub
@@ -194,8 +192,6 @@ Partial Public Class frmDiary
                 ' おこずかい帳の項目・ショップ設定ファイルを作る
                 ExistsStructure = My.Computer.FileSystem.FileExists(sMoneydatafolders + "\diary_money\MoneySetData.txt")
                 If ExistsStructure = False Then
-                    ' Any sCharCode other than UTF-8 or Unicode falls back to Encoding.Default,
-                    ' the system ANSI code page.
                     Select Case sCharCode
                         Case "Default"
                             My.Computer.FileSystem.WriteAllText(sMoneydatafolders + "\diary_money\MoneySetData.txt", txtMoneySetData.Text, False, System.Text.Encoding.Default)
@@ -214,7 +210,6 @@ Partial Public Class frmDiary
 
         With frmMoneyData
             .lblcloverDataFolder.Text = sMoneydatafolders
-            ' The form is modal, so the status text is cleared only after it closes.
             .ShowDialog()
         End With
         tsslblOperation.Text = ""
@@ -231,7 +226,6 @@ Partial Public Class frmDiary
         tsslblOperation.Text = "3年分　この日を表示"
         With frm3YearData
             .dtpDisplayDate.Value = CDate(tsslblSelectDateData.Text)
-            ' Show does not wait, so the status text is cleared at once.
             .Show()
         End With
         tsslblOperation.Text = ""
@@ -643,7 +637,6 @@ Partial Public Class frmDiary
 
         checkMoneyItemData = False
         For ibb = 0 To lstMoneyData.Items.Count - 1
-            ' Exact, case-sensitive match.
             If sItemData = lstMoneyData.Items.Item(ibb).ToString Then
                 checkMoneyItemData = True
                 Exit For
@@ -668,8 +661,6 @@ Partial Public Class frmDiary
 
         checkJoinFileName = False
         For ibb = 0 To lstDateFile.Items.Count - 1
-            ' Option Strict Off compares the list item with the string by value. The comparison is
-            ' case-sensitive.
             If sFileName = lstDateFile.Items.Item(ibb) Then
                 checkJoinFileName = True
                 Exit For
@@ -717,8 +708,6 @@ Partial Public Class frmDiary
                                     sIMGRename = New String("_"c, iib)
                                     bb = My.Computer.FileSystem.FileExists(sDiaryDataFolderName & "\diary_img\" & sIMGRename & sIMGFile)
                                 Loop While bb = True
-                                ' RenameFile takes only the new file name, not a path, so the file
-                                ' stays in diary_img.
                                 My.Computer.FileSystem.RenameFile(sDiaryDataFolderName & "\diary_img\" & sIMGFile, sIMGRename & sIMGFile)
                             End If
 
