@@ -128,7 +128,7 @@ Partial Public Class frmDiary
                 clsDayDate.cloverDay = selectDay
 
                 'select日付を表示する
-                tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d").ToString
+                tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d")
                 ' The calendar is rebuilt from scratch, so the selection above must be stored
                 ' first. Bold for days with data, custom day colours and then the blue highlight
                 ' are laid on top in that order.
@@ -338,7 +338,7 @@ Partial Public Class frmDiary
     Function StringToDate(ByVal strDayNumber As String) As String
         'return #yyyy/mm/dd#
         StringToDate = "#" &
-                        clsDayDate.calenderYear.ToString & "/" & Strings.Right("00" & clsDayDate.calenderMonth.ToString, 2) & "/" & Strings.Right("00" & strDayNumber.ToString, 2) &
+                        clsDayDate.calenderYear.ToString & "/" & Strings.Right("00" & clsDayDate.calenderMonth.ToString, 2) & "/" & Strings.Right("00" & strDayNumber, 2) &
                         "#"
 
     End Function
@@ -370,7 +370,7 @@ Partial Public Class frmDiary
         End If
 
         'select日付を表示する
-        tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d").ToString
+        tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d")
 
     End Sub
 
@@ -694,7 +694,7 @@ Partial Public Class frmDiary
                         sConData = Strings.Left(txtHoliday.Lines(i), InStr(txtHoliday.Lines(i), " "))
                         dtHolidate = DateValue(sConData)
                         If Month(dtHolidate) = clsDayDate.calenderMonth Then
-                            iDay = CInt(Microsoft.VisualBasic.DateAndTime.Day(dtHolidate))
+                            iDay = Microsoft.VisualBasic.DateAndTime.Day(dtHolidate)
                             For c = 0 To 41
                                 'カレンダーの日の色を変える
                                 If lblBoxs(c).ForeColor <> Color.LightGray Then

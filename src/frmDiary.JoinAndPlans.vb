@@ -532,7 +532,7 @@ Partial Public Class frmDiary
         bFlag = False
         ' Notes are keyed by the short date text from Format(date, "d") for the current culture
         ' and matched anywhere in a line. Each saved line is that date, a space, then the note.
-        If InStr(txtOneLinePlanALL.Text, Format(clsDayDate.calenderDate, "d").ToString) > 0 Then
+        If InStr(txtOneLinePlanALL.Text, Format(clsDayDate.calenderDate, "d")) > 0 Then
             sSaveDate = sOneLinePlan(clsDayDate.calenderDate)
             dlgPlan.txtOneLinePlan.Text = sSaveDate
             bFlag = True
@@ -555,7 +555,7 @@ Partial Public Class frmDiary
                 ' Only the first line holding the date is removed. A non-empty note is then added
                 ' at the end, so an edited note moves to the end of the list and an emptied note
                 ' is deleted.
-                If InStr(lstOneLinePlanData.Items(iCount).ToString, Format(clsDayDate.calenderDate, "d").ToString) > 0 Then
+                If InStr(lstOneLinePlanData.Items(iCount).ToString, Format(clsDayDate.calenderDate, "d")) > 0 Then
 
                     lstOneLinePlanData.Items.RemoveAt(iCount)
                     tsslblOperation.Text = ""
@@ -564,14 +564,14 @@ Partial Public Class frmDiary
             Next
 
             If txtMainOnePlan.Text <> "" Then
-                txtMainOnePlan.Text = Format(clsDayDate.calenderDate, "d").ToString & " " & txtMainOnePlan.Text
+                txtMainOnePlan.Text = Format(clsDayDate.calenderDate, "d") & " " & txtMainOnePlan.Text
                 lstOneLinePlanData.Items.Add(txtMainOnePlan.Text)
             End If
         Else
 
             If txtMainOnePlan.Text = "" Then Exit Sub
 
-            txtMainOnePlan.Text = Format(clsDayDate.calenderDate, "d").ToString & " " & txtMainOnePlan.Text
+            txtMainOnePlan.Text = Format(clsDayDate.calenderDate, "d") & " " & txtMainOnePlan.Text
             lstOneLinePlanData.Items.Add(txtMainOnePlan.Text)
 
         End If
@@ -700,7 +700,7 @@ Partial Public Class frmDiary
             For iCount = 0 To lstOneLinePlanData.Items.Count - 1
 
                 sSearchOne = lstOneLinePlanData.Items(iCount).ToString
-                If InStr(lstOneLinePlanData.Items(iCount).ToString, Format(dDate, "d").ToString) > 0 Then
+                If InStr(lstOneLinePlanData.Items(iCount).ToString, Format(dDate, "d")) > 0 Then
                     ' Returns the text after the first space, with the date prefix removed. The
                     ' first matching line wins, and no match gives an empty string.
                     sSaveData = Mid(sSearchOne, InStr(sSearchOne, " ") + 1, sSearchOne.Length - InStr(sSearchOne, " ") + 1)

@@ -423,8 +423,8 @@ Partial Public Class frmDiary
                 ' empty remainder and is skipped. Thumbs.db is the Windows thumbnail cache and is
                 ' not copied.
                 For iTempJoin = 0 To txtJoinPicFileName.Lines.GetUpperBound(0) - 1
-                    If txtJoinPicFileName.Lines(iTempJoin).ToString <> "Thumbs.db" Then
-                        lstCopyPicFileName.Items.Add(txtJoinPicFileName.Lines(iTempJoin).ToString)
+                    If txtJoinPicFileName.Lines(iTempJoin) <> "Thumbs.db" Then
+                        lstCopyPicFileName.Items.Add(txtJoinPicFileName.Lines(iTempJoin))
                     End If
                 Next
             End If
@@ -444,13 +444,13 @@ Partial Public Class frmDiary
             lstDateFile.Items.Clear()
             If txtDateFileName.Text <> "" Then
                 For iTempJoin = 0 To txtDateFileName.Lines.GetUpperBound(0) - 1
-                    lstDateFile.Items.Add(txtDateFileName.Lines(iTempJoin).ToString)
+                    lstDateFile.Items.Add(txtDateFileName.Lines(iTempJoin))
                 Next
             End If
 
             '■ 「日付」データとジョインデータを個別に比較し、ジョインデータのみの場合、追加する
             For iTempJoin = 0 To txtJoinDiaryDataAll.Lines.GetUpperBound(0) - 1
-                sTXTFileName = txtJoinDiaryDataAll.Lines(iTempJoin).ToString
+                sTXTFileName = txtJoinDiaryDataAll.Lines(iTempJoin)
                 bb = checkJoinFileName(sTXTFileName)
 
                 If bb = False Then
