@@ -63,10 +63,8 @@ Partial Public Class frmDiary
             ''''' 書き込み処理
             Dim iCount As Integer
             Dim sWrite As String
-            Dim sCrLf As String
 
             sWrite = ""
-            sCrLf = ""
 
             txt1MonthDateData.Clear()
 
@@ -519,13 +517,11 @@ Partial Public Class frmDiary
     Private Sub makeOneLinePlan()
 
         Dim iCount As Integer
-        Dim sOneLineData As String
         Dim sTextName As String
         Dim sSaveDate As String
         Dim bFlag As Boolean
 
 
-        sOneLineData = ""
         sTextName = sDiaryDataFolderName
         sSaveDate = ""
 

@@ -282,7 +282,6 @@ Partial Public Class frmDiary
     Private Sub DustbinDisplay()
         Dim iDataCount As Integer
         Dim iCPos As Integer
-        Dim temp(5) As String
         Dim iDayTemp As Integer
         Dim bb As Boolean
 
