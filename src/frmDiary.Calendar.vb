@@ -813,11 +813,9 @@ Partial Public Class frmDiary
     '******************************************************************************************************
     Private Sub tsmiSetFont_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiSetFont.Click
         Dim iWrite As Integer
-        Dim res As DialogResult
 
         With dlgWebFontName
-            res = .ShowDialog()
-            If res = Windows.Forms.DialogResult.OK Then
+            If .ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 'フォントサイズ設定状態で表示する
                 DisplayDayWeb()

@@ -142,14 +142,11 @@ Partial Public Class frmDiary
     End Sub
 
     Private Sub LinkDatatoLst()
-        Dim lst As String
-
         If Not lblLinkData.Text = "" Then
             If lblLinkDisplayChar.Text = "" Then
                 lblLinkDisplayChar.Text = lblLinkData.Text
             End If
-            lst = "[[link:" + lblLinkData.Text + "|" + lblLinkDisplayChar.Text + "]]"
-            lstLinkNameData.Items.Add(lst)
+            lstLinkNameData.Items.Add("[[link:" + lblLinkData.Text + "|" + lblLinkDisplayChar.Text + "]]")
             lblLinkData.Text = ""
             lblLinkDisplayChar.Text = ""
         End If

@@ -100,10 +100,7 @@ Partial Public Class frmDiary
 
 #Region "「日付」画面へ転送する"
     Private Sub OneDayDisplay()
-        Dim iResultCount As Integer
-
-        iResultCount = RowCountAll()
-        makeDiaplayData(iResultCount)
+        makeDiaplayData(RowCountAll())
     End Sub
     Private Function RowCountAll() As Integer
         Dim iyear, iMonth, iDay As Integer
