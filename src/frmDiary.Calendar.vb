@@ -386,22 +386,22 @@ Partial Public Class frmDiary
     '　参照先　 loadDayBackColor txtDayColorData
     '******************************************************************************************************
     Private Sub setDayBackColor()
-        Dim iMonth As Integer, sCNYearMonth As String
+        Dim iColorLineCount As Integer, sCNYearMonth As String
         Dim cNewColor As Color
         Dim sSeekdate As String
         Dim iCount As Integer, sCNDateData As String, iDay As Integer
 
         '月をセットする
-        iMonth = txtDayColorData.Lines.GetUpperBound(0)
+        iColorLineCount = txtDayColorData.Lines.GetUpperBound(0)
 
         '日付色データがあった時
         sSeekdate = DisplaySYM()
 
-        If iMonth > 0 Then
+        If iColorLineCount > 0 Then
             ' The last element of Lines is never read, so the file is expected to end with a line
             ' break. A single line with no break gives an upper bound of 0, and nothing is
             ' coloured.
-            For iCount = 0 To iMonth - 1
+            For iCount = 0 To iColorLineCount - 1
                 ' Each line holds "yyyy/mm/dd", a separator at column 11, then the colour number.
                 ' Only the first 7 characters are compared with DisplaySYM.
                 sCNYearMonth = Mid(txtDayColorData.Lines(iCount), 1, 7)

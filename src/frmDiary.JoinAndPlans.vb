@@ -133,7 +133,7 @@ Partial Public Class frmDiary
 
         Dim iCountNumber As Integer
         Dim sFileName, sKakuchousi As String
-        Dim sMakePicFileNameXAM As String = ""
+        Dim sNewPicFileName As String = ""
 
         picFileName = ""
 
@@ -176,15 +176,15 @@ Partial Public Class frmDiary
                             ' example, with cat.jpg and cat(0).jpg both present, the copy becomes
                             ' cat(1).jpg.
                             Do
-                                sMakePicFileNameXAM = sFileName & "(" & iCountNumber & ")" & sKakuchousi
+                                sNewPicFileName = sFileName & "(" & iCountNumber & ")" & sKakuchousi
 
-                                bFileCheck = My.Computer.FileSystem.FileExists(clsDiaryData.IMGFolder & "\" & sMakePicFileNameXAM)
+                                bFileCheck = My.Computer.FileSystem.FileExists(clsDiaryData.IMGFolder & "\" & sNewPicFileName)
                                 iCountNumber = iCountNumber + 1
                             Loop Until bFileCheck = False
 
-                            dgvJoinOneMothData(5, iRow).Value = dgvJoinOneMothData(5, iRow).Value.ToString.Replace(picFileName, sMakePicFileNameXAM)
+                            dgvJoinOneMothData(5, iRow).Value = dgvJoinOneMothData(5, iRow).Value.ToString.Replace(picFileName, sNewPicFileName)
 
-                            My.Computer.FileSystem.CopyFile(sJoinFolderName & "\diary_img\" & picFileName, clsDiaryData.IMGFolder & "\" & sMakePicFileNameXAM)
+                            My.Computer.FileSystem.CopyFile(sJoinFolderName & "\diary_img\" & picFileName, clsDiaryData.IMGFolder & "\" & sNewPicFileName)
 
                         Else
                             My.Computer.FileSystem.CopyFile(sJoinFolderName & "\diary_img\" & picFileName, clsDiaryData.IMGFolder & "\" & picFileName)
@@ -302,13 +302,13 @@ Partial Public Class frmDiary
     ''' <summary>
     ''' 読み込まれたOneMothData.txtのデータをテキストボックスに表示し加工する
     ''' </summary>
-    Private Sub getMoneyItemData(ByVal sFileName As String, ByVal txtObject As Object, ByVal lstObject As Object, ByVal ListName As String)
+    Private Sub getMoneyItemData(ByVal sDataFolderName As String, ByVal txtObject As Object, ByVal lstObject As Object, ByVal ListName As String)
         Dim sbData As New System.Text.StringBuilder
         Dim MoneyDataPath As String
         Dim ItemData As String
         Dim len_Item, iret, idx_str As Integer
 
-        MoneyDataPath = sFileName & "\diary_money\MoneySetData.txt"
+        MoneyDataPath = sDataFolderName & "\diary_money\MoneySetData.txt"
         ItemData = ""
 
         sbData.Capacity = 32767
@@ -397,7 +397,7 @@ Partial Public Class frmDiary
     ''' </summary>
     Private Sub searchCategoryBackDay()
         Dim bDisplayFlag As Boolean
-        Dim iSearchStartFlag As Integer
+        Dim iSearchRow As Integer
         Dim sCategoryName As String = ""
 
         '    dgvDisplayDataAll 項目 
@@ -416,9 +416,9 @@ Partial Public Class frmDiary
             dgvDisplayDataAll.Sort(dgvDisplayDataAll.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
 
 
-            iSearchStartFlag = 0
+            iSearchRow = 0
             Do
-                sCategoryName = dgvDisplayDataAll.Item(4, iSearchStartFlag).Value.ToString
+                sCategoryName = dgvDisplayDataAll.Item(4, iSearchRow).Value.ToString
 
                 bDisplayFlag = checkDisplayCategory(sCategoryName)
 
@@ -426,16 +426,16 @@ Partial Public Class frmDiary
                     Exit Do
                 End If
 
-                iSearchStartFlag = iSearchStartFlag + 1
-            Loop While iSearchStartFlag <= dgvDisplayDataAll.RowCount - 2
+                iSearchRow = iSearchRow + 1
+            Loop While iSearchRow <= dgvDisplayDataAll.RowCount - 2
 
             ' With no matching row the date falls back to today, and CategoryOldYearNumber keeps
             ' its earlier value.
-            If iSearchStartFlag > dgvDisplayDataAll.RowCount - 2 Then
+            If iSearchRow > dgvDisplayDataAll.RowCount - 2 Then
                 clsDiaryData.CategoryOldYear = Today
             Else
-                clsDiaryData.CategoryOldYear = Format(CDate(dgvDisplayDataAll.Item(1, iSearchStartFlag).Value), "yyyy/MM/dd")
-                clsDiaryData.CategoryOldYearNumber = dgvDisplayDataAll.Item(0, iSearchStartFlag).Value
+                clsDiaryData.CategoryOldYear = Format(CDate(dgvDisplayDataAll.Item(1, iSearchRow).Value), "yyyy/MM/dd")
+                clsDiaryData.CategoryOldYearNumber = dgvDisplayDataAll.Item(0, iSearchRow).Value
             End If
 
             tsbOldYear.ToolTipText = "分類名の先頭「" & clsDiaryData.CategoryOldYear & "」に移動します"
@@ -454,7 +454,7 @@ Partial Public Class frmDiary
     ''' </summary>
     Private Sub searchCategoryNextDay()
         Dim bDisplayFlag As Boolean
-        Dim iSearchStartFlag As Integer
+        Dim iSearchRow As Integer
         Dim sCategoryName As String = ""
 
         '    dgvDisplayDataAll 項目 
@@ -469,10 +469,10 @@ Partial Public Class frmDiary
 
             dgvDisplayDataAll.Sort(dgvDisplayDataAll.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
 
-            iSearchStartFlag = dgvDisplayDataAll.RowCount - 2
+            iSearchRow = dgvDisplayDataAll.RowCount - 2
 
             Do
-                sCategoryName = dgvDisplayDataAll.Item(4, iSearchStartFlag).Value.ToString
+                sCategoryName = dgvDisplayDataAll.Item(4, iSearchRow).Value.ToString
 
                 bDisplayFlag = checkDisplayCategory(sCategoryName)
 
@@ -480,16 +480,16 @@ Partial Public Class frmDiary
                     Exit Do
                 End If
 
-                iSearchStartFlag = iSearchStartFlag - 1
-            Loop While iSearchStartFlag >= 0
+                iSearchRow = iSearchRow - 1
+            Loop While iSearchRow >= 0
 
             ' The same rule applies as for the first day: no match gives today, and
             ' CategoryNewYearNumber is left unchanged.
-            If iSearchStartFlag = -1 Then
+            If iSearchRow = -1 Then
                 clsDiaryData.CategoryNewYear = Today
             Else
-                clsDiaryData.CategoryNewYear = Format(CDate(dgvDisplayDataAll.Item(1, iSearchStartFlag).Value), "yyyy/MM/dd")
-                clsDiaryData.CategoryNewYearNumber = dgvDisplayDataAll.Item(0, iSearchStartFlag).Value
+                clsDiaryData.CategoryNewYear = Format(CDate(dgvDisplayDataAll.Item(1, iSearchRow).Value), "yyyy/MM/dd")
+                clsDiaryData.CategoryNewYearNumber = dgvDisplayDataAll.Item(0, iSearchRow).Value
             End If
 
             tsbNewYear.ToolTipText = "分類名の最後尾「" & clsDiaryData.CategoryNewYear & "」に移動します"
