@@ -11,8 +11,6 @@ Partial Public Class frmDiary
     Private Sub sethelp()
         Dim bFileCheck As Boolean = False
 
-        ' The help dialog opens only if Help.html is in the program folder; otherwise the menu
-        ' does nothing.
         bFileCheck = My.Computer.FileSystem.FileExists(scloverExeFolderName & "\Help.html")
         If bFileCheck = True Then
             'helpファイルを表示する
@@ -23,8 +21,6 @@ Partial Public Class frmDiary
     Private Sub tsmcloverQA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmcloverQA.Click
         Dim bFileCheck As Boolean = False
 
-        ' The Q&A dialog opens only if its HTML file is in the program folder; otherwise the menu
-        ' does nothing.
         bFileCheck = My.Computer.FileSystem.FileExists(scloverExeFolderName & "\「思いつきノート」質問・答え.html")
         If bFileCheck = True Then
             'helpファイルを表示する
@@ -132,7 +128,7 @@ Partial Public Class frmDiary
                 clsDayDate.cloverDay = selectDay
 
                 'select日付を表示する
-                tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d").ToString
+                tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d")
                 ' The calendar is rebuilt from scratch, so the selection above must be stored
                 ' first. Bold for days with data, custom day colours and then the blue highlight
                 ' are laid on top in that order.
@@ -152,7 +148,6 @@ Partial Public Class frmDiary
                 'データがあればveb表示する
                 DisplayDayWeb()
 
-                ' When the day has more than one entry, the FB display is enabled.
                 If iDayDataCount > 1 Then
                     'データが複数の時はFB表示をする
                     tsbDisplayFB.Enabled = True
@@ -343,7 +338,7 @@ Partial Public Class frmDiary
     Function StringToDate(ByVal strDayNumber As String) As String
         'return #yyyy/mm/dd#
         StringToDate = "#" &
-                        clsDayDate.calenderYear.ToString & "/" & Strings.Right("00" & clsDayDate.calenderMonth.ToString, 2) & "/" & Strings.Right("00" & strDayNumber.ToString, 2) &
+                        clsDayDate.calenderYear.ToString & "/" & Strings.Right("00" & clsDayDate.calenderMonth.ToString, 2) & "/" & Strings.Right("00" & strDayNumber, 2) &
                         "#"
 
     End Function
@@ -375,7 +370,7 @@ Partial Public Class frmDiary
         End If
 
         'select日付を表示する
-        tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d").ToString
+        tsslblSelectDateData.Text = Format(clsDayDate.cloverDate, "d")
 
     End Sub
 
@@ -391,22 +386,22 @@ Partial Public Class frmDiary
     '　参照先　 loadDayBackColor txtDayColorData
     '******************************************************************************************************
     Private Sub setDayBackColor()
-        Dim iMonth As Integer, sCNYearMonth As String
+        Dim iColorLineCount As Integer, sCNYearMonth As String
         Dim cNewColor As Color
         Dim sSeekdate As String
         Dim iCount As Integer, sCNDateData As String, iDay As Integer
 
         '月をセットする
-        iMonth = txtDayColorData.Lines.GetUpperBound(0)
+        iColorLineCount = txtDayColorData.Lines.GetUpperBound(0)
 
         '日付色データがあった時
         sSeekdate = DisplaySYM()
 
-        If iMonth > 0 Then
+        If iColorLineCount > 0 Then
             ' The last element of Lines is never read, so the file is expected to end with a line
             ' break. A single line with no break gives an upper bound of 0, and nothing is
             ' coloured.
-            For iCount = 0 To iMonth - 1
+            For iCount = 0 To iColorLineCount - 1
                 ' Each line holds "yyyy/mm/dd", a separator at column 11, then the colour number.
                 ' Only the first 7 characters are compared with DisplaySYM.
                 sCNYearMonth = Mid(txtDayColorData.Lines(iCount), 1, 7)
@@ -566,8 +561,6 @@ Partial Public Class frmDiary
                         With lblBoxs(iCount)
 
                             If .Text = iDay.ToString Then
-                                ' Built from the label's current font, so the calendar font's name
-                                ' and size are kept and only the style changes.
                                 .Font = New Font(.Font, FontStyle.Bold)
 
                                 Exit For
@@ -701,7 +694,7 @@ Partial Public Class frmDiary
                         sConData = Strings.Left(txtHoliday.Lines(i), InStr(txtHoliday.Lines(i), " "))
                         dtHolidate = DateValue(sConData)
                         If Month(dtHolidate) = clsDayDate.calenderMonth Then
-                            iDay = CInt(Microsoft.VisualBasic.DateAndTime.Day(dtHolidate))
+                            iDay = Microsoft.VisualBasic.DateAndTime.Day(dtHolidate)
                             For c = 0 To 41
                                 'カレンダーの日の色を変える
                                 If lblBoxs(c).ForeColor <> Color.LightGray Then
@@ -820,11 +813,9 @@ Partial Public Class frmDiary
     '******************************************************************************************************
     Private Sub tsmiSetFont_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiSetFont.Click
         Dim iWrite As Integer
-        Dim res As DialogResult
 
         With dlgWebFontName
-            res = .ShowDialog()
-            If res = Windows.Forms.DialogResult.OK Then
+            If .ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 'フォントサイズ設定状態で表示する
                 DisplayDayWeb()
@@ -857,7 +848,6 @@ Partial Public Class frmDiary
 
         ssloverExeFolder = scloverExeFolderName
 
-        ' Runs only when the reset is not already active.
         If tsmiFontReset.Checked = False Then
             Try
                 bchk = My.Computer.FileSystem.FileExists(ssloverExeFolder & "\clover_style\" & clsDiaryData.StyleFolder & "\style.org")
@@ -934,8 +924,6 @@ Partial Public Class frmDiary
     '******************************************************************************************************
     Private Sub tsmiDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiDefault.Click
 
-        ' checkcloverData must pass before the encoding can change; otherwise the menu does
-        ' nothing.
         If Not checkcloverData() Then Exit Sub
 
         sCharCode = "Default"

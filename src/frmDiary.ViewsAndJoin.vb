@@ -100,10 +100,7 @@ Partial Public Class frmDiary
 
 #Region "「日付」画面へ転送する"
     Private Sub OneDayDisplay()
-        Dim iResultCount As Integer
-
-        iResultCount = RowCountAll()
-        makeDiaplayData(iResultCount)
+        makeDiaplayData(RowCountAll())
     End Sub
     Private Function RowCountAll() As Integer
         Dim iyear, iMonth, iDay As Integer
@@ -155,7 +152,6 @@ Partial Public Class frmDiary
 #Region "「HTMLファイル」を書き出す"
     Private Sub tsmHTMLExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmHTMLExport.Click
         tsslblOperation.Text = "日付データをHTML形式で書き出します --- 作業中..."
-        ' The wait cursor stays on until the modal export dialog closes.
         Cursor = Cursors.WaitCursor
         Refresh()
         With dlgExportHP
@@ -169,7 +165,6 @@ Partial Public Class frmDiary
 
 #Region "おこずかい帳を表示する"
     Private Sub tsbMoney_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMoney.Click
-        ' Nothing opens when checkcloverData returns False.
         If checkcloverData() = False Then Exit Sub
         MoneyData()
     End Sub
@@ -194,8 +189,6 @@ Partial Public Class frmDiary
                 ' おこずかい帳の項目・ショップ設定ファイルを作る
                 ExistsStructure = My.Computer.FileSystem.FileExists(sMoneydatafolders + "\diary_money\MoneySetData.txt")
                 If ExistsStructure = False Then
-                    ' Any sCharCode other than UTF-8 or Unicode falls back to Encoding.Default,
-                    ' the system ANSI code page.
                     Select Case sCharCode
                         Case "Default"
                             My.Computer.FileSystem.WriteAllText(sMoneydatafolders + "\diary_money\MoneySetData.txt", txtMoneySetData.Text, False, System.Text.Encoding.Default)
@@ -214,7 +207,6 @@ Partial Public Class frmDiary
 
         With frmMoneyData
             .lblcloverDataFolder.Text = sMoneydatafolders
-            ' The form is modal, so the status text is cleared only after it closes.
             .ShowDialog()
         End With
         tsslblOperation.Text = ""
@@ -231,7 +223,6 @@ Partial Public Class frmDiary
         tsslblOperation.Text = "3年分　この日を表示"
         With frm3YearData
             .dtpDisplayDate.Value = CDate(tsslblSelectDateData.Text)
-            ' Show does not wait, so the status text is cleared at once.
             .Show()
         End With
         tsslblOperation.Text = ""
@@ -288,7 +279,6 @@ Partial Public Class frmDiary
     Private Sub DustbinDisplay()
         Dim iDataCount As Integer
         Dim iCPos As Integer
-        Dim temp(5) As String
         Dim iDayTemp As Integer
         Dim bb As Boolean
 
@@ -429,8 +419,8 @@ Partial Public Class frmDiary
                 ' empty remainder and is skipped. Thumbs.db is the Windows thumbnail cache and is
                 ' not copied.
                 For iTempJoin = 0 To txtJoinPicFileName.Lines.GetUpperBound(0) - 1
-                    If txtJoinPicFileName.Lines(iTempJoin).ToString <> "Thumbs.db" Then
-                        lstCopyPicFileName.Items.Add(txtJoinPicFileName.Lines(iTempJoin).ToString)
+                    If txtJoinPicFileName.Lines(iTempJoin) <> "Thumbs.db" Then
+                        lstCopyPicFileName.Items.Add(txtJoinPicFileName.Lines(iTempJoin))
                     End If
                 Next
             End If
@@ -450,13 +440,13 @@ Partial Public Class frmDiary
             lstDateFile.Items.Clear()
             If txtDateFileName.Text <> "" Then
                 For iTempJoin = 0 To txtDateFileName.Lines.GetUpperBound(0) - 1
-                    lstDateFile.Items.Add(txtDateFileName.Lines(iTempJoin).ToString)
+                    lstDateFile.Items.Add(txtDateFileName.Lines(iTempJoin))
                 Next
             End If
 
             '■ 「日付」データとジョインデータを個別に比較し、ジョインデータのみの場合、追加する
             For iTempJoin = 0 To txtJoinDiaryDataAll.Lines.GetUpperBound(0) - 1
-                sTXTFileName = txtJoinDiaryDataAll.Lines(iTempJoin).ToString
+                sTXTFileName = txtJoinDiaryDataAll.Lines(iTempJoin)
                 bb = checkJoinFileName(sTXTFileName)
 
                 If bb = False Then
@@ -643,7 +633,6 @@ Partial Public Class frmDiary
 
         checkMoneyItemData = False
         For ibb = 0 To lstMoneyData.Items.Count - 1
-            ' Exact, case-sensitive match.
             If sItemData = lstMoneyData.Items.Item(ibb).ToString Then
                 checkMoneyItemData = True
                 Exit For
@@ -668,8 +657,6 @@ Partial Public Class frmDiary
 
         checkJoinFileName = False
         For ibb = 0 To lstDateFile.Items.Count - 1
-            ' Option Strict Off compares the list item with the string by value. The comparison is
-            ' case-sensitive.
             If sFileName = lstDateFile.Items.Item(ibb) Then
                 checkJoinFileName = True
                 Exit For
@@ -717,8 +704,6 @@ Partial Public Class frmDiary
                                     sIMGRename = New String("_"c, iib)
                                     bb = My.Computer.FileSystem.FileExists(sDiaryDataFolderName & "\diary_img\" & sIMGRename & sIMGFile)
                                 Loop While bb = True
-                                ' RenameFile takes only the new file name, not a path, so the file
-                                ' stays in diary_img.
                                 My.Computer.FileSystem.RenameFile(sDiaryDataFolderName & "\diary_img\" & sIMGFile, sIMGRename & sIMGFile)
                             End If
 
