@@ -93,7 +93,6 @@ Public Class dlgCheckListBox
             End If
         End With
 
-        ' Setting DialogResult lets the caller's ShowDialog return OK.
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
@@ -109,7 +108,6 @@ Public Class dlgCheckListBox
         displayStr = s
         '無情報に大きな文字列を表示するとscrollが効かない
         If Len(s) > 38 Then
-            ' A 50-character name becomes 15 + 3 + 15 = 33 characters.
             displayStr = Strings.Left(s, 15) & "..." & Strings.Right(s, 15)
         End If
 

@@ -98,7 +98,6 @@ Public Class dlgDustbinData
 
             sWebData = frm.sWebMain
             sWebData = sWebData.Replace("@title", dgvDustbinData(3, iGridViewRowCount).Value.ToString)
-            ' CDate throws if column 1 does not hold a date string.
             sWebData = sWebData.Replace("@date", Format(CDate(dgvDustbinData(1, iGridViewRowCount).Value), "yyyy/MM/dd (ddd)"))
             sWebData = sWebData.Replace("@category", dgvDustbinData(4, iGridViewRowCount).Value.ToString)
             sWebData = sWebData.Replace("@content", frm.txtMotoHP.Text)
@@ -142,8 +141,6 @@ Public Class dlgDustbinData
         ElseIf iRowCount <= iGCount Then
             '表示するデータの数以上に 現在のiGCountがある場合
             If iGCount > 0 Then iGCount = iGCount - 1
-            ' With 3 entries and index 2 shown, the removal leaves last index 1, so iGCount drops
-            ' to 1 and Next is disabled.
             Call displayWebDayData(iGCount)
             If iGCount >= iRowCount Then
                 tsbNext.Enabled = False
@@ -246,7 +243,6 @@ Public Class dlgDustbinData
         Dim sFolder As String = sDiaryDataFolderName & "\diary_text"   '更新フォルダ名
         ifolderYear = Year(CDate(dgvDustbinData(1, irow).Value))        '元のフォルダ年
         ifolderMonth = Month(CDate(dgvDustbinData(1, irow).Value))      '元のフォルダ月
-        ' The month is zero-padded to two digits, so month 3 gives "03" and month 12 stays "12".
         Dim sYearMon As String = ifolderYear.ToString & Microsoft.VisualBasic.Right("00" & ifolderMonth.ToString(), 2)
         '月データファイル名
         sMonthFile = sFolder & "\" & sYearMon & ".txt"

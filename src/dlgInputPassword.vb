@@ -14,8 +14,6 @@ Public Class dlgInputPassword
         Dim sDecryptString As String = ""
 
         sBuffer.Capacity = 256
-        ' Reads the stored value from the hidden data file; a missing key gives the empty
-        ' default. At most 255 characters fit the 256-character buffer.
         ret = GetPrivateProfileString("DiaryData", "Password", "", sBuffer, sBuffer.Capacity, frmDiary.sDiaryDataHIDFileName)
 
         ' An empty value means no password is set, so report OK and close without prompting.

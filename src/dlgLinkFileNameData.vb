@@ -45,7 +45,6 @@ Public Class dlgLinkFileNameData
 
 
     Private Sub dlgLinkFileName_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Both fields start empty when the dialog loads.
         txtDataFileName.Text = ""
         txtDisplayChar.Text = ""
         txtDataFileName.Focus()

@@ -91,7 +91,6 @@ Public Class dlgsetCategory
         strName = lstsetCategory.SelectedItem.ToString
         If strName = "" Then Exit Sub
         intindex = lstsetCategory.SelectedIndex
-        ' The first item cannot move up, so nothing happens at index 0.
         If intindex > 0 Then
             With lstsetCategory
                 .Items.RemoveAt(intindex)
@@ -118,7 +117,6 @@ Public Class dlgsetCategory
         Dim strName As String = lstsetCategory.SelectedItem.ToString
         If strName = "" Then Exit Sub
         intindex = lstsetCategory.SelectedIndex
-        ' The last item cannot move down.
         If intindex < lstsetCategory.Items.Count - 1 Then
             With lstsetCategory
                 .Items.RemoveAt(intindex)

@@ -95,7 +95,6 @@ Public Class frm3YearData
                 mmm = mmm.Replace("@content", "この日のデータはありません。<br>")
             End If
 
-            ' webObject is late-bound, so anything without DocumentText fails only at run time.
             webObject.Tag = webh & mmm & webf   ' Mono の WebBrowser は表示しないので Tag にも残す
             webObject.DocumentText = webObject.Tag
         End If
@@ -120,8 +119,6 @@ Public Class frm3YearData
     End Sub
 
     Private Sub btn2LastYearBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn2LastYearBack.Click
-        ' Stepping the OLE date by 1 crosses month and year ends. For example, 2023/3/1 minus 1
-        ' gives 2023/2/28.
         dDate2 = Date.FromOADate(dDate2.ToOADate - 1)   '対象日を１日戻す
         lbl2LastYear.Text = Format(dDate2, "yyyy年M月d日(ddd)")   '表示
     End Sub

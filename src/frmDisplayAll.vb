@@ -193,7 +193,6 @@ Public Class frmDisplayAll
                                 End If
 
                                 sWebData = sWebData.Replace("@title", .dgvDisplayDataAll.Item(3, iMotoRow).Value.ToString)
-                                ' "ddd" gives the abbreviated day name of the current culture.
                                 sWebData = sWebData.Replace("@date", Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)"))
                                 If Me.cbCategory.Checked = True Then
                                     sWebData = sWebData.Replace("@category", CType(.dgvDisplayDataAll.Item(4, iMotoRow).Value, String)).ToString

@@ -365,7 +365,6 @@ Public Class frmNote
 
         If InStrRev(PicFileName, IO.Path.DirectorySeparatorChar) > 0 Then
             sFileName = Microsoft.VisualBasic.Right(PicFileName, Len(PicFileName) - InStrRev(PicFileName, IO.Path.DirectorySeparatorChar))
-            ' The extension is what follows the file name's last ".", e.g. "x.jpeg" gives "jpeg".
             sExtension = Mid(sFileName, InStrRev(sFileName, ".") + 1)
             setDGVPicData(PicFileName, sExtension)
         End If
