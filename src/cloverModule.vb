@@ -290,7 +290,7 @@ Module cloverModule
             Dim iNew As Integer = 0
             Dim i As Integer
             For i = 0 To bytes.Length - 1
-                newBytes(iNew) = CType(newBytes(iNew) Xor bytes(i), Byte)
+                newBytes(iNew) = newBytes(iNew) Xor bytes(i)
                 iNew += 1
                 If iNew >= newBytes.Length Then
                     iNew = 0

@@ -70,9 +70,9 @@ Public Class frm3YearData
                         ' stay first.
                         Call frmDiary.makeWebpageData(.dgvDisplayDataAll(5, u).Value)
                         mmm = webm
-                        mmm = (mmm.Replace("@title", .dgvDisplayDataAll(3, u).Value)).ToString
+                        mmm = mmm.Replace("@title", .dgvDisplayDataAll(3, u).Value)
                         mmm = mmm.Replace("@date", Format(CDate(.dgvDisplayDataAll(1, u).Value), "yyyy年M月d日(ddd)"))    '表示日付
-                        mmm = (mmm.Replace("@category", .dgvDisplayDataAll(4, u).Value)).ToString
+                        mmm = mmm.Replace("@category", .dgvDisplayDataAll(4, u).Value)
                         mmm = mmm.Replace("@content", .txtMotoHP.Text)
                         iDayDataCount += 1
                         dlgSelectBox.lsbTitiles.Items.Add(.dgvDisplayDataAll(3, u).Value)

@@ -195,7 +195,7 @@ Public Class frmDisplayAll
                                 sWebData = sWebData.Replace("@title", .dgvDisplayDataAll.Item(3, iMotoRow).Value.ToString)
                                 sWebData = sWebData.Replace("@date", Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)"))
                                 If Me.cbCategory.Checked = True Then
-                                    sWebData = sWebData.Replace("@category", CType(.dgvDisplayDataAll.Item(4, iMotoRow).Value, String)).ToString
+                                    sWebData = sWebData.Replace("@category", CType(.dgvDisplayDataAll.Item(4, iMotoRow).Value, String))
                                 Else
                                     sWebData = sWebData.Replace("@category", "")
                                 End If
@@ -203,11 +203,11 @@ Public Class frmDisplayAll
                                 If Me.rbAllDisplay.Checked = True Then
                                     Me.ToolStripProgressBar1.Value = iCount
                                     Me.ToolStripStatusLabel1.Text = iCount.ToString & " / " & iRowCount.ToString
-                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)").ToString
+                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)")
                                 Else
                                     Me.ToolStripProgressBar1.Value = iCount
                                     Me.ToolStripStatusLabel1.Text = iCount.ToString
-                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)").ToString
+                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)")
                                 End If
 
                                 ' DoEvents lets a btnStop click set bEnd while the loop runs. On
@@ -281,7 +281,7 @@ Public Class frmDisplayAll
                 ' InStr is only a substring test; the line loop below requires an exact match.
                 If InStr(Me.txtcmpCategory.Text, sCatBuf) > 0 Then '同等の文字が入っているかどうか調査
                     For iC As Integer = 0 To Me.txtcmpCategory.Lines.GetUpperBound(0)
-                        If txtcmpCategory.Lines(iC).ToString = sCatBuf Then
+                        If txtcmpCategory.Lines(iC) = sCatBuf Then
                             bFlag = True
                             Exit For
                         End If
