@@ -7,11 +7,9 @@ Public Class dlgExport
     '***************************************************************************
     Private bhave As Boolean = True
     Private Sub InitDataExport()
-        Dim sFolderName As String
         Dim scloverSupportFolderName As String
         Dim bSupportInstall As Boolean
 
-        sFolderName = frmDiary.sDiaryDataFolderName
         scloverSupportFolderName = frmDiary.scloverExeFolderName
 
         txtExportStyle.Clear()
@@ -86,11 +84,9 @@ Public Class dlgExport
     '
     '***************************************************************************
     Private Sub cmbExportStyle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbExportStyle.TextChanged
-        Dim sFolderName As String
         Dim scloverSupportFolderName As String
         Dim bSupportInstall As Boolean
 
-        sFolderName = frmDiary.sDiaryDataFolderName
         scloverSupportFolderName = frmDiary.scloverExeFolderName
 
         If bhave = True Then
@@ -134,9 +130,7 @@ Public Class dlgExport
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Dim sfName As String = ""
         Dim sFolderName As String
-        Dim scloverExeFolderName As String
         sFolderName = frmDiary.sDiaryDataHIDFileName
-        scloverExeFolderName = frmDiary.scloverExeFolderName
         If sFolderName <> "" Then
             ' Drops "\clover_diary.hid" (17 characters) to start in the data folder.
             sFolderName = Microsoft.VisualBasic.Left(sFolderName, Len(sFolderName) - 17)

@@ -10,16 +10,13 @@ Public Class dlgInputPassword
         '-- ２．終了の確認時にパスワード入力をさせる
 
         Dim sBuffer As New System.Text.StringBuilder()
-        Dim ret As Integer
-        Dim sDecryptString As String = ""
 
         sBuffer.Capacity = 256
-        ret = GetPrivateProfileString("DiaryData", "Password", "", sBuffer, sBuffer.Capacity, frmDiary.sDiaryDataHIDFileName)
+        GetPrivateProfileString("DiaryData", "Password", "", sBuffer, sBuffer.Capacity, frmDiary.sDiaryDataHIDFileName)
 
         ' An empty value means no password is set, so report OK and close without prompting.
         If sBuffer.ToString <> "" Then
-            sDecryptString = DecryptString(sBuffer.ToString, "YOUR_ENCRYPTION_KEY")
-            Label2.Text = sDecryptString
+            Label2.Text = DecryptString(sBuffer.ToString, "YOUR_ENCRYPTION_KEY")
         Else
             frmDiary.lblPassword.Text = "OK"
             Me.Close()

@@ -22,7 +22,6 @@ Public Class dlgLinkFileNameData
     End Sub
 
     Private Sub btnDataFileName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataFileName.Click
-        Dim sFileName As String = ""
         Dim sLinkFileName As String = ""
         '--- Show File Dialog
         With ofdLinkFileName

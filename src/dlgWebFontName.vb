@@ -3,8 +3,6 @@ Public Class dlgWebFontName
 #Region "閉じるボタンクイックアクセス"
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Dim diary As frmDiary = frmDiary
-        diary = Nothing
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Call Me.Close()
     End Sub

@@ -139,7 +139,7 @@ Public Class frmDisplay
     End Sub
     '記事の年月日をカレンダーフォーマットから記事検索用数値へ変換する
     Private Function getDateCount() As Integer
-        Dim iYear, iMonth, iDay, iMounthCount As Integer
+        Dim iYear, iMonth, iDay As Integer
         Dim dtNowDate As Date
 
         dtNowDate = setDateTimePicker.Value
@@ -149,8 +149,7 @@ Public Class frmDisplay
 
         ' Packs the picked day into one number: year*10000 + month*100 + day. For example, month
         ' 5, day 7 of year Y gives Y*10000 + 507.
-        iMounthCount = iYear * iYearDataCNumber + iMonth * iMonthDataCNumber + iDay
-        Return iMounthCount
+        Return iYear * iYearDataCNumber + iMonth * iMonthDataCNumber + iDay
     End Function
 
     Private Sub tsbSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSet.Click

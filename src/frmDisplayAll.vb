@@ -615,7 +615,6 @@ Public Class frmDisplayAll
         Dim sTotalExpression As String = ""
         Dim sWHTM As String = ""
         Dim sChar As String = "" '１文字分
-        Dim sIMGSRC As String = ""
         Dim sHPBefore As String = ""
         Dim sImgTotalWH As String = ""
         iImgBunkatu = 0
@@ -677,10 +676,8 @@ Public Class frmDisplayAll
                     sHPBefore = "<img src=" & Chr(34) & sPath & "\" & Mid(sTotalExpression, 7, sTotalExpression.Length - 1 - 6) & Chr(34) & ">"
                 End If
 
-                sIMGSRC = Me.txtCommentData.Text
                 ' Replace rewrites every identical occurrence of this markup at once.
-                sIMGSRC = sIMGSRC.Replace(sWHTM, sHPBefore)
-                Me.txtCommentData.Text = sIMGSRC
+                Me.txtCommentData.Text = Me.txtCommentData.Text.Replace(sWHTM, sHPBefore)
 
             End If
         End While
@@ -734,9 +731,7 @@ Public Class frmDisplayAll
                 ' Rebuilds the full markup as written so Replace can find it.
                 sTotalExpression = sTotalExpression & sBefore & "]]"
 
-                Dim sIMGSRC As String = Me.txtCommentData.Text
-                sIMGSRC = sIMGSRC.Replace(sTotalExpression, sHPBefore)
-                Me.txtCommentData.Text = sIMGSRC
+                Me.txtCommentData.Text = Me.txtCommentData.Text.Replace(sTotalExpression, sHPBefore)
 
             End If
 

@@ -246,12 +246,10 @@ Public Class frmNote
             With frmDiary
                 Dim iStartPoint As Integer
                 Dim iEndPoint As Integer
-                Dim iHalfend As Integer
                 Dim iZenkaku As Integer
                 Dim sWork As String
                 iStartPoint = 0
                 iEndPoint = 0
-                iHalfend = 0
                 sWork = ""
 
                 ' Splits at whichever of ";" and the full-width "；" comes first.
@@ -339,7 +337,6 @@ Public Class frmNote
 
     Private Sub tsbLoadPic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbLoadPic.Click
         Dim sFullFilename As String = ""
-        Dim sFileName As String = ""
         With ofdNote
             .FileName = ""
             .Filter = "画像ファイル(*.jpg *.gif *.bmp *.png)|*.jpg;*gif;*.bmp;*.png|jpgファイル(*.jpg)|*.jpg|pngファイル(*.png)|*.png|すべてのファイル(*.*)|*.*"
@@ -494,7 +491,6 @@ Public Class frmNote
 
     Private Sub tsbPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPaste.Click
 
-        Dim sTitle As String = ""
         If Clipboard.ContainsText() Then '文字列かどうか
             ' Pasted text is appended to the end of the comment, not at the caret.
             txtLoadTextBox.Text = Clipboard.GetText
@@ -517,7 +513,6 @@ Public Class frmNote
             ' Incremented before the call, so the number passed and stored is 1-based.
             iPicstockNumber += 1
 
-            sTitle = "jpg"
             setDGVPicData(iPicstockNumber)
 
         Else
