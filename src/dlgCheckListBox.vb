@@ -14,7 +14,7 @@ Public Class dlgCheckListBox
         picSelectPic.Image = Nothing
         clbSelectData.Items.Clear()
         Dim i As Integer
-        Dim cmpString As String
+        Dim sLine As String
 
         With frmDiary
             Label2.Visible = False
@@ -27,10 +27,10 @@ Public Class dlgCheckListBox
                 ' The last element of Lines is skipped. It is the empty string after the closing
                 ' vbCrLf that btnOK_Click writes.
                 For i = 0 To .txtDayColorData.Lines.GetUpperBound(0) - 1
-                    cmpString = .txtDayColorData.Lines(i)
+                    sLine = .txtDayColorData.Lines(i)
                     ' This keeps the text up to and including the first space, so "abc def" gives
                     ' "abc ". A line with no space gives "".
-                    clbSelectData.Items.Add(Mid(cmpString, 1, InStr(cmpString, " ")), True)
+                    clbSelectData.Items.Add(Mid(sLine, 1, InStr(sLine, " ")), True)
                 Next
             ElseIf lblSelectOperation.Text = "picture" Then
                 lblDisplayPicFolder.Text = setDisplayFileName(lblPicFolderName.Text)

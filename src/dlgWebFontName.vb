@@ -22,16 +22,16 @@ Public Class dlgWebFontName
     ''' handlers below. Both labels hold the result after OK.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Dim Obj2 As Object
+        Dim oRadio As Object
         ' Checked and Text are late-bound, so GroupBox2 must hold only RadioButtons; any other
         ' control there fails at run time.
-        For Each Obj2 In GroupBox2.Controls
-            If Obj2.Checked = True Then
+        For Each oRadio In GroupBox2.Controls
+            If oRadio.Checked = True Then
                 ' Must match rbfnon's Text exactly, or "none" is returned as a font name.
-                If Obj2.text = "無し" Then
+                If oRadio.text = "無し" Then
                     lblFontName.Text = ""
                 Else
-                    lblFontName.Text = Obj2.Text
+                    lblFontName.Text = oRadio.Text
                 End If
             End If
         Next

@@ -47,7 +47,7 @@ Public Class frm3YearData
             Dim v As Integer
             Dim u As Integer
             Dim s As String = ""
-            Dim mmm As String = ""
+            Dim sWebData As String = ""
             Dim webh As String = frmDiary.sWebHeader
             Dim webf As String = frmDiary.sWebFooder
             Dim webm As String = frmDiary.sWebMain
@@ -65,37 +65,37 @@ Public Class frm3YearData
                 For u = 0 To .dgvDisplayDataAll.RowCount - 2
                     v = CInt(.dgvDisplayDataAll(0, u).Value)
                     If v - x >= 0 And v - x < .iDayDataCNumber Then
-                        mmm = ""
+                        sWebData = ""
                         ' @content is read from txtMotoHP right after this call, so the call must
                         ' stay first.
                         Call frmDiary.makeWebpageData(.dgvDisplayDataAll(5, u).Value)
-                        mmm = webm
-                        mmm = mmm.Replace("@title", .dgvDisplayDataAll(3, u).Value)
-                        mmm = mmm.Replace("@date", Format(CDate(.dgvDisplayDataAll(1, u).Value), "yyyy年M月d日(ddd)"))    '表示日付
-                        mmm = mmm.Replace("@category", .dgvDisplayDataAll(4, u).Value)
-                        mmm = mmm.Replace("@content", .txtMotoHP.Text)
+                        sWebData = webm
+                        sWebData = sWebData.Replace("@title", .dgvDisplayDataAll(3, u).Value)
+                        sWebData = sWebData.Replace("@date", Format(CDate(.dgvDisplayDataAll(1, u).Value), "yyyy年M月d日(ddd)"))    '表示日付
+                        sWebData = sWebData.Replace("@category", .dgvDisplayDataAll(4, u).Value)
+                        sWebData = sWebData.Replace("@content", .txtMotoHP.Text)
                         iDayDataCount += 1
                         dlgSelectBox.lsbTitiles.Items.Add(.dgvDisplayDataAll(3, u).Value)
-                        s = s & "<br>" & mmm
+                        s = s & "<br>" & sWebData
 
                     End If
-                    ' With two or more matches, the joined pages replace mmm. With exactly one,
-                    ' mmm stays that single page without a leading <br>.
+                    ' With two or more matches, the joined pages replace sWebData. With exactly one,
+                    ' sWebData stays that single page without a leading <br>.
                     If iDayDataCount > 1 Then
-                        mmm = s
+                        sWebData = s
                     End If
                 Next u
             End With
 
             If iDayDataCount = 0 Then   'データがない時
-                mmm = webm
-                mmm = (mmm.Replace("@title", "現在の状況"))
-                mmm = mmm.Replace("@date", Format(dDateData, "yyyy年M月d日(ddd)"))
-                mmm = (mmm.Replace("@category", ""))
-                mmm = mmm.Replace("@content", "この日のデータはありません。<br>")
+                sWebData = webm
+                sWebData = (sWebData.Replace("@title", "現在の状況"))
+                sWebData = sWebData.Replace("@date", Format(dDateData, "yyyy年M月d日(ddd)"))
+                sWebData = (sWebData.Replace("@category", ""))
+                sWebData = sWebData.Replace("@content", "この日のデータはありません。<br>")
             End If
 
-            webObject.Tag = webh & mmm & webf   ' Mono の WebBrowser は表示しないので Tag にも残す
+            webObject.Tag = webh & sWebData & webf   ' Mono の WebBrowser は表示しないので Tag にも残す
             webObject.DocumentText = webObject.Tag
         End If
     End Sub

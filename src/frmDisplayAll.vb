@@ -23,33 +23,30 @@ Public Class frmDisplayAll
     End Sub
 
     Private Sub DisplayDayWebAll()
-        ' These locals shadow the fields of the same names, which keep the clamp limits from
-        ' setChoiceData. Here iNewMonth takes the start month from nudOldMonth and iOldMonth takes
-        ' the end month from nudNewMonth. The swaps and bounds below use them in that sense.
-        Dim iOldYear As Integer = CType(Me.nudOldYear.Value, Integer)
-        Dim iNewMonth As Integer = CType(Me.nudOldMonth.Value, Integer)
-        Dim iNewYear As Integer = CType(Me.nudNewYear.Value, Integer)
-        Dim iOldMonth As Integer = CType(Me.nudNewMonth.Value, Integer)
+        Dim iStartYear As Integer = CType(Me.nudOldYear.Value, Integer)
+        Dim iStartMonth As Integer = CType(Me.nudOldMonth.Value, Integer)
+        Dim iEndYear As Integer = CType(Me.nudNewYear.Value, Integer)
+        Dim iEndMonth As Integer = CType(Me.nudNewMonth.Value, Integer)
         ' Puts the range in order so the start is never later than the end; the months travel with
         ' their years.
-        If iOldYear > iNewYear Then
-            Dim iBuf1 As Integer = iOldYear
-            iOldYear = iNewYear
-            iNewYear = iBuf1
-            Dim iBuf2 As Integer = iNewMonth
-            iNewMonth = iOldMonth
-            iOldMonth = iBuf2
-        ElseIf iOldYear = iNewYear And iNewMonth > iOldMonth Then
-            Dim iBuf As Integer = iNewMonth
-            iNewMonth = iOldMonth
-            iOldMonth = iBuf
+        If iStartYear > iEndYear Then
+            Dim iBuf1 As Integer = iStartYear
+            iStartYear = iEndYear
+            iEndYear = iBuf1
+            Dim iBuf2 As Integer = iStartMonth
+            iStartMonth = iEndMonth
+            iEndMonth = iBuf2
+        ElseIf iStartYear = iEndYear And iStartMonth > iEndMonth Then
+            Dim iBuf As Integer = iStartMonth
+            iStartMonth = iEndMonth
+            iEndMonth = iBuf
         End If
         ' Bounds are YYYYMM times 10000, compared with the integers in column 0. Start 2020 month
         ' 3 gives 2020030000. The end uses month plus one as an exclusive limit, so end 2020 month
         ' 12 gives 2020130000, which is above all of December 2020 and below 2021. Years above
         ' 2147 overflow Integer.
-        Dim iOldYYYYMMDD As Integer = ((iOldYear * 100) + iNewMonth) * 10000
-        Dim iNewYYYYMMDD As Integer = ((iNewYear * 100) + (iOldMonth + 1)) * 10000
+        Dim iOldYYYYMMDD As Integer = ((iStartYear * 100) + iStartMonth) * 10000
+        Dim iNewYYYYMMDD As Integer = ((iEndYear * 100) + (iEndMonth + 1)) * 10000
 
         ' Must run before the loop, because setCategory matches against the lines this writes into
         ' txtcmpCategory.
