@@ -22,7 +22,6 @@ Public Class dlgLinkFileNameData
     End Sub
 
     Private Sub btnDataFileName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataFileName.Click
-        Dim sFileName As String = ""
         Dim sLinkFileName As String = ""
         '--- Show File Dialog
         With ofdLinkFileName
@@ -45,7 +44,6 @@ Public Class dlgLinkFileNameData
 
 
     Private Sub dlgLinkFileName_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Both fields start empty when the dialog loads.
         txtDataFileName.Text = ""
         txtDisplayChar.Text = ""
         txtDataFileName.Focus()

@@ -23,33 +23,30 @@ Public Class frmDisplayAll
     End Sub
 
     Private Sub DisplayDayWebAll()
-        ' These locals shadow the fields of the same names, which keep the clamp limits from
-        ' setChoiceData. Here iNewMonth takes the start month from nudOldMonth and iOldMonth takes
-        ' the end month from nudNewMonth. The swaps and bounds below use them in that sense.
-        Dim iOldYear As Integer = CType(Me.nudOldYear.Value, Integer)
-        Dim iNewMonth As Integer = CType(Me.nudOldMonth.Value, Integer)
-        Dim iNewYear As Integer = CType(Me.nudNewYear.Value, Integer)
-        Dim iOldMonth As Integer = CType(Me.nudNewMonth.Value, Integer)
+        Dim iStartYear As Integer = CType(Me.nudOldYear.Value, Integer)
+        Dim iStartMonth As Integer = CType(Me.nudOldMonth.Value, Integer)
+        Dim iEndYear As Integer = CType(Me.nudNewYear.Value, Integer)
+        Dim iEndMonth As Integer = CType(Me.nudNewMonth.Value, Integer)
         ' Puts the range in order so the start is never later than the end; the months travel with
         ' their years.
-        If iOldYear > iNewYear Then
-            Dim iBuf1 As Integer = iOldYear
-            iOldYear = iNewYear
-            iNewYear = iBuf1
-            Dim iBuf2 As Integer = iNewMonth
-            iNewMonth = iOldMonth
-            iOldMonth = iBuf2
-        ElseIf iOldYear = iNewYear And iNewMonth > iOldMonth Then
-            Dim iBuf As Integer = iNewMonth
-            iNewMonth = iOldMonth
-            iOldMonth = iBuf
+        If iStartYear > iEndYear Then
+            Dim iBuf1 As Integer = iStartYear
+            iStartYear = iEndYear
+            iEndYear = iBuf1
+            Dim iBuf2 As Integer = iStartMonth
+            iStartMonth = iEndMonth
+            iEndMonth = iBuf2
+        ElseIf iStartYear = iEndYear And iStartMonth > iEndMonth Then
+            Dim iBuf As Integer = iStartMonth
+            iStartMonth = iEndMonth
+            iEndMonth = iBuf
         End If
         ' Bounds are YYYYMM times 10000, compared with the integers in column 0. Start 2020 month
         ' 3 gives 2020030000. The end uses month plus one as an exclusive limit, so end 2020 month
         ' 12 gives 2020130000, which is above all of December 2020 and below 2021. Years above
         ' 2147 overflow Integer.
-        Dim iOldYYYYMMDD As Integer = ((iOldYear * 100) + iNewMonth) * 10000
-        Dim iNewYYYYMMDD As Integer = ((iNewYear * 100) + (iOldMonth + 1)) * 10000
+        Dim iOldYYYYMMDD As Integer = ((iStartYear * 100) + iStartMonth) * 10000
+        Dim iNewYYYYMMDD As Integer = ((iEndYear * 100) + (iEndMonth + 1)) * 10000
 
         ' Must run before the loop, because setCategory matches against the lines this writes into
         ' txtcmpCategory.
@@ -193,10 +190,9 @@ Public Class frmDisplayAll
                                 End If
 
                                 sWebData = sWebData.Replace("@title", .dgvDisplayDataAll.Item(3, iMotoRow).Value.ToString)
-                                ' "ddd" gives the abbreviated day name of the current culture.
                                 sWebData = sWebData.Replace("@date", Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)"))
                                 If Me.cbCategory.Checked = True Then
-                                    sWebData = sWebData.Replace("@category", CType(.dgvDisplayDataAll.Item(4, iMotoRow).Value, String)).ToString
+                                    sWebData = sWebData.Replace("@category", CType(.dgvDisplayDataAll.Item(4, iMotoRow).Value, String))
                                 Else
                                     sWebData = sWebData.Replace("@category", "")
                                 End If
@@ -204,11 +200,11 @@ Public Class frmDisplayAll
                                 If Me.rbAllDisplay.Checked = True Then
                                     Me.ToolStripProgressBar1.Value = iCount
                                     Me.ToolStripStatusLabel1.Text = iCount.ToString & " / " & iRowCount.ToString
-                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)").ToString
+                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)")
                                 Else
                                     Me.ToolStripProgressBar1.Value = iCount
                                     Me.ToolStripStatusLabel1.Text = iCount.ToString
-                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)").ToString
+                                    Me.ToolStripStatusLabel2.Text = Format(CType(.dgvDisplayDataAll.Item(1, iMotoRow).Value, Date), "yyyy/MM/dd (ddd)")
                                 End If
 
                                 ' DoEvents lets a btnStop click set bEnd while the loop runs. On
@@ -282,7 +278,7 @@ Public Class frmDisplayAll
                 ' InStr is only a substring test; the line loop below requires an exact match.
                 If InStr(Me.txtcmpCategory.Text, sCatBuf) > 0 Then '同等の文字が入っているかどうか調査
                     For iC As Integer = 0 To Me.txtcmpCategory.Lines.GetUpperBound(0)
-                        If txtcmpCategory.Lines(iC).ToString = sCatBuf Then
+                        If txtcmpCategory.Lines(iC) = sCatBuf Then
                             bFlag = True
                             Exit For
                         End If
@@ -616,7 +612,6 @@ Public Class frmDisplayAll
         Dim sTotalExpression As String = ""
         Dim sWHTM As String = ""
         Dim sChar As String = "" '１文字分
-        Dim sIMGSRC As String = ""
         Dim sHPBefore As String = ""
         Dim sImgTotalWH As String = ""
         iImgBunkatu = 0
@@ -678,10 +673,8 @@ Public Class frmDisplayAll
                     sHPBefore = "<img src=" & Chr(34) & sPath & "\" & Mid(sTotalExpression, 7, sTotalExpression.Length - 1 - 6) & Chr(34) & ">"
                 End If
 
-                sIMGSRC = Me.txtCommentData.Text
                 ' Replace rewrites every identical occurrence of this markup at once.
-                sIMGSRC = sIMGSRC.Replace(sWHTM, sHPBefore)
-                Me.txtCommentData.Text = sIMGSRC
+                Me.txtCommentData.Text = Me.txtCommentData.Text.Replace(sWHTM, sHPBefore)
 
             End If
         End While
@@ -735,9 +728,7 @@ Public Class frmDisplayAll
                 ' Rebuilds the full markup as written so Replace can find it.
                 sTotalExpression = sTotalExpression & sBefore & "]]"
 
-                Dim sIMGSRC As String = Me.txtCommentData.Text
-                sIMGSRC = sIMGSRC.Replace(sTotalExpression, sHPBefore)
-                Me.txtCommentData.Text = sIMGSRC
+                Me.txtCommentData.Text = Me.txtCommentData.Text.Replace(sTotalExpression, sHPBefore)
 
             End If
 
