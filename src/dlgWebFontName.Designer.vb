@@ -184,7 +184,7 @@ Partial Class dlgWebFontName
         Me.rbsans.Size = New System.Drawing.Size(82, 16)
         Me.rbsans.TabIndex = 2
         Me.rbsans.TabStop = True
-        Me.rbsans.Text = "sans-senrif"
+        Me.rbsans.Text = "sans-serif"
         Me.rbsans.UseVisualStyleBackColor = True
         '
         'rbserif
@@ -195,7 +195,7 @@ Partial Class dlgWebFontName
         Me.rbserif.Size = New System.Drawing.Size(52, 16)
         Me.rbserif.TabIndex = 1
         Me.rbserif.TabStop = True
-        Me.rbserif.Text = "senrif"
+        Me.rbserif.Text = "serif"
         Me.rbserif.UseVisualStyleBackColor = True
         '
         'rbnon

@@ -3,30 +3,6 @@ Imports System.Text
 Partial Class frmDiary
 	Inherits System.Windows.Forms.Form
 
-	'classdayData
-
-	'classDiaryData
-
-	'cloverフォルダー
-
-	'「思いつきノート」フォルダー
-
-	'「思いつきノート」データファイル
-
-	'cloverの設定ファイル
-
-	'Webヘッダー
-
-	'Webフッター
-
-	'Webメイン
-
-	'「思いつきノート」タイトル
-
-	'Webヘッダー After
-
-	'文字コード
-
 	''' <summary>
 	'''  スタイルシートの設定
 	''' </summary>
