@@ -334,4 +334,11 @@ Module cloverModule
         Next
     End Sub
 
+    ''' <summary>
+    ''' 分類名がsCategories（「;」か「；」区切り）の一つと一致するか（名前の一部ではなく）
+    ''' </summary>
+    Public Function hasCategoryName(ByVal sCategories As String, ByVal sName As String) As Boolean
+        Return Array.IndexOf(Split(Replace(sCategories, "；", ";"), ";"), sName) >= 0
+    End Function
+
 End Module

@@ -283,7 +283,7 @@ Partial Public Class frmDiary
 
         If cobCategoryDisplay.Text = "表示条件なし" Then
             checkDisplayCategory = True
-        ElseIf Array.IndexOf(Split(Replace(sDayCategory, "；", ";"), ";"), cobCategoryDisplay.Text) >= 0 Then  '分類名の一部ではなく、分類名と一致するか
+        ElseIf hasCategoryName(sDayCategory, cobCategoryDisplay.Text) Then
             checkDisplayCategory = True
         End If
 

@@ -326,7 +326,7 @@ Public Class frmNote
         If txtCategory.Text <> "" Then
 
             ' A name already present as a whole piece is not appended again.
-            If Array.IndexOf(Split(Replace(txtCategory.Text, "；", ";"), ";"), CStr(lstCategory.SelectedItem)) < 0 Then
+            If Not hasCategoryName(txtCategory.Text, CStr(lstCategory.SelectedItem)) Then
                 txtCategory.Text = txtCategory.Text & ";"
                 txtCategory.Text = txtCategory.Text & lstCategory.SelectedItem
             End If
