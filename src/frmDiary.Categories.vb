@@ -75,6 +75,8 @@ Partial Public Class frmDiary
                 Else
                     sDiaryDataFolderName = sOldDiaryDataFolder
                 End If
+            ElseIf sDiaryDataFolderName = "" Then
+                sDiaryDataFolderName = sOldDiaryDataFolder
             End If
         End If
     End Sub

@@ -11,7 +11,8 @@ Partial Public Class frmDiary
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 backupFolder = Me.fbdclover.SelectedPath
 
-                If backupFolder = sDiaryDataFolderName Then
+                ' Compared with "/" read as "\", so the same folder spelled either way matches.
+                If backupFolder.Replace("/", "\") = sDiaryDataFolderName.Replace("/", "\") Then
                     MessageBox.Show("選択されたフォルダと現データフォルダが同じです。", "作業中止", MessageBoxButtons.OK)
                     Return False
                 End If

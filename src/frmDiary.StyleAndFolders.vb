@@ -67,6 +67,9 @@ Partial Class frmDiary
 			If bINIFile = True Then
 				iGetString = GetPrivateProfileString("FontSize", "FontSize", "", _
 				 GetElement, GetElement.Capacity, Me.scloverINIFileName)
+				' The size that CloseDiaryData wrote into the notebook comes first; clover.ini's is the default.
+				iGetString = GetPrivateProfileString("DiaryData", "FontSize", GetElement.ToString, _
+				 GetElement, GetElement.Capacity, Me.sDiaryDataHIDFileName)
 				If GetElement.ToString <> "" Then
 					Me.lblWebFontSize.Text = GetElement.ToString
 				Else

@@ -241,6 +241,50 @@ Public Class NotebookTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FontSizeStaysWithItsNotebook()
+        Ui.Run(
+            Sub()
+                ' a notebook's size is read when it opens with an entry
+                StartNew("clover_data_nb_fa")
+                WriteEntry("a", "9pt")
+                NewNotebook("clover_data_nb_fb")
+                WriteEntry("b", "12pt")
+                Dim d As frmDiary = Forms.frmDiary
+                Dim css As String = Path.Combine("clover_style", "Sample_Style", "style.css")
+                d.tsmFontSizeLarge.PerformClick()
+                d.tsmDiaryName2.PerformClick()
+                Assert.Equal("9", d.lblWebFontSize.Text)
+                d.tsmDiaryName2.PerformClick()
+                Assert.Equal(Hid("clover_data_nb_fb"), N(d.sDiaryDataHIDFileName))
+                Assert.True(d.tsmFontSizeLarge.Checked)
+                Assert.Equal("12", d.lblWebFontSize.Text)
+                Assert.Contains("font-size: 12pt;", File.ReadAllText(css))
+                Done()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewNotebookOnAnExistingFolderKeepsTheOpenOne()
+        Ui.Run(
+            Sub()
+                StartNew("clover_data_nb_ra")
+                NewNotebook("clover_data_nb_rb")
+                Dim d As frmDiary = Forms.frmDiary, data As String = Path.Combine(Home, "clover_data_nb_rb")
+                Captions.Clear()
+                Ui.Answer(Reply(DialogResult.OK), Reply(DialogResult.Yes), Type("clover_data_nb_ra"), Said())
+                d.tsmNewDiary.PerformClick()
+                Assert.Equal({"フォルダ存在"}, Captions)
+                Assert.Equal(data, N(d.sDiaryDataFolderName))
+                WriteEntry("b", "まだ開いている")
+                Assert.True(File.Exists(Path.Combine(data, "diary_text", Format(Today, "yyyyMM") & ".txt")))
+                d.txtMemo.Text = "memo B"
+                d.tsmDiaryName2.PerformClick()
+                Assert.Equal("memo B", File.ReadAllText(Path.Combine(data, "Memo.txt")))
+                Done()
+            End Sub)
+    End Sub
+
     ''' <summary>clover.ini keeps the five newest notebooks in order, read back as written.</summary>
     <Fact>
     Public Sub HistoryKeepsFiveNewestInOrder()

@@ -228,6 +228,25 @@ Public Class ToolTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CharacterCodeRefusesTheNotebooksOwnFolderAsBackup()
+        Ui.Run(
+            Sub()
+                Dim data As String = StartNew("clover_data_own")
+                Dim d As frmDiary = Forms.frmDiary, code As String = d.tsslblCharCode.Text
+                WriteEntry("残す", "消えない記事")
+                EnableCodes()
+                ' the dialog spells the folder with "/", the notebook with "\": still the same folder
+                Captions.Clear()
+                Ui.Answer(Reply(DialogResult.OK), Folder(data), Said())
+                d.tsmiUnicode.PerformClick()
+                Assert.Equal({"作業中止"}, Captions)
+                Assert.Equal(code, d.tsslblCharCode.Text)
+                Assert.True(File.Exists(Path.Combine(data, "diary_text", Format(Today, "yyyyMM") & ".txt")))
+                Done()
+            End Sub)
+    End Sub
+
     ' notebook B (day 10: entry with a link, p.jpg and q.jpg; day 20: entry; two money records), then notebook A (day 12; one of those records)
     Private Shared Sub TwoNotebooks(name As String, ByRef a As String, ByRef b As String)
         b = StartNew("clover_data_" & name & "_b")
