@@ -72,10 +72,9 @@ Partial Public Class frmDiary
                     setOpenDataFileName(sDiaryDataHIDFileName)  'データファイル名を設定する
                     setDiaryData()  '「ノート」のデータ設定
                     makecloverScreen()  '「ノート」と月間カレンダー作成
-                Else
-                    sDiaryDataFolderName = sOldDiaryDataFolder
                 End If
-            ElseIf sDiaryDataFolderName = "" Then
+            End If
+            If sDiaryDataFolderName = "" Then
                 sDiaryDataFolderName = sOldDiaryDataFolder
             End If
         End If
